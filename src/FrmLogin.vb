@@ -20,7 +20,7 @@ Public Class FrmLogin
     ByVal Y2 As Integer, _
     ByVal X3 As Integer, _
     ByVal Y3 As Integer) _
-    As Integer
+    As IntPtr
     End Function
 
     Private Sub FrmLogin_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -36,7 +36,7 @@ Public Class FrmLogin
             .Text = My.Application.Info.Version.ToString
         End With
 
-        Dim rgn As New IntPtr(CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 20, 20))
+        Dim rgn As IntPtr = CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 20, 20)
         Me.Region = System.Drawing.Region.FromHrgn(rgn)
         Me.Region.ReleaseHrgn(rgn)
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None

@@ -1,0 +1,3 @@
+Public Class FrmMsgBox
+
+End Class
