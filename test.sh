@@ -2,13 +2,14 @@
 # Builds the program, its stand-ins and the tests, then runs the tests under Mono and Xvfb.
 set -euo pipefail
 cd "$(dirname "$0")"
+source ./services.sh
 dotnet build tests/AdministrativoWeb.Tests/AdministrativoWeb.Tests.vbproj -nologo -v q
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 out=tests/AdministrativoWeb.Tests/bin/Debug/net48
 # The tests keep the program's saved settings (Mono's registry, under HOME) apart from the user's.
 export HOME_TESTS=$(mktemp -d)
 set +e
-HOME=$HOME_TESTS MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
+HOME=$HOME_TESTS LANG=pt_BR.UTF-8 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
     mono "$runner" "$out/AdministrativoWeb.Tests.dll" -noappdomain -xml "$HOME_TESTS/results.xml" "$@"
 status=$?
 set -e

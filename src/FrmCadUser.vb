@@ -259,10 +259,7 @@ Partial Public Class FrmCadUser
             objCadUser.MoveProximo(IDUser)
         End If
     End Sub
-    ''' <summary>
-    ''' Has no Handles clause, so it runs only if attached with AddHandler.
-    ''' </summary>
-    Private Sub txtCPF_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCPF_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCpf.LostFocus
         If txtCpf.Text <> "" Then
             If ValidaCPF(txtCpf.Text) = False Then
                 MsgBox("CPF Inválido!")

@@ -97,7 +97,7 @@ Public Class FrmLogin
     Private Sub AtualizacaoAutomaticaChave()
 
         Try
-            Dim strAddress As String = "http://203.0.113.14:200/api/ClienteSenha"
+            Dim strAddress As String = My.Settings.EnderecoChave
 
             Dim parametro As String = "?codigoUsuario=" & cadsis.WkCodEmp & "&cnpj=" & cadsis.WkCnpjEmp
             strAddress = strAddress & parametro

@@ -42,17 +42,17 @@ Module cadsis
         Try
             Dim db_path, db_database, db_user, db_password, db_porta As String
 
-            db_path = GetSetting("SyraTor_Web", "Padrao", "ip", "")
-            db_database = GetSetting("SyraTor_Web", "Padrao", "basedados", "")
-            Dim banco As String = GetSetting("SyraTor_Web", "Padrao", "base", "")
-            db_user = Decrypt(GetSetting("SyraTor_Web", "Padrao", "usuario", ""),
-                                       Crypt("CHAVE_SECRETA"), True)
-            db_password = Decrypt(GetSetting("SyraTor_Web", "Padrao", "senha", ""),
-                                       Crypt("CHAVE_SECRETA"), True)
-            db_porta = GetSetting("SyraTor_Web", "Padrao", "porta", "")
+            db_path = GetSetting("BWAdm_Web", "Padrao", "ip", "")
+            db_database = GetSetting("BWAdm_Web", "Padrao", "basedados", "")
+            Dim banco As String = GetSetting("BWAdm_Web", "Padrao", "base", "")
+            db_user = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuario", ""),
+                                       Crypt("Â×¹µ±²"), True)
+            db_password = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senha", ""),
+                                       Crypt("Â×¹µ±²"), True)
+            db_porta = GetSetting("BWAdm_Web", "Padrao", "porta", "")
 
-            conn_internet.ConnectionString = "server=" & db_path & ";user id=" & db_user & ";password=" & db_password & ";database=" & db_database & ";port=" & db_porta & ""
-            conn.ConnectionString = "server=" & db_path & ";user id=" & db_user & ";password=" & db_password & ";database=" & banco & ";port=" & db_porta & "; respect binary flags=false"
+            conn_internet.ConnectionString = "server=" & db_path & ";user id=" & db_user & ";password=" & db_password & ";database=" & db_database & ";port=" & db_porta & InterceptorColacoes.Opcao
+            conn.ConnectionString = "server=" & db_path & ";user id=" & db_user & ";password=" & db_password & ";database=" & banco & ";port=" & db_porta & "; respect binary flags=false" & InterceptorColacoes.Opcao
             rel_caminho = conn_internet.ConnectionString & " ; respect binary flags=false"
 
             busca_parametros_web = ("")
@@ -893,7 +893,7 @@ Module cadsis
             conn_internet.Close()
         End If
 
-        conn_internet.ConnectionString = "server=" & local & ";user id=" & user & ";password=" & senha & ";database=" & database & ""
+        conn_internet.ConnectionString = "server=" & local & ";user id=" & user & ";password=" & senha & ";database=" & database & InterceptorColacoes.Opcao
 
         Try
             conn_internet.Open()

@@ -60,7 +60,10 @@ Public Module Ui
                 AddHandler timer.Tick, AddressOf AnswerDialogs
                 timer.Start()
                 ready.Set()
-                Application.Run()
+                ' Application.Exit (the program's Sair) ends the loop; it starts again for the next test.
+                Do
+                    Application.Run()
+                Loop
             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
@@ -85,9 +88,10 @@ Public Module Ui
     End Sub
 
     Private Sub AnswerMessageBox(ByVal box As Form, ByVal answer As DialogResult)
+        ' Mono's message box buttons carry no DialogResult: they are told apart by their text.
         Dim buttons = box.Controls.OfType(Of Button)().ToList()
-        Dim chosen As Button = buttons.FirstOrDefault(Function(b) answer <> DialogResult.None AndAlso b.DialogResult = answer)
-        If chosen Is Nothing Then chosen = buttons.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.DialogResult = DialogResult.Yes)
+        Dim wanted = If(answer = DialogResult.None, {"OK", "Yes"}, {answer.ToString()})
+        Dim chosen As Button = buttons.FirstOrDefault(Function(b) wanted.Contains(b.Text.Replace("&", ""), StringComparer.OrdinalIgnoreCase))
         If chosen Is Nothing Then chosen = buttons.First()
         chosen.PerformClick()
     End Sub

@@ -1,0 +1,42 @@
+#!/usr/bin/env bash
+# Starts on this machine the servers the program uses (once; a running one is left as it is):
+# MariaDB on 127.0.0.1:3306 with both databases, their schema and the program's database user.
+# Sourced by start.sh and test.sh.
+set -euo pipefail
+SERVICES_DIR=${SERVICES_DIR:-/var/tmp/administrativoweb}
+SQL_DIR="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/src/sql"
+DB_USER=adm_web
+DB_PASSWORD=adm_web
+DB_ADMIN=administrativo
+DB_SITE=transparencia
+mkdir -p "$SERVICES_DIR"
+
+start_mariadb() {
+    local data="$SERVICES_DIR/mysql" sock="$SERVICES_DIR/mysql.sock"
+    if ! mariadb-admin --socket="$sock" -uroot ping > /dev/null 2>&1; then
+        if [ ! -d "$data/mysql" ]; then
+            mariadb-install-db --user=root --datadir="$data" --lower-case-table-names=1 \
+                --auth-root-authentication-method=socket > "$SERVICES_DIR/mysql-install.log" 2>&1
+        fi
+        # lower_case_table_names: the code names one table both TEMP_UPLOAD and temp_upload.
+        (setsid mariadbd --user=root --datadir="$data" --socket="$sock" --bind-address=127.0.0.1 \
+            --port=3306 --lower-case-table-names=1 --pid-file="$SERVICES_DIR/mysql.pid" \
+            > "$SERVICES_DIR/mysql.log" 2>&1 &)
+        for _ in $(seq 1 60); do
+            mariadb-admin --socket="$sock" -uroot ping > /dev/null 2>&1 && break
+            sleep 0.5
+        done
+    fi
+    mariadb --socket="$sock" -uroot <<SQL
+CREATE DATABASE IF NOT EXISTS $DB_ADMIN CHARACTER SET utf8mb4;
+CREATE DATABASE IF NOT EXISTS $DB_SITE CHARACTER SET utf8mb4;
+CREATE USER IF NOT EXISTS '$DB_USER'@'localhost' IDENTIFIED BY '$DB_PASSWORD';
+CREATE USER IF NOT EXISTS '$DB_USER'@'127.0.0.1' IDENTIFIED BY '$DB_PASSWORD';
+GRANT ALL ON $DB_ADMIN.* TO '$DB_USER'@'localhost', '$DB_USER'@'127.0.0.1';
+GRANT ALL ON $DB_SITE.* TO '$DB_USER'@'localhost', '$DB_USER'@'127.0.0.1';
+SQL
+    mariadb --socket="$sock" -uroot "$DB_ADMIN" < "$SQL_DIR/administrativo.sql"
+    mariadb --socket="$sock" -uroot "$DB_SITE" < "$SQL_DIR/transparencia.sql"
+}
+
+start_mariadb

@@ -1,0 +1,102 @@
+Imports System.IO
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' The program's databases on the local MariaDB that services.sh starts, its saved settings and
+''' a logged-in session, made through the program's own screens and classes.
+''' </summary>
+Friend Module Sessao
+    Public Const Admin As String = "administrativo"
+    Public Const Site As String = "transparencia"
+
+    Public ReadOnly Property Forms As AdministrativoWeb.My.MyProject.MyForms
+        Get
+            Return AdministrativoWeb.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Function Conexao(ByVal banco As String) As MySqlConnection
+        Return New MySqlConnection("server=127.0.0.1;port=3306;user id=adm_web;password=adm_web;database=" & banco & InterceptorColacoes.Opcao)
+    End Function
+
+    Public Function Scalar(ByVal banco As String, ByVal sql As String, ParamArray valores() As Object) As Object
+        Using c = Conexao(banco)
+            c.Open()
+            Dim cmd As New MySqlCommand(sql, c)
+            For i = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Public Sub Exec(ByVal banco As String, ByVal sql As String, ParamArray valores() As Object)
+        Scalar(banco, sql, valores)
+    End Sub
+
+    ''' <summary>Empties both databases and loads the schema that ships with the program.</summary>
+    Public Sub ResetDb()
+        Dim dir As New DirectoryInfo(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location))
+        While Not Directory.Exists(Path.Combine(dir.FullName, "src", "sql"))
+            dir = dir.Parent
+        End While
+        For Each banco In {Admin, Site}
+            Using c = Conexao(banco)
+                c.Open()
+                Call New MySqlCommand("DROP DATABASE " & banco & "; CREATE DATABASE " & banco & " CHARACTER SET utf8mb4; USE " & banco, c).ExecuteNonQuery()
+                Dim arquivo = If(banco = Admin, "administrativo.sql", "transparencia.sql")
+                Call New MySqlScript(c, File.ReadAllText(Path.Combine(dir.FullName, "src", "sql", arquivo))).Execute()
+            End Using
+        Next
+    End Sub
+
+    ''' <summary>A company in both databases, as FrmEmpresa saves it.</summary>
+    Public Sub Empresa(Optional ByVal email_sic As String = "sic@municipio.example", Optional ByVal smtp As String = "127.0.0.1", Optional ByVal porta As String = "2525")
+        Exec(Admin, "INSERT INTO tb_empresa (codigo, novo_codigo, nome, cnpj, exercicio_corrente, orgao, email_sic, senha_mailsic, smtp, email_port, email_ssl) VALUES (1, '001', 'Prefeitura de Teste', '12345678000195', 2026, 1, @p0, 'senha', @p1, @p2, 0)", email_sic, smtp, porta)
+        Exec(Site, "INSERT INTO tb_empresa (codigo, razaosocial, cpfcnpj) VALUES (1, 'Prefeitura de Teste', '12345678000195')")
+    End Sub
+
+    ''' <summary>A released key, inserted by the test itself: no key is made.</summary>
+    Public Sub Chave(ByVal liberadaAte As Date)
+        Exec(Admin, "INSERT INTO tb_chave (data_hora, chave, usuario, cod_empresa, data_liberada) VALUES (NOW(), 'TESTE', 1, 1, @p0)", liberadaAte)
+    End Sub
+
+    ''' <summary>Saves the settings as FrmConfiguracaoWeb does and connects with them.</summary>
+    Public Sub Configurar(Optional ByVal senha As String = "adm_web")
+        With Forms.FrmConfiguracaoWeb
+            .TxtNome.Text = "notaeletronica"
+            .Txthost_name.Text = "127.0.0.1"
+            .TxtPorta.Text = "3306"
+            .TxtDataBase.Text = Site
+            .txtdatabaseadm.Text = Admin
+            .TxtUsuario.Text = "adm_web"
+            .TxtSenha.Text = senha
+            .txtUsuarioFTP.Text = "ftpweb"
+            .txtSenhaFTP.Text = "ftpweb"
+            .TxtVersao.Text = "001"
+            .TxtSite.Text = "municipio.example"
+        End With
+        Ui.Answers.Enqueue(DialogResult.No)
+        Call New dbConfiguracaoWeb().Gravar("", "", "", "", "", "", "", "")
+        Forms.FrmConfiguracaoWeb.Dispose()
+        cadsis.busca_parametros_web()
+    End Sub
+
+    ''' <summary>
+    ''' A fresh database with the company and a released key, the settings saved, and the
+    ''' administrator logged in through FrmLogin; returns the main window.
+    ''' </summary>
+    Public Function Entrar() As FrmMenu
+        Ui.Reset()
+        ResetDb()
+        Empresa()
+        Chave(Date.Today.AddYears(1))
+        Configurar()
+        Forms.FrmLogin.Show()
+        Forms.FrmLogin.TxtUsuario.Text = "admin"
+        Forms.FrmLogin.TxtSenha.Text = "admin"
+        Forms.FrmLogin.entrarButton.PerformClick()
+        Assert.True(Ui.WaitFor(Function() Forms.FrmMenu.Visible))
+        Return Forms.FrmMenu
+    End Function
+End Module
