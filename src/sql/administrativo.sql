@@ -91,16 +91,17 @@ CREATE TABLE IF NOT EXISTS tb_upload (
   link_arquivo VARCHAR(500) NULL
 );
 
+-- FrmEmpresa selects the state and city by their ids as text (CmbUf/CmbCidade.SelectedValue).
 CREATE TABLE IF NOT EXISTS tb_estados (
-  EstadoID INT NOT NULL PRIMARY KEY,
+  EstadoID VARCHAR(5) NOT NULL PRIMARY KEY,
   EstadoSigla CHAR(2) NOT NULL,
   EstadoNome VARCHAR(50) NOT NULL
 );
 
 CREATE TABLE IF NOT EXISTS tb_cidades (
-  CidadeId INT NOT NULL PRIMARY KEY,
+  CidadeId VARCHAR(10) NOT NULL PRIMARY KEY,
   CidNome VARCHAR(100) NOT NULL,
-  EstadoId INT NOT NULL
+  EstadoId VARCHAR(5) NOT NULL
 );
 
 INSERT IGNORE INTO tb_estados (EstadoID, EstadoSigla, EstadoNome) VALUES

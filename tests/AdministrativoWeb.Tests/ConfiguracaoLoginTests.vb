@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class ConfiguracaoLoginTests
 
     <Fact>
@@ -69,7 +67,7 @@ Public Class ConfiguracaoLoginTests
                    Assert.False(Forms.FrmMenu.Visible)
 
                    login.TxtSenha.Text = "admin"
-                   GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(login.TxtSenha, {New KeyEventArgs(Keys.Enter)})
+                   Ui.Raise(login.TxtSenha, "OnKeyUp", New KeyEventArgs(Keys.Enter))
                    Assert.True(Ui.WaitFor(Function() Forms.FrmMenu.Visible))
                    Assert.True(login.IsDisposed)
                    Assert.Equal(1L, CLng(Scalar(Admin, "SELECT COUNT(*) FROM tb_login WHERE nome_usuario = 'admin'")))

@@ -49,6 +49,25 @@ Public Module Ui
         OnDialog = Nothing
     End Sub
 
+    ''' <summary>Answers the next file dialog with this file, as a user would type its name and press Open.</summary>
+    Public Sub ChooseFile(ByVal path As String)
+        OnDialog = Sub(f)
+                       Dim all = Descendants(f).ToList()
+                       Dim name = all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                       name.Text = path
+                       all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                   End Sub
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's action would, through its On... method.</summary>
+    Public Sub Raise(ByVal c As Control, ByVal onMethod As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    Private Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Descendants(x)))
+    End Function
+
     Private Sub StartThread()
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(
@@ -56,13 +75,15 @@ Public Module Ui
                 marshal = New Control()
                 marshal.CreateControl()
                 Dim h = marshal.Handle
-                Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
-                AddHandler timer.Tick, AddressOf AnswerDialogs
-                timer.Start()
                 ready.Set()
-                ' Application.Exit (the program's Sair) ends the loop; it starts again for the next test.
+                ' Application.Exit (the program's Sair) ends the loop and its timers; both start
+                ' again for the next test.
                 Do
-                    Application.Run()
+                    Using timer As New System.Windows.Forms.Timer With {.Interval = 100}
+                        AddHandler timer.Tick, AddressOf AnswerDialogs
+                        timer.Start()
+                        Application.Run()
+                    End Using
                 Loop
             End Sub)
         t.SetApartmentState(ApartmentState.STA)
@@ -73,14 +94,17 @@ Public Module Ui
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse handled.Contains(f) Then Continue For
-            handled.Add(f)
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            Dim first As Boolean = handled.Add(f)
             If f.GetType().Name = "MessageBoxForm" Then
-                Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                Messages.Add(CStr(text.GetValue(f)))
-                Dim answer As DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.None)
-                AnswerMessageBox(f, answer)
-            Else
+                ' A click can come before the box takes input; it is clicked again until it closes.
+                If first Then
+                    Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Messages.Add(CStr(text.GetValue(f)))
+                    f.Tag = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.None)
+                End If
+                AnswerMessageBox(f, CType(f.Tag, DialogResult))
+            ElseIf first Then
                 If OnDialog IsNot Nothing Then OnDialog(f)
                 If f.Visible Then f.Close()
             End If
