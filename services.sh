@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
 # Starts on this machine the servers the program uses (once; a running one is left as it is):
-# MariaDB on 127.0.0.1:3306 with both databases, their schema and the program's database user.
-# Sourced by start.sh and test.sh.
+# MariaDB on 127.0.0.1:3306 with both databases, their schema and the program's database user;
+# an FTP server (pyftpdlib) on 127.0.0.1:21 for the site's files, reached as
+# ftp.municipio.example through the hosts file. Sourced by start.sh and test.sh.
 set -euo pipefail
 SERVICES_DIR=${SERVICES_DIR:-/var/tmp/administrativoweb}
 SQL_DIR="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/src/sql"
@@ -9,6 +10,9 @@ DB_USER=adm_web
 DB_PASSWORD=adm_web
 DB_ADMIN=administrativo
 DB_SITE=transparencia
+FTP_USER=ftpweb
+FTP_PASSWORD=ftpweb
+export FTP_ROOT="$SERVICES_DIR/ftp"
 mkdir -p "$SERVICES_DIR"
 
 start_mariadb() {
@@ -39,4 +43,34 @@ SQL
     mariadb --socket="$sock" -uroot "$DB_SITE" < "$SQL_DIR/transparencia.sql"
 }
 
+# The site's folder holds transparencia/<company code>/ (and Arquivos under it) for each company
+# saved; the program makes every folder below those.
+start_ftp() {
+    grep -q "ftp.municipio.example" /etc/hosts || echo "127.0.0.1 ftp.municipio.example" >> /etc/hosts
+    mkdir -p "$FTP_ROOT/municipio.example/transparencia"
+    for codigo in $(mariadb --socket="$SERVICES_DIR/mysql.sock" -uroot -N "$DB_ADMIN" \
+            -e "SELECT DISTINCT COALESCE(NULLIF(novo_codigo, ''), codigo) FROM tb_empresa"); do
+        mkdir -p "$FTP_ROOT/municipio.example/transparencia/$codigo/Arquivos"
+    done
+    if ! (exec 3<> /dev/tcp/127.0.0.1/21) 2> /dev/null; then
+        (setsid /usr/bin/python3 - "$FTP_USER" "$FTP_PASSWORD" "$FTP_ROOT" > "$SERVICES_DIR/ftp.log" 2>&1 <<'PY' &
+import sys
+from pyftpdlib.authorizers import DummyAuthorizer
+from pyftpdlib.handlers import FTPHandler
+from pyftpdlib.servers import FTPServer
+authorizer = DummyAuthorizer()
+authorizer.add_user(sys.argv[1], sys.argv[2], sys.argv[3], perm="elradfmwMT")
+FTPHandler.authorizer = authorizer
+FTPHandler.passive_ports = range(60000, 60100)
+FTPServer(("127.0.0.1", 21), FTPHandler).serve_forever()
+PY
+        )
+        for _ in $(seq 1 40); do
+            (exec 3<> /dev/tcp/127.0.0.1/21) 2> /dev/null && break
+            sleep 0.25
+        done
+    fi
+}
+
 start_mariadb
+start_ftp

@@ -183,7 +183,7 @@ Public Class dbArquivos
     Public Sub DeletaArquivo(ByVal link_arquivo As String)
         Try
             'deletar arquivo do ftp
-            Dim SrcURI As New Uri("ftp://empresa.example/" & Mid(link_arquivo, 12))
+            Dim SrcURI As New Uri("ftp://ftp.municipio.example/" & Mid(link_arquivo, 12))
             Dim ftpRequest As System.Net.FtpWebRequest = CType(System.Net.FtpWebRequest.Create(SrcURI), System.Net.FtpWebRequest)
             Dim nome As String = ""
             Dim senha As String = ""
@@ -407,8 +407,8 @@ Public Class dbArquivos
 
             Dim folderArquivos As String = "Arquivos"
 
-            folderTIPO = "ftp://ftp.empresa.example/empresa.example/transparencia/" & strCodigo & "/" & folderArquivos
-            folderEXERCICIO = "ftp://ftp.empresa.example/empresa.example/transparencia/" & strCodigo & "/" & folderArquivos & "/" & tipo
+            folderTIPO = "ftp://ftp.municipio.example/municipio.example/transparencia/" & strCodigo & "/" & folderArquivos
+            folderEXERCICIO = "ftp://ftp.municipio.example/municipio.example/transparencia/" & strCodigo & "/" & folderArquivos & "/" & tipo
 
             If _exercicio <> "" Then
                 folderEXERCICIO = folderEXERCICIO & "/" & _exercicio

@@ -318,7 +318,7 @@ Public Class dbConsulta
             Dim reqFTP As System.Net.FtpWebRequest
 
             ' Pega o objeto usado para comunicar com o servidor.
-            reqFTP = CType(System.Net.WebRequest.Create(New Uri("ftp://ftp.empresa.example/" + Mid(link_arquivo, 12))), System.Net.FtpWebRequest)
+            reqFTP = CType(System.Net.WebRequest.Create(New Uri("ftp://ftp.municipio.example/" + Mid(link_arquivo, 12))), System.Net.FtpWebRequest)
             Dim ftpUsuario As String = ""
             Dim ftpSenha As String = ""
             ' The FTP user and password are read from the registry under BWAdm_Web\Padrao and
@@ -344,7 +344,7 @@ Public Class dbConsulta
     Public Sub RenomeiaFolder(ByVal link_arquivo As String, ByVal novo_exercicio As String)
         Try
             Dim txt As String
-            txt = "ftp://ftp.empresa.example/" & Mid(link_arquivo, 12)
+            txt = "ftp://ftp.municipio.example/" & Mid(link_arquivo, 12)
             Dim Ano() As String = Split(txt, "/")
             Dim Folder As String = Ano(Ano.Length - 2)
             Dim Pasta As String = Mid(txt, 1, Len(txt) - Len(Ano(Ano.Length - 1)) - Len(Ano(Ano.Length - 2)) - 2)
@@ -389,7 +389,7 @@ Public Class dbConsulta
     Public Sub DeletaFolder(ByVal link_arquivo As String)
         Try
             Dim txt As String
-            txt = "ftp://ftp.empresa.example/" & Mid(link_arquivo, 12)
+            txt = "ftp://ftp.municipio.example/" & Mid(link_arquivo, 12)
             Dim Ano() As String = Split(txt, "/")
             Dim Folder As String = Ano(Ano.Length - 2)
             Dim Pasta As String = Mid(txt, 1, Len(txt) - Len(Ano(Ano.Length - 1)) - Len(Ano(Ano.Length - 2)) - 2)

@@ -272,11 +272,11 @@ Public Class dbConsultaAnexo
     ''' </summary>
     Public Sub DeletaArquivo(ByVal link_arquivo As String)
         Try
-            Dim request As FtpWebRequest = DirectCast(WebRequest.Create(New Uri("ftp://telbenix.com/" & Mid(link_arquivo, 12))), FtpWebRequest)
+            Dim request As FtpWebRequest = DirectCast(WebRequest.Create(New Uri("ftp://ftp.municipio.example/" & Mid(link_arquivo, 12))), FtpWebRequest)
             Dim usuarioFTP As String = ""
             Dim senhaFTP As String = ""
-            usuarioFTP = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "<DEFAULT_FTP_CREDENTIAL>"), Crypt("<ENCRYPTION_KEY>"), True)
-            senhaFTP = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "<DEFAULT_FTP_CREDENTIAL>"), Crypt("<ENCRYPTION_KEY>"), True)
+            usuarioFTP = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
+            senhaFTP = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             request.Credentials = New NetworkCredential(usuarioFTP, senhaFTP)
             request.Method = WebRequestMethods.Ftp.DeleteFile
             Dim response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
@@ -292,7 +292,7 @@ Public Class dbConsultaAnexo
     ''' </summary>
     Public Sub RenomeiaFolder(ByVal link_arquivo As String, ByVal novo_exercicio As String)
         Try
-            Dim Linha_FTP As String = "ftp://telbenix.com/" & Mid(link_arquivo, 12)
+            Dim Linha_FTP As String = "ftp://ftp.municipio.example/" & Mid(link_arquivo, 12)
             Dim arrayLinha_FTP As String() = Split(Linha_FTP, "/")
             Dim folder As String
             Dim link As String
@@ -301,8 +301,8 @@ Public Class dbConsultaAnexo
             ' slashes before them. For ".../a/2021/x.pdf" that removes 5 + 4 + 2 = 11 characters,
             ' leaving ".../a", and folder is "2021".
             link = Mid(Linha_FTP, 1, Len(Linha_FTP) - Len(arrayLinha_FTP(arrayLinha_FTP.Length - 1)) - Len(arrayLinha_FTP(arrayLinha_FTP.Length - 2)) - 2)
-            Dim usuarioFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "<DEFAULT_FTP_CREDENTIAL>"), Crypt("<ENCRYPTION_KEY>"), True)
-            Dim senhaFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "<DEFAULT_FTP_CREDENTIAL>"), Crypt("<ENCRYPTION_KEY>"), True)
+            Dim usuarioFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
+            Dim senhaFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
             Dim i As Integer = 1
             Dim Request As System.Net.FtpWebRequest = Net.WebRequest.Create(link)
@@ -335,7 +335,7 @@ Public Class dbConsultaAnexo
     ''' </summary>
     Public Sub DeletaFolder(ByVal link_arquivo As String)
         Try
-            Dim Linha_FTP As String = "ftp://telbenix.com/" & Mid(link_arquivo, 12)
+            Dim Linha_FTP As String = "ftp://ftp.municipio.example/" & Mid(link_arquivo, 12)
             Dim arrayLinha_FTP As String() = Split(Linha_FTP, "/")
             Dim folder As String
             Dim link As String
@@ -343,8 +343,8 @@ Public Class dbConsultaAnexo
             ' Same split as in RenomeiaFolder: link is the parent directory and folder is the
             ' directory that holds the file.
             link = Mid(Linha_FTP, 1, Len(Linha_FTP) - Len(arrayLinha_FTP(arrayLinha_FTP.Length - 1)) - Len(arrayLinha_FTP(arrayLinha_FTP.Length - 2)) - 2)
-            Dim usuarioFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "<DEFAULT_FTP_CREDENTIAL>"), Crypt("<ENCRYPTION_KEY>"), True)
-            Dim senhaFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "<DEFAULT_FTP_CREDENTIAL>"), Crypt("<ENCRYPTION_KEY>"), True)
+            Dim usuarioFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
+            Dim senhaFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
             Dim i As Integer = 1
             Dim Request As System.Net.FtpWebRequest = Net.WebRequest.Create(link)

@@ -210,14 +210,14 @@ Public Class dbConsultaArquivos
             ' Mid from position 12 drops the first 11 characters of the stored link, and the rest
             ' is appended to the FTP root. The link must therefore keep that fixed-length prefix,
             ' or the wrong path is built.
-            Dim ftpReq As FtpWebRequest = CType(WebRequest.Create(New Uri("ftp://ftp.example/" & Mid(link_arquivo, 12))), FtpWebRequest)
+            Dim ftpReq As FtpWebRequest = CType(WebRequest.Create(New Uri("ftp://ftp.municipio.example/" & Mid(link_arquivo, 12))), FtpWebRequest)
             Dim ftpUser As String = ""
             Dim ftpPass As String = ""
 
             ' The credentials are read from the stored user settings on every call. When a key is
             ' missing, the fixed encrypted default is decrypted instead.
-            ftpUser = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("CHAVE_CRIPTOGRAFIA"), True)
-            ftpPass = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("CHAVE_CRIPTOGRAFIA"), True)
+            ftpUser = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
+            ftpPass = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
             ftpReq.Credentials = New NetworkCredential(ftpUser, ftpPass)
             ftpReq.Method = WebRequestMethods.Ftp.DeleteFile
@@ -237,7 +237,7 @@ Public Class dbConsultaArquivos
     Public Sub DeletaFolder(ByVal link_arquivo As String)
         Try
             Dim path_folder As String
-            path_folder = "ftp://ftp.example/" & Mid(link_arquivo, 12)
+            path_folder = "ftp://ftp.municipio.example/" & Mid(link_arquivo, 12)
 
             'split the path server
             Dim lstr As String()
@@ -251,8 +251,8 @@ Public Class dbConsultaArquivos
             path_folder_containt = Mid(path_folder, 1, Len(path_folder) - Len(lstr(lstr.Length - 1)) - Len(lstr(lstr.Length - 2)) - 2)
 
             'credential here
-            Dim ftpUser As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("CHAVE_CRIPTOGRAFIA"), True)
-            Dim ftpPass As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("CHAVE_CRIPTOGRAFIA"), True)
+            Dim ftpUser As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
+            Dim ftpPass As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
             'here
 1:

@@ -168,7 +168,7 @@ Public Class dbConsultaPessoal
     Sub DeletaArquivo(ByVal link_arquivo As String)
         Try
             'region de server_browse
-            Dim ftpReq As FtpWebRequest = WebRequest.Create(New Uri("ftp://files.example/" & Mid(link_arquivo, 12)))
+            Dim ftpReq As FtpWebRequest = WebRequest.Create(New Uri("ftp://ftp.municipio.example/" & Mid(link_arquivo, 12)))
 
             Dim usrFTP As String = "" 'Senha de FTP
             Dim pwdFTP As String = ""
@@ -195,7 +195,7 @@ Public Class dbConsultaPessoal
         Try
 
             Dim servidorVar As String
-            servidorVar = "ftp://files.example/" & Mid(link_arquivo, 12) 'Endereço FTP + arquivo com strings
+            servidorVar = "ftp://ftp.municipio.example/" & Mid(link_arquivo, 12) 'Endereço FTP + arquivo com strings
 
             Dim info() As String = Split(servidorVar, "/") 'Dividir por barras e jogar em um array
             Dim folderVar As String = info(info.Length - 2) 'A quantidade de elementos no array menos 2

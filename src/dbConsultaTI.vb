@@ -266,7 +266,7 @@ Public Class dbConsultaTI
     Sub DeletaArquivo(ByVal link_arquivo As String)
         Try
             'region de server_browse
-            Dim ftpReq As FtpWebRequest = WebRequest.Create(New Uri("ftp://files.example/" & Mid(link_arquivo, 12)))
+            Dim ftpReq As FtpWebRequest = WebRequest.Create(New Uri("ftp://ftp.municipio.example/" & Mid(link_arquivo, 12)))
 
             Dim usrFTP As String = "" 'Senha de FTP
             Dim pwdFTP As String = ""
@@ -292,7 +292,7 @@ Public Class dbConsultaTI
         Try
 
             Dim servidorVar As String
-            servidorVar = "ftp://files.example/" & Mid(link_arquivo, 12) 'Endereço FTP + arquivo com strings
+            servidorVar = "ftp://ftp.municipio.example/" & Mid(link_arquivo, 12) 'Endereço FTP + arquivo com strings
 
             Dim info() As String = Split(servidorVar, "/") 'Dividir por barras e jogar em um array
             Dim folderVar As String = info(info.Length - 2) 'A quantidade de elementos no array menos 2
@@ -347,7 +347,7 @@ Public Class dbConsultaTI
         Try
 
             Dim servidorVar As String
-            servidorVar = "ftp://files.example/" & Mid(link_arquivo, 12) 'Endereço FTP + arquivo com strings
+            servidorVar = "ftp://ftp.municipio.example/" & Mid(link_arquivo, 12) 'Endereço FTP + arquivo com strings
 
             Dim info() As String = Split(servidorVar, "/") 'Dividir por barras e jogar em um array
             Dim folderVar As String = info(info.Length - 2) 'A quantidade de elementos no array menos 2

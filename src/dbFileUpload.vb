@@ -342,13 +342,13 @@ Public Class dbFileUpload
             If cod_prefeitura = "" Then cod_prefeitura = CStr(cadsis.WkCodEmp)
 
             If tipo = "PTR" Or tipo = "LEI" Or tipo = "DCT" Or tipo = "LCT" Or tipo = "CTT" Or tipo = "CVN" Then
-                vano = "ftp://ftp.telbenix.example/telbenix.example/transparencia/" & cod_prefeitura
+                vano = "ftp://ftp.municipio.example/municipio.example/transparencia/" & cod_prefeitura
                 p_caminho = exercicio
-                caminho = "ftp://ftp.telbenix.example/telbenix.example/transparencia/" & cod_prefeitura & "/" & tipo & "/" & p_caminho
+                caminho = "ftp://ftp.municipio.example/municipio.example/transparencia/" & cod_prefeitura & "/" & tipo & "/" & p_caminho
             Else
-                vano = "ftp://ftp.telbenix.example/telbenix.example/transparencia/" & cod_prefeitura
+                vano = "ftp://ftp.municipio.example/municipio.example/transparencia/" & cod_prefeitura
                 p_caminho = exercicio
-                caminho = "ftp://ftp.telbenix.example/telbenix.example/transparencia/" & cod_prefeitura & "/" & tipo & "/" & p_caminho
+                caminho = "ftp://ftp.municipio.example/municipio.example/transparencia/" & cod_prefeitura & "/" & tipo & "/" & p_caminho
             End If
 
             'VERIFICA SE A pasta JÁ EXISTE, CASO NÃO, VAI CRIAR UMA NOVA.

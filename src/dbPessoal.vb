@@ -1,7 +1,6 @@
 ''' <summary>
 ''' Uploads personnel files over FTP into company/type/year/month folders and records their links in
-''' tb_pessoal. The flag fields steer CriaCaminho and are never reset in this class, so use a fresh
-''' instance for each folder tree.
+''' tb_pessoal. The flag fields steer CriaCaminho, which resets them for each folder tree.
 ''' </summary>
 Public Class dbPessoal
     Public _sinal_ano As Boolean = False
@@ -30,12 +29,12 @@ Public Class dbPessoal
     End Sub
 
     ''' <summary>
-    ''' True locks the send and browse buttons on FrmUpload and shows a wait cursor. Call it again
+    ''' True locks the send and browse buttons on FrmPessoal and shows a wait cursor. Call it again
     ''' with False when the work ends, including after a failure.
     ''' </summary>
     Public Sub Espera(ByVal param As Boolean)
 
-        With FrmUpload
+        With FrmPessoal
             If param = True Then
                 .btnEnviar.Enabled = False
                 .btProcurar.Enabled = False
@@ -44,6 +43,8 @@ Public Class dbPessoal
                 .btnEnviar.Enabled = True
                 .btProcurar.Enabled = True
                 .Cursor = Cursors.Arrow
+                .Enabled = True
+                .enviandoLabel.Visible = False
             End If
         End With
 
@@ -58,6 +59,9 @@ Public Class dbPessoal
         Try
 
             nova_pasta = tipo
+            _sinal_ano = False
+            _sinal_mes = False
+            _ignore = False
 
             ' A missing row or a failed lookup yields empty, and the local company code is used
             ' instead.
@@ -68,19 +72,19 @@ Public Class dbPessoal
 
             ' caminho_total is set only for "GDP", so other types never reach the month level.
             If tipo = "GDP" Then
-                caminho = "ftp://ftp.telbenix.com/telbenix.com/transparencia/" & _NOVO_CODIGO
+                caminho = "ftp://ftp.municipio.example/municipio.example/transparencia/" & _NOVO_CODIGO
                 _exercicio = exercicio
 
                 ' MonthName follows the current culture. Under Portuguese, March gives "março",
                 ' stored as "marco".
-                caminho_total = "ftp://ftp.telbenix.com/telbenix.com/transparencia/" & _NOVO_CODIGO & "/" & tipo & "/" & exercicio & "/" & Replace(MonthName(mes), "ç", "c")
+                caminho_total = "ftp://ftp.municipio.example/municipio.example/transparencia/" & _NOVO_CODIGO & "/" & tipo & "/" & exercicio & "/" & Replace(MonthName(mes), "ç", "c")
 
             End If
             Dim user As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             Dim senha As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             While (True)
 1:
-                Wait(2000)
+                Wait(2)
                 Application.DoEvents()
                 ' Each pass opens a new request on the current level. The wait and DoEvents keep
                 ' the form responsive between round trips.
@@ -209,7 +213,7 @@ Public Class dbPessoal
     Public Sub DeletaArquivo(ByVal link_arquivo As String)
 
         Try
-            Dim v_reqRemover As System.Net.FtpWebRequest = System.Net.FtpWebRequest.Create(New Uri("ftp://telbenix.com/" & Mid(link_arquivo, 12)))
+            Dim v_reqRemover As System.Net.FtpWebRequest = System.Net.FtpWebRequest.Create(New Uri("ftp://ftp.municipio.example/" & Mid(link_arquivo, 12)))
 
             Dim user As String = ""
             Dim senha As String = ""

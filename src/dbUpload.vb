@@ -76,7 +76,7 @@ Public Class dbUpload
         Try
             Dim cm As New MySqlCommand("", conn)
             Dim resposta As Integer
-            cm.CommandText = "SELECT id FROM tb_planejamento_orc WHERE link_arquivo = @link_arquivo"
+            cm.CommandText = "SELECT id FROM " & _table & " WHERE link_arquivo = @link_arquivo"
             With cm.Parameters
                 .Add("@link_arquivo", MySqlDbType.VarChar).Value = link
             End With
@@ -125,6 +125,8 @@ Public Class dbUpload
                 .btnEnviar.Enabled = True
                 .btProcurar.Enabled = True
                 .Cursor = Cursors.Arrow
+                .Enabled = True
+                .enviandoLabel.Visible = False
             End If
         End With
     End Sub
@@ -246,27 +248,30 @@ Public Class dbUpload
     Function CriaCaminho(ByVal tipo As String, ByVal nome_arquivo As String, ByVal exercicio As String, ByVal exercicio1 As String, ByVal mes As String)
         Try
             nova_pasta = tipo
+            _sinal_ano = False
+            _sinal_mes = False
+            _ignore = False
             _NOVO_CODIGO = Carrega_NovoCodigo(WkCodEmp)
             If _NOVO_CODIGO = "" Then
                 _NOVO_CODIGO = WkCodEmp
             End If
             If tipo = "PPA" Then
-                caminho = "ftp://ftp.arquivos.example/arquivos.example/transparencia/" & _NOVO_CODIGO
+                caminho = "ftp://ftp.municipio.example/municipio.example/transparencia/" & _NOVO_CODIGO
                 _exercicio = exercicio & " - " & exercicio1
-                caminho_total = "ftp://ftp.arquivos.example/arquivos.example/transparencia/" & _NOVO_CODIGO & "/" & tipo & "/" & _exercicio
+                caminho_total = "ftp://ftp.municipio.example/municipio.example/transparencia/" & _NOVO_CODIGO & "/" & tipo & "/" & _exercicio
             ElseIf (tipo = "LDO") Or (tipo = "LOA") Then
-                caminho = "ftp://ftp.arquivos.example/arquivos.example/transparencia/" & _NOVO_CODIGO
+                caminho = "ftp://ftp.municipio.example/municipio.example/transparencia/" & _NOVO_CODIGO
                 _exercicio = exercicio
-                caminho_total = "ftp://ftp.arquivos.example/arquivos.example/transparencia/" & _NOVO_CODIGO & "/" & tipo & "/" & exercicio
+                caminho_total = "ftp://ftp.municipio.example/municipio.example/transparencia/" & _NOVO_CODIGO & "/" & tipo & "/" & exercicio
             Else
-                caminho = "ftp://ftp.arquivos.example/arquivos.example/transparencia/" & _NOVO_CODIGO
+                caminho = "ftp://ftp.municipio.example/municipio.example/transparencia/" & _NOVO_CODIGO
                 _exercicio = exercicio
-                caminho_total = "ftp://ftp.arquivos.example/arquivos.example/transparencia/" & _NOVO_CODIGO & "/" & tipo & "/" & exercicio & "/" & Replace(MonthName(mes), "ç", "c")
+                caminho_total = "ftp://ftp.municipio.example/municipio.example/transparencia/" & _NOVO_CODIGO & "/" & tipo & "/" & exercicio & "/" & Replace(MonthName(mes), "ç", "c")
             End If
             Dim usuario As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             Dim senha As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 CREATEFOLDER:
-1:          Wait(2000)
+1:          Wait(2)
             Dim req As FtpWebRequest = DirectCast(WebRequest.Create(caminho), FtpWebRequest)
             Dim login As NetworkCredential = New NetworkCredential(usuario, senha)
             req.Credentials = login

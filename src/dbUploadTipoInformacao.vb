@@ -141,11 +141,11 @@ Public Class dbUploadTipoInformacao
             ' The target path is built only for tipo "TI", and only when the year or the date
             ' option is checked.
             If tipo = "TI" Then 'INFORMAÇÃO NORMAL
-                diretorio1 = "ftp://ftp.telbenix.com/telbenix.com/transparencia/" & novoCodigo
+                diretorio1 = "ftp://ftp.municipio.example/municipio.example/transparencia/" & novoCodigo
                 With FrmUploadTipoInformacao
                     If .rbExercicio.Checked Then
                         diretorio3 = exercicio_inicial & " - " & exercicio_final
-                        diretorio = "ftp://ftp.telbenix.com/telbenix.com/transparencia/" & novoCodigo & "/" & tipo & "/" & diretorio4 & "/" & diretorio3
+                        diretorio = "ftp://ftp.municipio.example/municipio.example/transparencia/" & novoCodigo & "/" & tipo & "/" & diretorio4 & "/" & diretorio3
                     ElseIf .rbData.Checked Then
                         ' Takes characters 1-2, 4-5 and 7-10 of the date text and joins them
                         ' with dots, so "25/03/2021" becomes "25.03.2021". Slashes kept in the
@@ -161,7 +161,7 @@ Public Class dbUploadTipoInformacao
                         Dim _total2 = Ano2 & "." & Mes2 & "." & Dia2
 
                         _total = _total1 & " - " & _total2
-                        diretorio = "ftp://ftp.telbenix.com/telbenix.com/transparencia/" & novoCodigo & "/" & tipo & "/" & diretorio4 & "/" & _total
+                        diretorio = "ftp://ftp.municipio.example/municipio.example/transparencia/" & novoCodigo & "/" & tipo & "/" & diretorio4 & "/" & _total
                     End If
                 End With
             End If
@@ -360,7 +360,7 @@ Public Class dbUploadTipoInformacao
 
             Dim cmd As New MySql.Data.MySqlClient.MySqlCommand("", conn)
 
-            cmd.CommandText = "SELECT id FROM tb_planejamento_orc WHERE link_arquivo = @link_arquivo"
+            cmd.CommandText = "SELECT id FROM tb_upload_informacao WHERE link_arquivo = @link_arquivo"
             cmd.Parameters.Add("@link_arquivo", MySql.Data.MySqlClient.MySqlDbType.VarChar).Value = link
 
             If conn.State = ConnectionState.Closed Then

@@ -497,7 +497,7 @@ Public Class FrmConsultarExecucaoOrcamentaria
             ' 11-character prefix. The rest is used as the path under the FTP root.
             caminho = Mid(link_arquivo, 12)
 
-            Dim request As FtpWebRequest = DirectCast(WebRequest.Create(New Uri("ftp://arquivos.example/" + caminho)), FtpWebRequest)
+            Dim request As FtpWebRequest = DirectCast(WebRequest.Create(New Uri("ftp://ftp.municipio.example/" + caminho)), FtpWebRequest)
 
             usuarioFTP = ""
             senhaFTP = ""
@@ -531,7 +531,7 @@ Public Class FrmConsultarExecucaoOrcamentaria
             Dim senha As String
             Dim mesExist As Integer
 
-            caminho_full = "ftp://arquivos.example/" + Mid(link_arquivo, 12)
+            caminho_full = "ftp://ftp.municipio.example/" + Mid(link_arquivo, 12)
             partes = Split(caminho_full, "/")
 
             folder_arq = partes(partes.Length - 2)
@@ -589,7 +589,7 @@ Public Class FrmConsultarExecucaoOrcamentaria
             Dim senha As String
             Dim mesExist As Integer
 
-            caminho_full = "ftp://arquivos.example/" + Mid(link_arquivo, 12)
+            caminho_full = "ftp://ftp.municipio.example/" + Mid(link_arquivo, 12)
             partes = Split(caminho_full, "/")
 
             ' The folder is taken from the link the same way as in RenomeiaFolder. The file itself

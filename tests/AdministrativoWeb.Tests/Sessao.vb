@@ -82,6 +82,24 @@ Friend Module Sessao
         cadsis.busca_parametros_web()
     End Sub
 
+    ''' <summary>The company's folder on the local FTP server (services.sh), emptied; returns its path.</summary>
+    Public Function PastaFtp() As String
+        Dim raiz = If(Environment.GetEnvironmentVariable("FTP_ROOT"), "/var/tmp/administrativoweb/ftp")
+        Dim pasta = Path.Combine(raiz, "municipio.example", "transparencia", "001")
+        If Directory.Exists(pasta) Then Directory.Delete(pasta, True)
+        Directory.CreateDirectory(Path.Combine(pasta, "Arquivos"))
+        Return pasta
+    End Function
+
+    ''' <summary>A file to upload, in a folder of its own.</summary>
+    Public Function Arquivo(ByVal nome As String, Optional ByVal conteudo As String = "conteúdo") As String
+        Dim pasta = Path.Combine(Path.GetTempPath(), "upload-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(pasta)
+        Dim caminho = Path.Combine(pasta, nome)
+        File.WriteAllText(caminho, conteudo)
+        Return caminho
+    End Function
+
     ''' <summary>
     ''' A fresh database with the company and a released key, the settings saved, and the
     ''' administrator logged in through FrmLogin; returns the main window.

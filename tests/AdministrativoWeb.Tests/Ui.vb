@@ -93,19 +93,21 @@ Public Module Ui
     End Sub
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        ' A dialog shown again (a default instance's ShowDialog) is answered again.
+        handled.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible Then Continue For
+            ' A click or close can come before the window takes input; it is repeated until it closes.
             Dim first As Boolean = handled.Add(f)
             If f.GetType().Name = "MessageBoxForm" Then
-                ' A click can come before the box takes input; it is clicked again until it closes.
                 If first Then
                     Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                     Messages.Add(CStr(text.GetValue(f)))
                     f.Tag = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.None)
                 End If
                 AnswerMessageBox(f, CType(f.Tag, DialogResult))
-            ElseIf first Then
-                If OnDialog IsNot Nothing Then OnDialog(f)
+            Else
+                If first AndAlso OnDialog IsNot Nothing Then OnDialog(f)
                 If f.Visible Then f.Close()
             End If
         Next
