@@ -2,13 +2,23 @@ Imports System.IO
 
 Public Class UploadTests
 
-    ''' <summary>Sends the file from FrmUpload and returns the link FrmMsgBox showed, if any.</summary>
-    Private Shared Function Enviar(ByVal tela As FrmUpload) As String
+    ''' <summary>Clicks the screen's send button and returns the link FrmMsgBox showed, if any.</summary>
+    Private Shared Function Enviar(ByVal botao As Object) As String
         Dim link As String = Nothing
         Ui.OnDialog = Sub(f) If TypeOf f Is FrmMsgBox Then link = DirectCast(f, FrmMsgBox).lblLink.Text
-        tela.btnEnviar.PerformClick()
+        botao.PerformClick()
         Return link
     End Function
+
+    ''' <summary>Where a stored link's file lies on the local FTP server.</summary>
+    Private Shared Function NoServidor(ByVal link As String) As String
+        Return Path.Combine(If(Environment.GetEnvironmentVariable("FTP_ROOT"), "/var/tmp/administrativoweb/ftp"), "municipio.example", link.Substring("http://www.municipio.example/".Length))
+    End Function
+
+    Private Shared Sub Escolher(ByVal procurar As Button, ByVal arquivo As String)
+        Ui.ChooseFile(arquivo)
+        procurar.PerformClick()
+    End Sub
 
     <Fact>
     Public Sub Upload_ExecutionDocument_GoesToItsMonthFolder_IsRecorded_AndAskedBeforeReplacing()
@@ -24,7 +34,7 @@ Public Class UploadTests
                    tela.txtDescricao.Text = "RGF de março"
                    tela.txtExercicio.Text = "2026"
                    tela.cmbMensal.SelectedIndex = 2
-                   Dim link = Enviar(tela)
+                   Dim link = Enviar(tela.btnEnviar)
                    Assert.Equal("http://www.municipio.example/transparencia/001/RGF/2026/marco/rgf-marco.pdf", link)
                    Assert.Equal("conteúdo", File.ReadAllText(Path.Combine(pasta, "RGF", "2026", "marco", "rgf-marco.pdf")))
                    Assert.Equal(link, Scalar(Site, "SELECT link_arquivo FROM tb_execucao_orc WHERE tipo = 'RGF' AND exercicio = 2026 AND mes = 3"))
@@ -35,12 +45,126 @@ Public Class UploadTests
                    tela.txtExercicio.Text = "2026"
                    tela.cmbMensal.SelectedIndex = 2
                    Ui.Answers.Enqueue(DialogResult.No)
-                   Assert.Null(Enviar(tela))
+                   Assert.Null(Enviar(tela.btnEnviar))
                    Assert.StartsWith("Já existe um arquivo com o mesmo nome", Ui.Messages.Last())
                    Assert.True(tela.Enabled)
                    Ui.Answers.Enqueue(DialogResult.Yes)
-                   Assert.Equal(link, Enviar(tela))
+                   Assert.Equal(link, Enviar(tela.btnEnviar))
                    Assert.Equal(1L, CLng(Scalar(Site, "SELECT COUNT(*) FROM tb_execucao_orc")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Upload_OfficialAct_GoesToItsYearFolder_AnEmptyFieldIsRefused()
+        Ui.Run(Sub()
+                   Entrar()
+                   PastaFtp()
+                   cadsis.TipoArquivo = "LEI"
+                   Dim tela = Sessao.Forms.FrmFileUpload
+                   tela.Show()
+                   Escolher(tela.btProcurar, Sessao.Arquivo("lei-10.pdf"))
+                   tela.txtExercicio.Text = "2026"
+                   tela.txtData.Text = "05/03/2026"
+                   tela.txtNumero.Text = "10"
+                   Assert.Null(Enviar(tela.btnEnviar))
+                   Assert.Equal("Campo Descrição é Obrigatório!", Ui.Messages.Last())
+                   Assert.True(tela.Enabled)
+                   tela.txtDescricao.Text = "Lei 10"
+                   Dim link = Enviar(tela.btnEnviar)
+                   Assert.Equal("http://www.municipio.example/transparencia/001/LEI/2026/lei-10.pdf", link)
+                   Assert.True(File.Exists(NoServidor(link)))
+                   Assert.Equal(link, Scalar(Site, "SELECT link_arquivo FROM tb_atos_oficiais WHERE tipo = 'LEI' AND numero = 10 AND data = '2026-03-05'"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Upload_Personnel_GoesToItsMonthFolder_AnExpiredReleaseDateIsRefused()
+        Ui.Run(Sub()
+                   Dim menu = Entrar()
+                   PastaFtp()
+                   menu.GDPToolStripMenuItem.PerformClick()
+                   Dim tela = Sessao.Forms.FrmPessoal
+                   Escolher(tela.btProcurar, Sessao.Arquivo("folha.pdf"))
+                   tela.txtDescricao.Text = "Folha de janeiro"
+                   tela.txtExercicio.Text = "2026"
+                   tela.cmbMensal.SelectedIndex = 0
+                   cadsis.WkLiberado = Date.Today.AddDays(-1)
+                   Assert.Null(Enviar(tela.btnEnviar))
+                   Assert.StartsWith("Data de Liberação Expirada!", Ui.Messages.Last())
+                   Assert.True(tela.Enabled)
+                   cadsis.WkLiberado = Date.Today
+                   Dim link = Enviar(tela.btnEnviar)
+                   Assert.Equal("http://www.municipio.example/transparencia/001/GDP/2026/janeiro/folha.pdf", link)
+                   Assert.True(File.Exists(NoServidor(link)))
+                   Assert.Equal(link, Scalar(Site, "SELECT link_arquivo FROM tb_pessoal WHERE tipo = 'GDP' AND exercicio = 2026 AND mes = 1"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Upload_InformationByType_WithAFileOrDetailsOnly()
+        Ui.Run(Sub()
+                   Dim menu = Entrar()
+                   PastaFtp()
+                   menu.TIToolStripMenuItem.PerformClick()
+                   Dim tela = Sessao.Forms.FrmUploadTipoInformacao
+                   tela.txtTipoInformacao.Text = "1"
+                   tela.cmbTipoDivulgacao.SelectedIndex = 0
+                   tela.rbExercicio.Checked = True
+                   tela.txtExercicioInicial.Text = "2025"
+                   tela.txtExercicioFinal.Text = "2026"
+                   tela.txtDescricao.Text = "Contrato 1"
+                   tela.txtDetalhe.Text = "Limpeza urbana"
+                   Escolher(tela.btProcurar, Sessao.Arquivo("contrato-1.pdf"))
+                   Dim link = Enviar(tela.btnEnviar)
+                   Assert.Equal("http://www.municipio.example/transparencia/001/TI/Contratos/2025 - 2026/contrato-1.pdf", link)
+                   Assert.True(File.Exists(NoServidor(link)))
+                   Assert.Equal("Limpeza urbana", Scalar(Site, "SELECT detalhe_adicional FROM tb_upload_informacao WHERE link_arquivo = @p0", link))
+
+                   tela.txtTipoInformacao.Text = "3"
+                   tela.cmbTipoDivulgacao.SelectedIndex = 0
+                   tela.rbDetalhe.Checked = True
+                   tela.rbExercicio.Checked = True
+                   tela.txtExercicioInicial.Text = "2026"
+                   tela.txtExercicioFinal.Text = "2026"
+                   tela.txtDescricao.Text = "Edital 2"
+                   tela.txtDetalhe.Text = "Pregão 2"
+                   Enviar(tela.btnEnviar)
+                   Assert.Equal("N/A", Scalar(Site, "SELECT link_arquivo FROM tb_upload_informacao WHERE tipo_informacao = 3"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Upload_Files_ASubMenuRegisteredWithItsFiltersIsOfferedAndSent()
+        Ui.Run(Sub()
+                   Entrar()
+                   PastaFtp()
+                   Dim cadastro = Sessao.Forms.FrmCadastroTipoArquivo
+                   cadastro.Show()
+                   cadastro.descricaoComboBox.SelectedValue = 13
+                   Assert.True(cadastro.criteriosPesquisaGroupBox.Enabled)
+                   cadastro.descricaoSubMenuTextBox.Text = "Atas das audiências"
+                   cadastro.exercicioCheckBox.Checked = True
+                   cadastro.cadastrarButton.PerformClick()
+                   Assert.Equal("Um ou mais campos estão em brancos!", Ui.Messages.Last())
+                   cadastro.nomeSubMenuTextBox.Text = "Audiências Públicas"
+                   cadastro.cadastrarButton.PerformClick()
+                   Assert.Equal("O seu novo Sub-Menu foi criado com sucesso!", Ui.Messages.Last())
+                   Dim filtro = CStr(Scalar(Site, "SELECT Filtro FROM submenus WHERE Texto = 'Audiências Públicas' AND IDMenu = 13"))
+                   Assert.Equal(1L, CLng(Scalar(Site, "SELECT COUNT(*) FROM filtros WHERE Filtro = @p0 AND Exercicio = 1", filtro)))
+                   cadastro.Close()
+
+                   Dim tela = Sessao.Forms.FrmArquivos
+                   tela.Show()
+                   tela.nameSubMenuComboBox.SelectedValue = filtro
+                   Assert.Equal("Audiências Públicas", tela.nameSubMenuComboBox.Text)
+                   Assert.True(tela.exercicioTextBox.Enabled)
+                   Escolher(tela.btProcurar, Sessao.Arquivo("ata.pdf"))
+                   tela.txtDescricao.Text = "Ata da audiência"
+                   tela.exercicioTextBox.Text = "2026"
+                   Dim link = Enviar(tela.btnEnviar)
+                   Assert.Equal("http://www.municipio.example/transparencia/001/Arquivos/" & filtro & "/2026/ata.pdf", link)
+                   Assert.True(File.Exists(NoServidor(link)))
+                   Assert.Equal(link, Scalar(Site, "SELECT link_arquivo FROM tb_arquivos WHERE tipo = @p0 AND exercicio = 2026", filtro))
                End Sub)
     End Sub
 End Class
