@@ -91,6 +91,19 @@ Friend Module Sessao
         Return pasta
     End Function
 
+    ''' <summary>Where a stored link's file lies on the local FTP server.</summary>
+    Public Function NoServidor(ByVal link As String) As String
+        Return Path.Combine(If(Environment.GetEnvironmentVariable("FTP_ROOT"), "/var/tmp/administrativoweb/ftp"), "municipio.example", link.Substring("http://www.municipio.example/".Length))
+    End Function
+
+    ''' <summary>A document already on the site: its file on the FTP server; returns its link.</summary>
+    Public Function Publicado(ByVal caminho As String) As String
+        Dim link = "http://www.municipio.example/transparencia/001/" & caminho
+        Directory.CreateDirectory(Path.GetDirectoryName(NoServidor(link)))
+        File.WriteAllText(NoServidor(link), "publicado")
+        Return link
+    End Function
+
     ''' <summary>A file to upload, in a folder of its own.</summary>
     Public Function Arquivo(ByVal nome As String, Optional ByVal conteudo As String = "conteúdo") As String
         Dim pasta = Path.Combine(Path.GetTempPath(), "upload-" & Guid.NewGuid().ToString("N"))

@@ -10,11 +10,6 @@ Public Class UploadTests
         Return link
     End Function
 
-    ''' <summary>Where a stored link's file lies on the local FTP server.</summary>
-    Private Shared Function NoServidor(ByVal link As String) As String
-        Return Path.Combine(If(Environment.GetEnvironmentVariable("FTP_ROOT"), "/var/tmp/administrativoweb/ftp"), "municipio.example", link.Substring("http://www.municipio.example/".Length))
-    End Function
-
     Private Shared Sub Escolher(ByVal procurar As Button, ByVal arquivo As String)
         Ui.ChooseFile(arquivo)
         procurar.PerformClick()
