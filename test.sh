@@ -4,8 +4,10 @@ set -euo pipefail
 cd "$(dirname "$0")"
 source ./services.sh
 dotnet build tests/AdministrativoWeb.Tests/AdministrativoWeb.Tests.vbproj -nologo -v q
-runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 out=tests/AdministrativoWeb.Tests/bin/Debug/net48
+# The runner sits beside the program, whose Application.StartupPath holds relatorios/.
+cp -n ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* "$out"/
+runner="$out/xunit.console.exe"
 # The tests keep the program's saved settings (Mono's registry, under HOME) apart from the user's.
 export HOME_TESTS=$(mktemp -d)
 set +e

@@ -67,7 +67,7 @@ Namespace Stimulsoft.Report
                 viewer.Name = "StiViewer"
                 viewer.Text = heading
                 viewer.Size = New Drawing.Size(800, 500)
-                Dim grid As New DataGridView With {.Name = "Linhas", .Dock = DockStyle.Fill, .ReadOnly = True, .DataSource = table}
+                Dim grid As New DataGridView With {.Name = "Linhas", .Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .DataSource = table}
                 viewer.Controls.Add(grid)
                 viewer.Controls.Add(New Label With {.Name = "Titulo", .Text = heading, .Dock = DockStyle.Top})
                 viewer.ShowDialog()

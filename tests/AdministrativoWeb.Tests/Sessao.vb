@@ -79,6 +79,9 @@ Friend Module Sessao
         Ui.Answers.Enqueue(DialogResult.No)
         Call New dbConfiguracaoWeb().Gravar("", "", "", "", "", "", "", "")
         Forms.FrmConfiguracaoWeb.Dispose()
+        ' As at a new start: a connection once opened no longer gives out its password.
+        cadsis.conn_internet = New MySqlConnection()
+        cadsis.conn = New MySqlConnection()
         cadsis.busca_parametros_web()
     End Sub
 
