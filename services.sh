@@ -2,7 +2,8 @@
 # Starts on this machine the servers the program uses (once; a running one is left as it is):
 # MariaDB on 127.0.0.1:3306 with both databases, their schema and the program's database user;
 # an FTP server (pyftpdlib) on 127.0.0.1:21 for the site's files, reached as
-# ftp.municipio.example through the hosts file. Sourced by start.sh and test.sh.
+# ftp.municipio.example through the hosts file; an SMTP server (aiosmtpd) on 127.0.0.1:2525 that
+# keeps every message it receives in the Maildir $MAIL_DIR. Sourced by start.sh and test.sh.
 set -euo pipefail
 SERVICES_DIR=${SERVICES_DIR:-/var/tmp/administrativoweb}
 SQL_DIR="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/src/sql"
@@ -13,6 +14,7 @@ DB_SITE=transparencia
 FTP_USER=ftpweb
 FTP_PASSWORD=ftpweb
 export FTP_ROOT="$SERVICES_DIR/ftp"
+export MAIL_DIR="$SERVICES_DIR/mail"
 mkdir -p "$SERVICES_DIR"
 
 start_mariadb() {
@@ -72,5 +74,17 @@ PY
     fi
 }
 
+start_smtp() {
+    if ! (exec 3<> /dev/tcp/127.0.0.1/2525) 2> /dev/null; then
+        (setsid /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox "$MAIL_DIR" \
+            > "$SERVICES_DIR/smtp.log" 2>&1 &)
+        for _ in $(seq 1 40); do
+            (exec 3<> /dev/tcp/127.0.0.1/2525) 2> /dev/null && break
+            sleep 0.25
+        done
+    fi
+}
+
 start_mariadb
 start_ftp
+start_smtp

@@ -14,6 +14,7 @@ Public Module Ui
     Public OnDialog As Action(Of Form)
     Private marshal As Control
     Private ReadOnly handled As New HashSet(Of Form)
+    Private ReadOnly done As New HashSet(Of Form)
 
     Public Sub Run(ByVal body As Action)
         If marshal Is Nothing OrElse Not marshal.IsHandleCreated OrElse marshal.IsDisposed Then StartThread()
@@ -95,6 +96,7 @@ Public Module Ui
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         ' A dialog shown again (a default instance's ShowDialog) is answered again.
         handled.RemoveWhere(Function(f) Not f.Visible)
+        done.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible Then Continue For
             ' A click or close can come before the window takes input; it is repeated until it closes.
@@ -106,9 +108,15 @@ Public Module Ui
                     f.Tag = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.None)
                 End If
                 AnswerMessageBox(f, CType(f.Tag, DialogResult))
-            Else
-                If first AndAlso OnDialog IsNot Nothing Then OnDialog(f)
-                If f.Visible Then f.Close()
+            ElseIf first Then
+                ' Run outside this tick, so that the boxes the handler's actions open are answered too.
+                Dim handler = OnDialog
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    If handler IsNot Nothing Then handler(f)
+                                                    done.Add(f)
+                                                End Sub))
+            ElseIf done.Contains(f) Then
+                f.Close()
             End If
         Next
     End Sub

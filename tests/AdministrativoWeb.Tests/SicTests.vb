@@ -1,0 +1,133 @@
+Imports System.IO
+
+Public Class SicTests
+
+    Private Shared ReadOnly Correio As String = Path.Combine(If(Environment.GetEnvironmentVariable("MAIL_DIR"), "/var/tmp/administrativoweb/mail"), "new")
+
+    ''' <summary>The messages the local SMTP server received since the mailbox was emptied.</summary>
+    Private Shared Function Mensagens() As List(Of String)
+        Return Directory.GetFiles(Correio).Select(Function(f) File.ReadAllText(f)).ToList()
+    End Function
+
+    ''' <summary>Logs in with one request of the given status and answer channel, and opens it from its list.</summary>
+    Private Shared Function Abrir(ByVal respondido As String, ByVal tipo As String, Optional ByVal resposta As String = Nothing) As FrmMenu
+        Dim menu = Entrar()
+        For Each f In Directory.GetFiles(Correio)
+            File.Delete(f)
+        Next
+        Exec(Site, "INSERT INTO tb_informacoes (data_hora_enviado, ip_host, assunto, nome, email, cidade, uf, telefones, duvidas, endereco, tiporesposta, respondido, resposta) " &
+             "VALUES (NOW(), '10.0.0.7', 'Gastos com obras', 'Ana Souza', 'ana@example.org', 'Campinas', 'SP', '1999998888', 'Quanto foi gasto com obras?', 'Rua A, 1', @p0, @p1, @p2)", tipo, respondido, resposta)
+        Dim lista = If(respondido = "E", menu.emAnaliseToolStripButton, If(respondido = "A", menu.RespondidosToolStripButton, menu.PendentesToolStripButton))
+        lista.PerformClick()
+        Ui.Raise(menu.DtGrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
+        Return menu
+    End Function
+
+    Private Shared Function Situacao() As String
+        Return CStr(Scalar(Site, "SELECT respondido FROM tb_informacoes"))
+    End Function
+
+    <Fact>
+    Public Sub Email_AnswerWithAttachmentIsDelivered_StoredAndMovedToEmAnalise()
+        Ui.Run(Sub()
+                   Dim menu = Abrir("P", "e-mail")
+                   Dim pedido = Sessao.Forms.FrmMsgDetalhadaSIC
+                   Assert.Equal("Ana Souza", pedido.txtNome.Text)
+                   Assert.Equal("ana@example.org", pedido.txtEmail.Text)
+                   Assert.Equal("Quanto foi gasto com obras?", pedido.txtDuvida.Text)
+                   pedido.responderToolStripButton.PerformClick()
+                   Dim resposta = Sessao.Forms.FrmRespostaMsgSIC
+                   Assert.Equal("ana@example.org", resposta.txtemail_destinatario.Text)
+                   Ui.ChooseFile(Sessao.Arquivo("planilha-obras.pdf"))
+                   resposta.anexarButton.PerformClick()
+                   Assert.Equal(1, resposta.lstAnexos.Items.Count)
+                   resposta.richtxtMensagem.Text = "Foram gastos R$ 100 mil."
+                   resposta.enviarToolStripButton.PerformClick()
+                   Assert.Equal("O e-mail foi enviado com sucesso", Ui.Messages.Last())
+                   Dim enviadas = Mensagens()
+                   Assert.Single(enviadas)
+                   Assert.Contains("To: ana@example.org", enviadas(0))
+                   Assert.Contains("From: sic@municipio.example", enviadas(0))
+                   Assert.Contains("planilha-obras.pdf", enviadas(0))
+                   Assert.Equal("Foram gastos R$ 100 mil.", Scalar(Site, "SELECT resposta FROM tb_informacoes"))
+                   Assert.Equal("E", Situacao())
+                   menu.emAnaliseToolStripButton.PerformClick()
+                   Assert.Equal("(1) Em Análise", menu.emAnaliseToolStripButton.Text)
+                   Assert.Equal(1, menu.DtGrid.Rows.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Email_WithNoSmtpServerReachable_ReportsTheErrorAndChangesNothing()
+        Ui.Run(Sub()
+                   Abrir("P", "e-mail")
+                   Exec(Admin, "UPDATE tb_empresa SET email_port = '2599'")
+                   Sessao.Forms.FrmMsgDetalhadaSIC.responderToolStripButton.PerformClick()
+                   Dim resposta = Sessao.Forms.FrmRespostaMsgSIC
+                   resposta.richtxtMensagem.Text = "Resposta"
+                   Ui.Answers.Enqueue(DialogResult.OK)
+                   Ui.Answers.Enqueue(DialogResult.Cancel)
+                   resposta.enviarToolStripButton.PerformClick()
+                   Assert.StartsWith("ERRO AO ENVIAR O E-MAIL:", Ui.Messages.Last())
+                   Assert.Empty(Mensagens())
+                   Assert.Equal("P", Situacao())
+                   Assert.IsType(Of DBNull)(Scalar(Site, "SELECT resposta FROM tb_informacoes"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CartaETelefone_TheAnswerIsStoredAndTheRequestMovesToEmAnalise()
+        For Each canal In {"carta", "telefone"}
+            Ui.Run(Sub()
+                       Dim menu = Abrir("P", canal)
+                       Dim pedido = Sessao.Forms.FrmMsgDetalhadaSIC
+                       Dim botao = If(canal = "carta", pedido.cartaButton, pedido.telefoneButton)
+                       Assert.True(botao.Enabled)
+                       Assert.False(pedido.responderToolStripButton.Enabled)
+                       Ui.OnDialog = Sub(f)
+                                         Dim texto = f.Controls.Find("mensagemRichTextBox", True).OfType(Of RichTextBox)().Single()
+                                         texto.Text = "Respondido por " & canal
+                                         Ui.Answers.Enqueue(DialogResult.Yes)
+                                         Ui.Raise(f.Controls.Find("GravarPictureBox", True).Single(), "OnClick", EventArgs.Empty)
+                                     End Sub
+                       botao.PerformClick()
+                       Assert.Equal("Respondido por " & canal, Scalar(Site, "SELECT resposta FROM tb_informacoes"))
+                       Assert.Equal("E", Situacao())
+                       Assert.Equal("(1) Em Análise", menu.emAnaliseToolStripButton.Text)
+                   End Sub)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub EmAnalise_ShowsTheAnswer_SendsItAgain_FinalizarMovesItToAtendidos()
+        Ui.Run(Sub()
+                   Dim menu = Abrir("E", "e-mail", "Resposta enviada antes.")
+                   Dim pedido = Sessao.Forms.FrmExibirResposta
+                   Assert.Equal("Ana Souza", pedido.txtNome.Text)
+                   pedido.responderToolStripButton.PerformClick()
+                   Dim reenvio = Sessao.Forms.FrmGerenciarResposta
+                   Assert.Equal("Resposta enviada antes.", reenvio.richtxtMensagem.Text)
+                   reenvio.enviarToolStripButton.PerformClick()
+                   Assert.Single(Mensagens())
+                   Assert.Contains("To: ana@example.org", Mensagens()(0))
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   pedido.finalizarProtocoloButton.PerformClick()
+                   Assert.Equal("A", Situacao())
+                   Assert.Equal("(1) Atendidos", menu.RespondidosToolStripButton.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Atendido_OpensInViewModeAndShowsItsAnswer()
+        Ui.Run(Sub()
+                   Abrir("A", "e-mail", "Resposta final.")
+                   Dim pedido = Sessao.Forms.FrmMsgDetalhadaSIC
+                   Assert.False(pedido.responderToolStripButton.Visible)
+                   Assert.True(pedido.respostaButton.Visible)
+                   Dim mostrada As String = Nothing
+                   Ui.OnDialog = Sub(f) mostrada = String.Join("|", f.Controls.Find("richtxtMensagem", True).Concat(f.Controls.Find("mensagemRichTextBox", True)).Select(Function(c) c.Text))
+                   pedido.respostaButton.PerformClick()
+                   Assert.Contains("Resposta final.", mostrada)
+               End Sub)
+    End Sub
+End Class
