@@ -10,6 +10,7 @@ cp -n ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* "$out"/
 runner="$out/xunit.console.exe"
 # The tests keep the program's saved settings (Mono's registry, under HOME) apart from the user's.
 export HOME_TESTS=$(mktemp -d)
+trap 'rm -rf "$HOME_TESTS"' EXIT
 set +e
 HOME=$HOME_TESTS LANG=pt_BR.UTF-8 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
     mono "$runner" "$out/AdministrativoWeb.Tests.dll" -noappdomain -xml "$HOME_TESTS/results.xml" "$@" < /dev/null

@@ -55,7 +55,7 @@ Public Class EmpresaUsuarioTests
                    PreencherEmpresa(tela)
                    tela.BtSalvar.PerformClick()
                    Assert.Equal("Informe todos os campos obrigatórios.", Ui.Messages.Last())
-                   Dim brasao = Path.Combine(Path.GetTempPath(), "brasao.png")
+                   Dim brasao = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "brasao.png")
                    Using bmp As New Drawing.Bitmap(8, 8)
                        bmp.Save(brasao, Drawing.Imaging.ImageFormat.Png)
                    End Using

@@ -107,9 +107,9 @@ Friend Module Sessao
         Return link
     End Function
 
-    ''' <summary>A file to upload, in a folder of its own.</summary>
+    ''' <summary>A file to upload, in a folder of its own under the tests' HOME.</summary>
     Public Function Arquivo(ByVal nome As String, Optional ByVal conteudo As String = "conteúdo") As String
-        Dim pasta = Path.Combine(Path.GetTempPath(), "upload-" & Guid.NewGuid().ToString("N"))
+        Dim pasta = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "upload-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(pasta)
         Dim caminho = Path.Combine(pasta, nome)
         File.WriteAllText(caminho, conteudo)
