@@ -45,6 +45,15 @@ SQL
     mariadb --socket="$sock" -uroot "$DB_SITE" < "$SQL_DIR/transparencia.sql"
 }
 
+port_open() { (exec 3<> "/dev/tcp/127.0.0.1/$1") 2> /dev/null; }
+
+wait_port() {
+    for _ in $(seq 1 40); do
+        port_open "$1" && break
+        sleep 0.25
+    done
+}
+
 # The site's folder holds transparencia/<company code>/ (and Arquivos under it) for each company
 # saved; the program makes every folder below those.
 start_ftp() {
@@ -54,7 +63,7 @@ start_ftp() {
             -e "SELECT DISTINCT COALESCE(NULLIF(novo_codigo, ''), codigo) FROM tb_empresa"); do
         mkdir -p "$FTP_ROOT/municipio.example/transparencia/$codigo/Arquivos"
     done
-    if ! (exec 3<> /dev/tcp/127.0.0.1/21) 2> /dev/null; then
+    if ! port_open 21; then
         (setsid /usr/bin/python3 - "$FTP_USER" "$FTP_PASSWORD" "$FTP_ROOT" > "$SERVICES_DIR/ftp.log" 2>&1 <<'PY' &
 import sys
 from pyftpdlib.authorizers import DummyAuthorizer
@@ -67,21 +76,15 @@ FTPHandler.passive_ports = range(60000, 60100)
 FTPServer(("127.0.0.1", 21), FTPHandler).serve_forever()
 PY
         )
-        for _ in $(seq 1 40); do
-            (exec 3<> /dev/tcp/127.0.0.1/21) 2> /dev/null && break
-            sleep 0.25
-        done
+        wait_port 21
     fi
 }
 
 start_smtp() {
-    if ! (exec 3<> /dev/tcp/127.0.0.1/2525) 2> /dev/null; then
+    if ! port_open 2525; then
         (setsid /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox "$MAIL_DIR" \
             > "$SERVICES_DIR/smtp.log" 2>&1 &)
-        for _ in $(seq 1 40); do
-            (exec 3<> /dev/tcp/127.0.0.1/2525) 2> /dev/null && break
-            sleep 0.25
-        done
+        wait_port 2525
     fi
 }
 

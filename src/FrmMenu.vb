@@ -99,10 +99,11 @@ Public Class FrmMenu
     ''' year; execution documents (tb_execucao_orc) by year and month.
     ''' </summary>
     Private Sub Orcamento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PPAToolStripMenuItem.Click, LDOToolStripMenuItem.Click, LOAToolStripMenuItem.Click, RELToolStripMenuItem.Click, PRBToolStripMenuItem.Click, PRRToolStripMenuItem.Click, RREToolStripMenuItem.Click, RGFToolStripMenuItem.Click, TCUToolStripMenuItem.Click
-        TipoArquivo = DirectCast(sender, ToolStripMenuItem).Tag
+        Dim item = DirectCast(sender, ToolStripMenuItem)
+        TipoArquivo = item.Tag
         Dim mensal As Boolean = Not (TipoArquivo = "PPA" Or TipoArquivo = "LDO" Or TipoArquivo = "LOA")
         _table = If(mensal, "tb_execucao_orc", "tb_planejamento_orc")
-        FrmUpload.Text = DirectCast(sender, ToolStripMenuItem).Text
+        FrmUpload.Text = item.Text
         objMenu.AbreUpload()
         objMenu.Exercicio(mensal)
         If Not mensal Then
@@ -112,8 +113,9 @@ Public Class FrmMenu
     End Sub
 
     Private Sub AtosOficiais_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PTRToolStripMenuItem.Click, LEIToolStripMenuItem.Click, DCTToolStripMenuItem.Click, LCTToolStripMenuItem.Click, CTTToolStripMenuItem.Click, CVNToolStripMenuItem.Click
-        TipoArquivo = DirectCast(sender, ToolStripMenuItem).Tag
-        FrmFileUpload.Text = DirectCast(sender, ToolStripMenuItem).Text
+        Dim item = DirectCast(sender, ToolStripMenuItem)
+        TipoArquivo = item.Tag
+        FrmFileUpload.Text = item.Text
         objMenu.AbreFileUpload()
     End Sub
 

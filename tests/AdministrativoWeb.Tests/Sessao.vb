@@ -85,10 +85,14 @@ Friend Module Sessao
         cadsis.busca_parametros_web()
     End Sub
 
+    ''' <summary>The site's folder on the local FTP server (services.sh).</summary>
+    Private Function PastaSite() As String
+        Return Path.Combine(If(Environment.GetEnvironmentVariable("FTP_ROOT"), "/var/tmp/administrativoweb/ftp"), "municipio.example")
+    End Function
+
     ''' <summary>The company's folder on the local FTP server (services.sh), emptied; returns its path.</summary>
     Public Function PastaFtp() As String
-        Dim raiz = If(Environment.GetEnvironmentVariable("FTP_ROOT"), "/var/tmp/administrativoweb/ftp")
-        Dim pasta = Path.Combine(raiz, "municipio.example", "transparencia", "001")
+        Dim pasta = Path.Combine(PastaSite(), "transparencia", "001")
         If Directory.Exists(pasta) Then Directory.Delete(pasta, True)
         Directory.CreateDirectory(Path.Combine(pasta, "Arquivos"))
         Return pasta
@@ -96,7 +100,7 @@ Friend Module Sessao
 
     ''' <summary>Where a stored link's file lies on the local FTP server.</summary>
     Public Function NoServidor(ByVal link As String) As String
-        Return Path.Combine(If(Environment.GetEnvironmentVariable("FTP_ROOT"), "/var/tmp/administrativoweb/ftp"), "municipio.example", link.Substring("http://www.municipio.example/".Length))
+        Return Path.Combine(PastaSite(), link.Substring("http://www.municipio.example/".Length))
     End Function
 
     ''' <summary>A document already on the site: its file on the FTP server; returns its link.</summary>
