@@ -124,10 +124,6 @@ Public Class FrmArquivos
             Me.Cursor = Cursors.WaitCursor
             enviandoLabel.Visible = True
 
-            ' Disabling the form stops a second click from starting another upload. DoEvents below
-            ' then only repaints the label and cursor, because no input can reach the form.
-            Me.Enabled = False
-
             ' Cleared on every send because Validação_Verificação fills them only for enabled date
             ' fields. Without this, a date from an earlier send would be written with the new
             ' record.
@@ -171,6 +167,11 @@ Public Class FrmArquivos
                     Exit Sub
 
                 Else
+                    ' Disabled only after the checks, which skip the fields of a disabled form.
+                    ' This stops a second click from starting another upload; DoEvents then only
+                    ' repaints the label and cursor, because no input can reach the form.
+                    Me.Enabled = False
+
                     ' The month is passed as 1 to 12, or 0 when no month is selected, the same as
                     ' mesIndex below.
                     caminho = .CriaCaminho(filtroSubMenuTextBox.Text, FileName,

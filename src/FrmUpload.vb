@@ -136,7 +136,7 @@ Public Class FrmUpload
 
                 ElseIf cmbMensal.Visible Then
                     If cmbMensal.SelectedIndex = -1 Then
-                        MessageBox.Show("Campo Exercício é Obrigatório!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBox.Show("Campo Mês é Obrigatório!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         cmbMensal.Focus()
                         .Espera(False)
                         Exit Sub
@@ -182,9 +182,9 @@ Public Class FrmUpload
                 End If
 
                 Dim Ano_Mensal As String
-                ' PPA, LDO and LOA store the end year. Other types store the month number.
+                ' PPA stores the end year; LDO and LOA store none. Other types store the month number.
                 If cadsis.TipoArquivo = "PPA" Or cadsis.TipoArquivo = "LDO" Or cadsis.TipoArquivo = "LOA" Then
-                    Ano_Mensal = txtExercicio1.Text
+                    Ano_Mensal = If(cadsis.TipoArquivo = "PPA", txtExercicio1.Text, "")
                 Else
                     Ano_Mensal = cmbMensal.SelectedIndex + 1
                 End If

@@ -460,7 +460,7 @@ Public Class dbArquivos
                 Dim credential As New Net.NetworkCredential(nome, senha)
                 request.Credentials = credential
                 Dim response As System.Net.FtpWebResponse = Nothing
-                request.Method = System.Net.WebRequestMethods.Ftp.ListDirectoryDetails
+                request.Method = System.Net.WebRequestMethods.Ftp.ListDirectory
                 request.KeepAlive = True
                 Application.DoEvents()
                 Using response
@@ -468,9 +468,9 @@ Public Class dbArquivos
                     Dim reader As New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
                     Dim directories As String = reader.ReadToEnd()
                     Application.DoEvents()
-                    ' This is a plain substring search over the whole listing text. It does not
-                    ' compare folder names one by one.
-                    If directories.Contains(strTipoAdd) = False Then
+                    ' The listing holds one name a line. A folder exists only when a whole line is
+                    ' its name.
+                    If Array.IndexOf(directories.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), strTipoAdd) < 0 Then
                         request = DirectCast(System.Net.WebRequest.Create(folderTIPO & "/" & strTipoAdd), System.Net.FtpWebRequest)
                         request.Credentials = credential
                         request.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory

@@ -65,7 +65,7 @@ Public Class dbFileUpload
             conn.Close()
             FrmMsgBox.lblLink.Text = link_arquivo
             FrmMsgBox.ShowDialog()
-            FrmArquivos.ProgressBar1.Value = 0
+            FrmFileUpload.ProgressBar1.Value = 0
 
             Return 1
 

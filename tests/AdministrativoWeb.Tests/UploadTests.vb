@@ -28,6 +28,8 @@ Public Class UploadTests
                    Assert.Equal(arquivo, tela.txtCaminho.Text)
                    tela.txtDescricao.Text = "RGF de março"
                    tela.txtExercicio.Text = "2026"
+                   Assert.Null(Enviar(tela.btnEnviar))
+                   Assert.Equal("Campo Mês é Obrigatório!", Ui.Messages.Last())
                    tela.cmbMensal.SelectedIndex = 2
                    Dim link = Enviar(tela.btnEnviar)
                    Assert.Equal("http://www.municipio.example/transparencia/001/RGF/2026/marco/rgf-marco.pdf", link)
@@ -46,6 +48,28 @@ Public Class UploadTests
                    Ui.Answers.Enqueue(DialogResult.Yes)
                    Assert.Equal(link, Enviar(tela.btnEnviar))
                    Assert.Equal(1L, CLng(Scalar(Site, "SELECT COUNT(*) FROM tb_execucao_orc")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Upload_Planning_PPAStoresItsEndYear_LOAOpenedAfterItStoresNone()
+        Ui.Run(Sub()
+                   Dim menu = Entrar()
+                   PastaFtp()
+                   menu.PPAToolStripMenuItem.PerformClick()
+                   Dim tela = Sessao.Forms.FrmUpload
+                   Escolher(tela.btProcurar, Sessao.Arquivo("ppa.pdf"))
+                   tela.txtDescricao.Text = "PPA"
+                   tela.txtExercicio.Text = "2026"
+                   tela.txtExercicio1.Text = "2029"
+                   Assert.Equal("http://www.municipio.example/transparencia/001/PPA/2026 - 2029/ppa.pdf", Enviar(tela.btnEnviar))
+                   menu.LOAToolStripMenuItem.PerformClick()
+                   Escolher(tela.btProcurar, Sessao.Arquivo("loa.pdf"))
+                   tela.txtDescricao.Text = "LOA"
+                   tela.txtExercicio.Text = "2026"
+                   Assert.Equal("http://www.municipio.example/transparencia/001/LOA/2026/loa.pdf", Enviar(tela.btnEnviar))
+                   Assert.Equal(2029, CInt(Scalar(Site, "SELECT exercicio1 FROM tb_planejamento_orc WHERE tipo = 'PPA'")))
+                   Assert.Equal(DBNull.Value, Scalar(Site, "SELECT exercicio1 FROM tb_planejamento_orc WHERE tipo = 'LOA'"))
                End Sub)
     End Sub
 
@@ -69,6 +93,7 @@ Public Class UploadTests
                    Assert.Equal("http://www.municipio.example/transparencia/001/LEI/2026/lei-10.pdf", link)
                    Assert.True(File.Exists(NoServidor(link)))
                    Assert.Equal(link, Scalar(Site, "SELECT link_arquivo FROM tb_atos_oficiais WHERE tipo = 'LEI' AND numero = 10 AND data = '2026-03-05'"))
+                   Assert.Equal(0, tela.ProgressBar1.Value)
                End Sub)
     End Sub
 
@@ -129,10 +154,10 @@ Public Class UploadTests
     End Sub
 
     <Fact>
-    Public Sub Upload_Files_ASubMenuRegisteredWithItsFiltersIsOfferedAndSent()
+    Public Sub Upload_Files_SubMenusRegisteredWithTheirFilters_GoToTheirOwnFolders_AndEachFilterIsRequired()
         Ui.Run(Sub()
                    Entrar()
-                   PastaFtp()
+                   Dim pasta = PastaFtp()
                    Dim cadastro = Sessao.Forms.FrmCadastroTipoArquivo
                    cadastro.Show()
                    cadastro.descricaoComboBox.SelectedValue = 13
@@ -147,6 +172,16 @@ Public Class UploadTests
                    Dim filtro = CStr(Scalar(Site, "SELECT Filtro FROM submenus WHERE Texto = 'Audiências Públicas' AND IDMenu = 13"))
                    Assert.Equal(1L, CLng(Scalar(Site, "SELECT COUNT(*) FROM filtros WHERE Filtro = @p0 AND Exercicio = 1", filtro)))
                    cadastro.Close()
+                   cadastro = Sessao.Forms.FrmCadastroTipoArquivo
+                   cadastro.Show()
+                   cadastro.descricaoComboBox.SelectedValue = 13
+                   cadastro.nomeSubMenuTextBox.Text = "Convênios"
+                   cadastro.descricaoSubMenuTextBox.Text = "Convênios por vigência"
+                   cadastro.dataInicialCheckBox.Checked = True
+                   cadastro.dataFinalCheckBox.Checked = True
+                   cadastro.cadastrarButton.PerformClick()
+                   cadastro.Close()
+                   Dim convenios = CStr(Scalar(Site, "SELECT Filtro FROM submenus WHERE Texto = 'Convênios'"))
 
                    Dim tela = Sessao.Forms.FrmArquivos
                    tela.Show()
@@ -160,6 +195,22 @@ Public Class UploadTests
                    Assert.Equal("http://www.municipio.example/transparencia/001/Arquivos/" & filtro & "/2026/ata.pdf", link)
                    Assert.True(File.Exists(NoServidor(link)))
                    Assert.Equal(link, Scalar(Site, "SELECT link_arquivo FROM tb_arquivos WHERE tipo = @p0 AND exercicio = 2026", filtro))
+
+                   ' The first folder's listing line ("... Mar 01  2020 1") holds the second code.
+                   Directory.SetLastWriteTime(Path.Combine(pasta, "Arquivos", filtro), New Date(2020, 3, 1))
+                   Assert.Contains(convenios, "2020")
+                   tela.nameSubMenuComboBox.SelectedValue = convenios
+                   Escolher(tela.btProcurar, Sessao.Arquivo("convenio.pdf"))
+                   tela.txtDescricao.Text = "Convênio 1"
+                   tela.dataInicialTextBox.Text = "01/02/2026"
+                   Assert.Null(Enviar(tela.btnEnviar))
+                   Assert.Equal("Campo Data Final é Obrigatório!", Ui.Messages.Last())
+                   Assert.True(tela.Enabled)
+                   tela.dataFinalTextBox.Text = "31/12/2026"
+                   link = Enviar(tela.btnEnviar)
+                   Assert.Equal("http://www.municipio.example/transparencia/001/Arquivos/" & convenios & "/01.02.2026.31.12.2026/convenio.pdf", link)
+                   Assert.True(File.Exists(NoServidor(link)))
+                   Assert.Equal("2026-02-01 2026-12-31", Scalar(Site, "SELECT CONCAT(DATE(data_inicial), ' ', DATE(data_final)) FROM tb_arquivos WHERE link_arquivo = @p0", link))
                End Sub)
     End Sub
 End Class
