@@ -1,9 +1,10 @@
 #!/usr/bin/env bash
 # Starts on this machine the servers the program uses (once; a running one is left as it is):
-# MariaDB on 127.0.0.1:3306 with both databases, their schema and the program's database user;
-# an FTP server (pyftpdlib) on 127.0.0.1:21 for the site's files, reached as
-# ftp.municipio.example through the hosts file; an SMTP server (aiosmtpd) on 127.0.0.1:2525 that
-# keeps every message it receives in the Maildir $MAIL_DIR. Sourced by start.sh and test.sh.
+# MariaDB on 127.0.0.1:3306 with both databases, their schema and the program's database user,
+# and two empty databases of the tests' own; an FTP server (pyftpdlib) on 127.0.0.1:21 for the
+# site's files, reached as ftp.municipio.example through the hosts file; an SMTP server (aiosmtpd)
+# on 127.0.0.1:2525 that keeps every message it receives in the Maildir $MAIL_DIR. Sourced by
+# start.sh and test.sh.
 set -euo pipefail
 SERVICES_DIR=${SERVICES_DIR:-/var/tmp/administrativoweb}
 SQL_DIR="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/src/sql"
@@ -11,6 +12,9 @@ DB_USER=adm_web
 DB_PASSWORD=adm_web
 DB_ADMIN=administrativo
 DB_SITE=transparencia
+# The tests' own databases: they empty these, never the program's.
+DB_TESTS_ADMIN=${DB_ADMIN}_testes
+DB_TESTS_SITE=${DB_SITE}_testes
 FTP_USER=ftpweb
 FTP_PASSWORD=ftpweb
 export FTP_ROOT="$SERVICES_DIR/ftp"
@@ -36,10 +40,14 @@ start_mariadb() {
     mariadb --socket="$sock" -uroot <<SQL
 CREATE DATABASE IF NOT EXISTS $DB_ADMIN CHARACTER SET utf8mb4;
 CREATE DATABASE IF NOT EXISTS $DB_SITE CHARACTER SET utf8mb4;
+CREATE DATABASE IF NOT EXISTS $DB_TESTS_ADMIN CHARACTER SET utf8mb4;
+CREATE DATABASE IF NOT EXISTS $DB_TESTS_SITE CHARACTER SET utf8mb4;
 CREATE USER IF NOT EXISTS '$DB_USER'@'localhost' IDENTIFIED BY '$DB_PASSWORD';
 CREATE USER IF NOT EXISTS '$DB_USER'@'127.0.0.1' IDENTIFIED BY '$DB_PASSWORD';
 GRANT ALL ON $DB_ADMIN.* TO '$DB_USER'@'localhost', '$DB_USER'@'127.0.0.1';
 GRANT ALL ON $DB_SITE.* TO '$DB_USER'@'localhost', '$DB_USER'@'127.0.0.1';
+GRANT ALL ON $DB_TESTS_ADMIN.* TO '$DB_USER'@'localhost', '$DB_USER'@'127.0.0.1';
+GRANT ALL ON $DB_TESTS_SITE.* TO '$DB_USER'@'localhost', '$DB_USER'@'127.0.0.1';
 SQL
     mariadb --socket="$sock" -uroot "$DB_ADMIN" < "$SQL_DIR/administrativo.sql"
     mariadb --socket="$sock" -uroot "$DB_SITE" < "$SQL_DIR/transparencia.sql"

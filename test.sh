@@ -13,7 +13,7 @@ export HOME_TESTS=$(mktemp -d)
 trap 'rm -rf "$HOME_TESTS"' EXIT
 set +e
 HOME=$HOME_TESTS LANG=pt_BR.UTF-8 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
-    mono "$runner" "$out/AdministrativoWeb.Tests.dll" -noappdomain -xml "$HOME_TESTS/results.xml" "$@" < /dev/null
+    mono "$runner" "$out/AdministrativoWeb.Tests.exe" -noappdomain -xml "$HOME_TESTS/results.xml" "$@" < /dev/null
 status=$?
 set -e
 python3 - "$HOME_TESTS/results.xml" <<'PY'

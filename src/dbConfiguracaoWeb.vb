@@ -152,6 +152,8 @@ Public Class dbConfiguracaoWeb
         ' start.
         If MsgBox("Deseja Reiniciar o Sistema e Aplicar as Configurações?", vbYesNo) = MsgBoxResult.Yes Then
             Application.Restart()
+            ' Under Mono this process stays in its message loop after the restart.
+            End
         End If
     End Sub
 

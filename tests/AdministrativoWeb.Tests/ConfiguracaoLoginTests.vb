@@ -1,3 +1,5 @@
+Imports System.IO
+
 Public Class ConfiguracaoLoginTests
 
     <Fact>
@@ -14,15 +16,7 @@ Public Class ConfiguracaoLoginTests
                    Dim cfg = Forms.FrmConfiguracaoWeb
                    Assert.True(Ui.WaitFor(Function() cfg.Visible))
                    cfg.BtAlterar.PerformClick()
-                   cfg.Txthost_name.Text = "127.0.0.1"
-                   cfg.TxtPorta.Text = "3306"
-                   cfg.TxtDataBase.Text = Site
-                   cfg.txtdatabaseadm.Text = Admin
-                   cfg.TxtUsuario.Text = "adm_web"
-                   cfg.TxtSenha.Text = "adm_web"
-                   cfg.txtUsuarioFTP.Text = "ftpweb"
-                   cfg.txtSenhaFTP.Text = "ftpweb"
-                   cfg.TxtVersao.Text = "001"
+                   Preencher(cfg)
                    Ui.Answers.Enqueue(DialogResult.No)
                    cfg.BtSalvar.PerformClick()
                    Assert.Equal("Deseja Reiniciar o Sistema e Aplicar as Configurações?", Ui.Messages.Last())
@@ -48,6 +42,22 @@ Public Class ConfiguracaoLoginTests
                    Assert.True(Forms.FrmLogin.Visible)
                    Assert.False(Application.OpenForms.OfType(Of FrmConfiguracaoWeb)().Any())
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WebSettings_RestartAnsweredYes_StartsTheProgramAgainAndEndsTheFirst()
+        ' The program runs in a process of its own (Reinicio), with settings of its own under its HOME.
+        Dim home = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "reinicio-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(home)
+        Dim marca = Path.Combine(home, "marca")
+        Dim inicio As New Diagnostics.ProcessStartInfo("mono", String.Format("""{0}"" ""{1}""", Reflection.Assembly.GetExecutingAssembly().Location, marca)) With {.UseShellExecute = False}
+        inicio.EnvironmentVariables("HOME") = home
+        Using primeiro = Diagnostics.Process.Start(inicio)
+            Dim terminou = primeiro.WaitForExit(60000)
+            If Not terminou Then primeiro.Kill()
+            Assert.True(terminou)
+        End Using
+        Assert.True(Threading.SpinWait.SpinUntil(Function() File.ReadAllText(marca) = "reiniciado", 30000))
     End Sub
 
     <Fact>

@@ -2,12 +2,13 @@ Imports System.IO
 Imports MySql.Data.MySqlClient
 
 ''' <summary>
-''' The program's databases on the local MariaDB that services.sh starts, its saved settings and
-''' a logged-in session, made through the program's own screens and classes.
+''' The tests' own databases on the local MariaDB that services.sh starts (never the program's),
+''' the saved settings that point at them and a logged-in session, made through the program's own
+''' screens and classes.
 ''' </summary>
 Friend Module Sessao
-    Public Const Admin As String = "administrativo"
-    Public Const Site As String = "transparencia"
+    Public Const Admin As String = "administrativo_testes"
+    Public Const Site As String = "transparencia_testes"
 
     Public ReadOnly Property Forms As AdministrativoWeb.My.MyProject.MyForms
         Get
@@ -61,9 +62,9 @@ Friend Module Sessao
         Exec(Admin, "INSERT INTO tb_chave (data_hora, chave, usuario, cod_empresa, data_liberada) VALUES (NOW(), 'TESTE', 1, 1, @p0)", liberadaAte)
     End Sub
 
-    ''' <summary>Saves the settings as FrmConfiguracaoWeb does and connects with them.</summary>
-    Public Sub Configurar(Optional ByVal senha As String = "adm_web")
-        With Forms.FrmConfiguracaoWeb
+    ''' <summary>Fills FrmConfiguracaoWeb with the tests' settings, as a user types them.</summary>
+    Public Sub Preencher(ByVal cfg As FrmConfiguracaoWeb, Optional ByVal senha As String = "adm_web")
+        With cfg
             .TxtNome.Text = "notaeletronica"
             .Txthost_name.Text = "127.0.0.1"
             .TxtPorta.Text = "3306"
@@ -76,6 +77,11 @@ Friend Module Sessao
             .TxtVersao.Text = "001"
             .TxtSite.Text = "municipio.example"
         End With
+    End Sub
+
+    ''' <summary>Saves the settings as FrmConfiguracaoWeb does and connects with them.</summary>
+    Public Sub Configurar(Optional ByVal senha As String = "adm_web")
+        Preencher(Forms.FrmConfiguracaoWeb, senha)
         Ui.Answers.Enqueue(DialogResult.No)
         Call New dbConfiguracaoWeb().Gravar("", "", "", "", "", "", "", "")
         Forms.FrmConfiguracaoWeb.Dispose()

@@ -93,7 +93,7 @@ Public Module Ui
         ready.WaitOne()
     End Sub
 
-    Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+    Friend Sub AnswerDialogs(sender As Object, e As EventArgs)
         ' A dialog shown again (a default instance's ShowDialog) is answered again.
         handled.RemoveWhere(Function(f) Not f.Visible)
         done.RemoveWhere(Function(f) Not f.Visible)
