@@ -7,9 +7,6 @@ Public Class FrmMenu
     ''' </summary>
     Public _VERRESP As Integer
 
-    ''' <summary>The e-SIC list on the grid: P pending, E under analysis, A answered.</summary>
-    Private _lista As String = "P"
-
     Private Sub FrmMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If WkLiberado.HasValue Then objMenu.GerenciamentoMenuBottom()
         Select Case WkOrgao
@@ -31,30 +28,31 @@ Public Class FrmMenu
 
 #Region "e-SIC"
     Private Sub PendentesToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendentesToolStripButton.Click
-        _lista = "P"
         objMenu.SIC_AlimentaGrid(DtGrid)
     End Sub
 
     Private Sub emAnaliseToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles emAnaliseToolStripButton.Click
-        _lista = "E"
         objMenu.SIC_AlimentaGridEmAnalise(DtGrid)
     End Sub
 
     Private Sub RespondidosToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RespondidosToolStripButton.Click
-        _lista = "A"
         objMenu.SIC_AlimentaGridRespondido(DtGrid)
     End Sub
 
     ''' <summary>
-    ''' A pending request opens to be answered, one under analysis opens with its answer, and an
-    ''' answered one opens to be viewed.
+    ''' By the list the grid shows (its Tag: P pending, E under analysis, A answered), a pending
+    ''' request opens to be answered, one under analysis opens with its answer, and an answered one
+    ''' opens to be viewed. A detail window still open is closed first, so that the one shown loads
+    ''' the request clicked.
     ''' </summary>
     Private Sub DtGrid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DtGrid.CellDoubleClick
         If e.RowIndex < 0 Then Exit Sub
+        FrmExibirResposta.Close()
+        FrmMsgDetalhadaSIC.Close()
         ID_SIC = DtGrid.Rows(e.RowIndex).Cells(8).Value.ToString
-        _VIEWFLAG = If(_lista = "A", "1", "0")
-        _VERRESP = If(_lista = "A", 1, 0)
-        Dim detalhe As Form = If(_lista = "E", CType(FrmExibirResposta, Form), FrmMsgDetalhadaSIC)
+        _VIEWFLAG = If(DtGrid.Tag = "A", "1", "0")
+        _VERRESP = If(DtGrid.Tag = "A", 1, 0)
+        Dim detalhe As Form = If(DtGrid.Tag = "E", CType(FrmExibirResposta, Form), FrmMsgDetalhadaSIC)
         detalhe.MdiParent = Me
         detalhe.StartPosition = FormStartPosition.CenterScreen
         detalhe.Show()

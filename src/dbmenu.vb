@@ -9,6 +9,8 @@ Public Class dbMenu
             ' callers can tell whether the pending grid is empty.
             _STATUS = 0
             grid.Rows.Clear()
+            ' The grid keeps which list it shows, for FrmMenu's double-click.
+            grid.Tag = "P"
             Dim Dados As New DataSet
             ' coalesce turns a NULL status into an empty string, so rows with no status are listed
             ' as pending along with any code other than A and E.
@@ -38,6 +40,7 @@ Public Class dbMenu
         Try
             _STATUS = 0
             grid.Rows.Clear()
+            grid.Tag = "A"
             Dim Dados As New DataSet
             Dim da As New MySqlDataAdapter("SELECT data_hora_enviado, assunto, nome, email, telefones, tiporesposta, duvidas, respondido, id FROM tb_informacoes", conn)
             da.Fill(Dados)
@@ -60,6 +63,7 @@ Public Class dbMenu
         Try
             _STATUS = 0
             grid.Rows.Clear()
+            grid.Tag = "E"
             Dim Dados As New DataSet
             Dim da As New MySqlDataAdapter("SELECT data_hora_enviado, assunto, nome, email, telefones, tiporesposta, duvidas, respondido, id FROM tb_informacoes", conn)
             da.Fill(Dados)
@@ -111,10 +115,11 @@ Public Class dbMenu
             End If
             Dim ds As String = da.SelectCommand.ExecuteScalar
             conn.Close()
-            ' With a count of zero the button text is left as it was, so a previous count stays
-            ' visible.
+            ' With a count of zero the button shows its plain text again.
             If ds > 0 Then
                 FrmMenu.emAnaliseToolStripButton.Text = "(" + ds + ") Em Análise"
+            Else
+                FrmMenu.emAnaliseToolStripButton.Text = "Em Análise"
             End If
         Catch ex As Exception
             MessageBox.Show("ERROR!" + vbCrLf + vbCrLf + ex.Message, "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -129,9 +134,11 @@ Public Class dbMenu
             End If
             Dim ds As String = da.SelectCommand.ExecuteScalar
             conn.Close()
-            ' As with the analysis counter, a zero count leaves the earlier text on the button.
+            ' As with the analysis counter, a zero count puts back the plain text.
             If ds > 0 Then
                 FrmMenu.RespondidosToolStripButton.Text = "(" + ds + ") Atendidos"
+            Else
+                FrmMenu.RespondidosToolStripButton.Text = "Atendidos"
             End If
         Catch ex As Exception
             MessageBox.Show("ERROR!" + vbCrLf + vbCrLf + ex.Message, "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -9,23 +9,41 @@ Public Class SicTests
         Return Directory.GetFiles(Correio).Select(Function(f) File.ReadAllText(f)).ToList()
     End Function
 
+    ''' <summary>A request of the given status and answer channel, as the site inserts it.</summary>
+    Private Shared Sub Solicitar(ByVal respondido As String, ByVal tipo As String, ByVal resposta As String, Optional ByVal nome As String = "Ana Souza")
+        Exec(Site, "INSERT INTO tb_informacoes (data_hora_enviado, ip_host, assunto, nome, email, cidade, uf, telefones, duvidas, endereco, tiporesposta, respondido, resposta) " &
+             "VALUES (NOW(), '10.0.0.7', 'Gastos com obras', @p3, 'ana@example.org', 'Campinas', 'SP', '1999998888', 'Quanto foi gasto com obras?', 'Rua A, 1', @p0, @p1, @p2)", tipo, respondido, resposta, nome)
+    End Sub
+
     ''' <summary>Logs in with one request of the given status and answer channel, and opens it from its list.</summary>
     Private Shared Function Abrir(ByVal respondido As String, ByVal tipo As String, Optional ByVal resposta As String = Nothing) As FrmMenu
         Dim menu = Entrar()
         For Each f In Directory.GetFiles(Correio)
             File.Delete(f)
         Next
-        Exec(Site, "INSERT INTO tb_informacoes (data_hora_enviado, ip_host, assunto, nome, email, cidade, uf, telefones, duvidas, endereco, tiporesposta, respondido, resposta) " &
-             "VALUES (NOW(), '10.0.0.7', 'Gastos com obras', 'Ana Souza', 'ana@example.org', 'Campinas', 'SP', '1999998888', 'Quanto foi gasto com obras?', 'Rua A, 1', @p0, @p1, @p2)", tipo, respondido, resposta)
+        Solicitar(respondido, tipo, resposta)
         Dim lista = If(respondido = "E", menu.emAnaliseToolStripButton, If(respondido = "A", menu.RespondidosToolStripButton, menu.PendentesToolStripButton))
         lista.PerformClick()
-        Ui.Raise(menu.DtGrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
+        DuploClique(menu, 0)
         Return menu
     End Function
 
     Private Shared Function Situacao() As String
         Return CStr(Scalar(Site, "SELECT respondido FROM tb_informacoes"))
     End Function
+
+    ''' <summary>Answers the letter or phone window that opens next with this text, and saves it.</summary>
+    Private Shared Sub Responder(ByVal texto As String)
+        Ui.OnDialog = Sub(f)
+                          f.Controls.Find("mensagemRichTextBox", True).Single().Text = texto
+                          Ui.Answers.Enqueue(DialogResult.Yes)
+                          Ui.Raise(f.Controls.Find("GravarPictureBox", True).Single(), "OnClick", EventArgs.Empty)
+                      End Sub
+    End Sub
+
+    Private Shared Sub DuploClique(ByVal menu As FrmMenu, ByVal linha As Integer)
+        Ui.Raise(menu.DtGrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, linha))
+    End Sub
 
     <Fact>
     Public Sub Email_AnswerWithAttachmentIsDelivered_StoredAndMovedToEmAnalise()
@@ -84,16 +102,15 @@ Public Class SicTests
                        Dim botao = If(canal = "carta", pedido.cartaButton, pedido.telefoneButton)
                        Assert.True(botao.Enabled)
                        Assert.False(pedido.responderToolStripButton.Enabled)
-                       Ui.OnDialog = Sub(f)
-                                         Dim texto = f.Controls.Find("mensagemRichTextBox", True).OfType(Of RichTextBox)().Single()
-                                         texto.Text = "Respondido por " & canal
-                                         Ui.Answers.Enqueue(DialogResult.Yes)
-                                         Ui.Raise(f.Controls.Find("GravarPictureBox", True).Single(), "OnClick", EventArgs.Empty)
-                                     End Sub
+                       Responder("Respondido por " & canal)
                        botao.PerformClick()
                        Assert.Equal("Respondido por " & canal, Scalar(Site, "SELECT resposta FROM tb_informacoes"))
                        Assert.Equal("E", Situacao())
                        Assert.Equal("(1) Em Análise", menu.emAnaliseToolStripButton.Text)
+                       ' The grid now lists the requests under analysis: the request opens with its answer.
+                       DuploClique(menu, 0)
+                       Assert.True(Sessao.Forms.FrmExibirResposta.Visible)
+                       Assert.False(Sessao.Forms.FrmMsgDetalhadaSIC.Visible)
                    End Sub)
         Next
     End Sub
@@ -114,6 +131,28 @@ Public Class SicTests
                    pedido.finalizarProtocoloButton.PerformClick()
                    Assert.Equal("A", Situacao())
                    Assert.Equal("(1) Atendidos", menu.RespondidosToolStripButton.Text)
+                   Assert.Equal("Em Análise", menu.emAnaliseToolStripButton.Text)
+                   ' The grid now lists the answered requests: the request opens to be viewed.
+                   DuploClique(menu, 0)
+                   Assert.True(Sessao.Forms.FrmMsgDetalhadaSIC.Visible)
+                   Assert.False(Sessao.Forms.FrmMsgDetalhadaSIC.responderToolStripButton.Visible)
+                   Assert.False(Sessao.Forms.FrmExibirResposta.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnotherRequestDoubleClicked_WhileOneIsOpen_IsShownAndItsAnswerSavedToIt()
+        Ui.Run(Sub()
+                   Dim menu = Abrir("E", "telefone", "Primeira resposta.")
+                   Solicitar("E", "telefone", "Segunda resposta.", "Bruno Lima")
+                   menu.emAnaliseToolStripButton.PerformClick()
+                   DuploClique(menu, 1)
+                   Dim pedido = Sessao.Forms.FrmExibirResposta
+                   Assert.Equal("Bruno Lima", pedido.txtNome.Text)
+                   Responder("Ligação feita ao Bruno.")
+                   pedido.telefoneButton.PerformClick()
+                   Assert.Equal("Primeira resposta.", Scalar(Site, "SELECT resposta FROM tb_informacoes WHERE nome = 'Ana Souza'"))
+                   Assert.Equal("Ligação feita ao Bruno.", Scalar(Site, "SELECT resposta FROM tb_informacoes WHERE nome = 'Bruno Lima'"))
                End Sub)
     End Sub
 
