@@ -2,7 +2,6 @@
 ' Only the members that FrmConsulta and FrmConsultarExecucaoOrcamentaria call. A template is
 ' a plain XML file:
 '   <Report>
-'     <Database Name="..."/>                    databases the template expects
 '     <Variable Name="..."/>                    variables the caller fills
 '     <Title>text with {variable}</Title>       heading of the window
 '     <Query Database="...">SELECT ... @variable ...</Query>
@@ -24,14 +23,10 @@ Namespace Stimulsoft.Report
         Private _title As String = ""
         Private _query As String
         Private _database As String
-        Private _databasesDeclared As New List(Of String)
 
         Public Sub Load(ByVal path As String)
             Dim doc As New XmlDocument
             doc.Load(path.Replace("\", "/"))
-            For Each node As XmlElement In doc.DocumentElement.SelectNodes("Database")
-                _databasesDeclared.Add(node.GetAttribute("Name"))
-            Next
             For Each node As XmlElement In doc.DocumentElement.SelectNodes("Variable")
                 Dictionary.Variables.Add(New Dictionary.StiVariable(node.GetAttribute("Name")))
             Next
