@@ -49,6 +49,8 @@ Public Class FrmMenu
         If e.RowIndex < 0 Then Exit Sub
         FrmExibirResposta.Close()
         FrmMsgDetalhadaSIC.Close()
+        FrmRespostaMsgSIC.Close()
+        FrmGerenciarResposta.Close()
         ID_SIC = DtGrid.Rows(e.RowIndex).Cells(8).Value.ToString
         _VIEWFLAG = If(DtGrid.Tag = "A", "1", "0")
         _VERRESP = If(DtGrid.Tag = "A", 1, 0)

@@ -205,7 +205,7 @@ Public Class dbFileUpload
             conn.Close()
             FrmMsgBox.lblLink.Text = link_arquivo
             FrmMsgBox.ShowDialog()
-            FrmUpload.ProgressBar1.Value = 0
+            FrmFileUpload.ProgressBar1.Value = 0
 
             Return 1
 

@@ -10,9 +10,9 @@ Public Class SicTests
     End Function
 
     ''' <summary>A request of the given status and answer channel, as the site inserts it.</summary>
-    Private Shared Sub Solicitar(ByVal respondido As String, ByVal tipo As String, ByVal resposta As String, Optional ByVal nome As String = "Ana Souza")
+    Private Shared Sub Solicitar(ByVal respondido As String, ByVal tipo As String, ByVal resposta As String, Optional ByVal nome As String = "Ana Souza", Optional ByVal email As String = "ana@example.org")
         Exec(Site, "INSERT INTO tb_informacoes (data_hora_enviado, ip_host, assunto, nome, email, cidade, uf, telefones, duvidas, endereco, tiporesposta, respondido, resposta) " &
-             "VALUES (NOW(), '10.0.0.7', 'Gastos com obras', @p3, 'ana@example.org', 'Campinas', 'SP', '1999998888', 'Quanto foi gasto com obras?', 'Rua A, 1', @p0, @p1, @p2)", tipo, respondido, resposta, nome)
+             "VALUES (NOW(), '10.0.0.7', 'Gastos com obras', @p3, @p4, 'Campinas', 'SP', '1999998888', 'Quanto foi gasto com obras?', 'Rua A, 1', @p0, @p1, @p2)", tipo, respondido, resposta, nome, email)
     End Sub
 
     ''' <summary>Logs in with one request of the given status and answer channel, and opens it from its list.</summary>
@@ -154,6 +154,35 @@ Public Class SicTests
                    Assert.Equal("Primeira resposta.", Scalar(Site, "SELECT resposta FROM tb_informacoes WHERE nome = 'Ana Souza'"))
                    Assert.Equal("Ligação feita ao Bruno.", Scalar(Site, "SELECT resposta FROM tb_informacoes WHERE nome = 'Bruno Lima'"))
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnswerWindowLeftOpen_AnotherRequestDoubleClicked_TheAnswerGoesToTheRequestOnScreen()
+        For Each lista In {"P", "E"}
+            Ui.Run(Sub()
+                       Dim pendente = lista = "P"
+                       Dim menu = Abrir(lista, "e-mail", If(pendente, Nothing, "Resposta a Ana."))
+                       Dim responder = Sub()
+                                           If pendente Then Sessao.Forms.FrmMsgDetalhadaSIC.responderToolStripButton.PerformClick() Else Sessao.Forms.FrmExibirResposta.responderToolStripButton.PerformClick()
+                                       End Sub
+                       responder()
+                       Solicitar(lista, "e-mail", If(pendente, Nothing, "Resposta anterior."), "Davi Rocha", "davi@example.org")
+                       If pendente Then menu.PendentesToolStripButton.PerformClick() Else menu.emAnaliseToolStripButton.PerformClick()
+                       DuploClique(menu, 1)
+                       responder()
+                       If pendente Then
+                           Sessao.Forms.FrmRespostaMsgSIC.richtxtMensagem.Text = "Resposta ao Davi."
+                           Sessao.Forms.FrmRespostaMsgSIC.enviarToolStripButton.PerformClick()
+                       Else
+                           Sessao.Forms.FrmGerenciarResposta.richtxtMensagem.Text = "Resposta ao Davi."
+                           Sessao.Forms.FrmGerenciarResposta.enviarToolStripButton.PerformClick()
+                       End If
+                       Assert.Contains("To: davi@example.org", Mensagens().Single())
+                       Assert.Equal("Resposta ao Davi.", Scalar(Site, "SELECT resposta FROM tb_informacoes WHERE nome = 'Davi Rocha'"))
+                       Assert.Equal(If(pendente, DBNull.Value, CObj("Resposta a Ana.")), Scalar(Site, "SELECT resposta FROM tb_informacoes WHERE nome = 'Ana Souza'"))
+                       Assert.Equal(lista, Scalar(Site, "SELECT respondido FROM tb_informacoes WHERE nome = 'Ana Souza'"))
+                   End Sub)
+        Next
     End Sub
 
     <Fact>

@@ -74,7 +74,7 @@ Public Class UploadTests
     End Sub
 
     <Fact>
-    Public Sub Upload_OfficialAct_GoesToItsYearFolder_AnEmptyFieldIsRefused()
+    Public Sub Upload_OfficialAct_GoesToItsYearFolder_AnEmptyFieldIsRefused_ReplacedOnYes()
         Ui.Run(Sub()
                    Entrar()
                    PastaFtp()
@@ -93,6 +93,10 @@ Public Class UploadTests
                    Assert.Equal("http://www.municipio.example/transparencia/001/LEI/2026/lei-10.pdf", link)
                    Assert.True(File.Exists(NoServidor(link)))
                    Assert.Equal(link, Scalar(Site, "SELECT link_arquivo FROM tb_atos_oficiais WHERE tipo = 'LEI' AND numero = 10 AND data = '2026-03-05'"))
+                   Assert.Equal(0, tela.ProgressBar1.Value)
+                   ' Sent again and replaced: the bar is reset as after the first send.
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   Assert.Equal(link, Enviar(tela.btnEnviar))
                    Assert.Equal(0, tela.ProgressBar1.Value)
                End Sub)
     End Sub
