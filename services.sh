@@ -2,7 +2,8 @@
 # Starts on this machine the servers the program uses (once; a running one is left as it is):
 # MariaDB on 127.0.0.1:3306 with both databases, their schema and the program's database user,
 # and two empty databases of the tests' own; an FTP server (pyftpdlib) on 127.0.0.1:21 for the
-# site's files, reached as ftp.municipio.example through the hosts file; an SMTP server (aiosmtpd)
+# site's files, reached as ftp.municipio.example through the hosts file, with an account of the
+# tests' own whose root is another folder; an SMTP server (aiosmtpd)
 # on 127.0.0.1:2525 that keeps every message it receives in the Maildir $MAIL_DIR. Sourced by
 # start.sh and test.sh.
 set -euo pipefail
@@ -18,6 +19,10 @@ DB_TESTS_SITE=${DB_SITE}_testes
 FTP_USER=ftpweb
 FTP_PASSWORD=ftpweb
 export FTP_ROOT="$SERVICES_DIR/ftp"
+# The tests' own FTP account and folder: they empty this one, never the program's.
+FTP_TESTS_USER=${FTP_USER}_testes
+FTP_TESTS_PASSWORD=${FTP_PASSWORD}_testes
+export FTP_ROOT_TESTS="$SERVICES_DIR/ftp-testes"
 export MAIL_DIR="$SERVICES_DIR/mail"
 mkdir -p "$SERVICES_DIR"
 
@@ -66,19 +71,21 @@ wait_port() {
 # saved; the program makes every folder below those.
 start_ftp() {
     grep -q "ftp.municipio.example" /etc/hosts || echo "127.0.0.1 ftp.municipio.example" >> /etc/hosts
-    mkdir -p "$FTP_ROOT/municipio.example/transparencia"
+    mkdir -p "$FTP_ROOT/municipio.example/transparencia" "$FTP_ROOT_TESTS"
     for codigo in $(mariadb --socket="$SERVICES_DIR/mysql.sock" -uroot -N "$DB_ADMIN" \
             -e "SELECT DISTINCT COALESCE(NULLIF(novo_codigo, ''), codigo) FROM tb_empresa"); do
         mkdir -p "$FTP_ROOT/municipio.example/transparencia/$codigo/Arquivos"
     done
     if ! port_open 21; then
-        (setsid /usr/bin/python3 - "$FTP_USER" "$FTP_PASSWORD" "$FTP_ROOT" > "$SERVICES_DIR/ftp.log" 2>&1 <<'PY' &
+        (setsid /usr/bin/python3 - "$FTP_USER" "$FTP_PASSWORD" "$FTP_ROOT" \
+            "$FTP_TESTS_USER" "$FTP_TESTS_PASSWORD" "$FTP_ROOT_TESTS" > "$SERVICES_DIR/ftp.log" 2>&1 <<'PY' &
 import sys
 from pyftpdlib.authorizers import DummyAuthorizer
 from pyftpdlib.handlers import FTPHandler
 from pyftpdlib.servers import FTPServer
 authorizer = DummyAuthorizer()
-authorizer.add_user(sys.argv[1], sys.argv[2], sys.argv[3], perm="elradfmwMT")
+for i in range(1, len(sys.argv), 3):
+    authorizer.add_user(sys.argv[i], sys.argv[i + 1], sys.argv[i + 2], perm="elradfmwMT")
 FTPHandler.authorizer = authorizer
 FTPHandler.passive_ports = range(60000, 60100)
 FTPServer(("127.0.0.1", 21), FTPHandler).serve_forever()

@@ -72,8 +72,8 @@ Friend Module Sessao
             .txtdatabaseadm.Text = Admin
             .TxtUsuario.Text = "adm_web"
             .TxtSenha.Text = senha
-            .txtUsuarioFTP.Text = "ftpweb"
-            .txtSenhaFTP.Text = "ftpweb"
+            .txtUsuarioFTP.Text = "ftpweb_testes"
+            .txtSenhaFTP.Text = "ftpweb_testes"
             .TxtVersao.Text = "001"
             .TxtSite.Text = "municipio.example"
         End With
@@ -91,12 +91,12 @@ Friend Module Sessao
         cadsis.busca_parametros_web()
     End Sub
 
-    ''' <summary>The site's folder on the local FTP server (services.sh).</summary>
+    ''' <summary>The site's folder under the tests' own FTP account on the local server (services.sh).</summary>
     Private Function PastaSite() As String
-        Return Path.Combine(If(Environment.GetEnvironmentVariable("FTP_ROOT"), "/var/tmp/administrativoweb/ftp"), "municipio.example")
+        Return Path.Combine(If(Environment.GetEnvironmentVariable("FTP_ROOT_TESTS"), "/var/tmp/administrativoweb/ftp-testes"), "municipio.example")
     End Function
 
-    ''' <summary>The company's folder on the local FTP server (services.sh), emptied; returns its path.</summary>
+    ''' <summary>The company's folder under the tests' FTP account, emptied; returns its path.</summary>
     Public Function PastaFtp() As String
         Dim pasta = Path.Combine(PastaSite(), "transparencia", "001")
         If Directory.Exists(pasta) Then Directory.Delete(pasta, True)
