@@ -15,6 +15,11 @@ Public Class SicTests
              "VALUES (NOW(), '10.0.0.7', 'Gastos com obras', @p3, @p4, 'Campinas', 'SP', '1999998888', 'Quanto foi gasto com obras?', 'Rua A, 1', @p0, @p1, @p2)", tipo, respondido, resposta, nome, email)
     End Sub
 
+    ''' <summary>The main window's button that lists the requests of this status.</summary>
+    Private Shared Function Lista(ByVal menu As FrmMenu, ByVal respondido As String) As ToolStripButton
+        Return If(respondido = "E", menu.emAnaliseToolStripButton, If(respondido = "A", menu.RespondidosToolStripButton, menu.PendentesToolStripButton))
+    End Function
+
     ''' <summary>Logs in with one request of the given status and answer channel, and opens it from its list.</summary>
     Private Shared Function Abrir(ByVal respondido As String, ByVal tipo As String, Optional ByVal resposta As String = Nothing) As FrmMenu
         Dim menu = Entrar()
@@ -22,8 +27,7 @@ Public Class SicTests
             File.Delete(f)
         Next
         Solicitar(respondido, tipo, resposta)
-        Dim lista = If(respondido = "E", menu.emAnaliseToolStripButton, If(respondido = "A", menu.RespondidosToolStripButton, menu.PendentesToolStripButton))
-        lista.PerformClick()
+        Lista(menu, respondido).PerformClick()
         DuploClique(menu, 0)
         Return menu
     End Function
@@ -158,16 +162,16 @@ Public Class SicTests
 
     <Fact>
     Public Sub AnswerWindowLeftOpen_AnotherRequestDoubleClicked_TheAnswerGoesToTheRequestOnScreen()
-        For Each lista In {"P", "E"}
+        For Each respondido In {"P", "E"}
             Ui.Run(Sub()
-                       Dim pendente = lista = "P"
-                       Dim menu = Abrir(lista, "e-mail", If(pendente, Nothing, "Resposta a Ana."))
+                       Dim pendente = respondido = "P"
+                       Dim menu = Abrir(respondido, "e-mail", If(pendente, Nothing, "Resposta a Ana."))
                        Dim responder = Sub()
                                            If pendente Then Sessao.Forms.FrmMsgDetalhadaSIC.responderToolStripButton.PerformClick() Else Sessao.Forms.FrmExibirResposta.responderToolStripButton.PerformClick()
                                        End Sub
                        responder()
-                       Solicitar(lista, "e-mail", If(pendente, Nothing, "Resposta anterior."), "Davi Rocha", "davi@example.org")
-                       If pendente Then menu.PendentesToolStripButton.PerformClick() Else menu.emAnaliseToolStripButton.PerformClick()
+                       Solicitar(respondido, "e-mail", If(pendente, Nothing, "Resposta anterior."), "Davi Rocha", "davi@example.org")
+                       Lista(menu, respondido).PerformClick()
                        DuploClique(menu, 1)
                        responder()
                        If pendente Then
@@ -180,7 +184,7 @@ Public Class SicTests
                        Assert.Contains("To: davi@example.org", Mensagens().Single())
                        Assert.Equal("Resposta ao Davi.", Scalar(Site, "SELECT resposta FROM tb_informacoes WHERE nome = 'Davi Rocha'"))
                        Assert.Equal(If(pendente, DBNull.Value, CObj("Resposta a Ana.")), Scalar(Site, "SELECT resposta FROM tb_informacoes WHERE nome = 'Ana Souza'"))
-                       Assert.Equal(lista, Scalar(Site, "SELECT respondido FROM tb_informacoes WHERE nome = 'Ana Souza'"))
+                       Assert.Equal(respondido, Scalar(Site, "SELECT respondido FROM tb_informacoes WHERE nome = 'Ana Souza'"))
                    End Sub)
         Next
     End Sub
