@@ -1,4 +1,4 @@
-Imports MySql.Data.MySqlClient
+﻿Imports MySql.Data.MySqlClient
 
 Partial Public Class FrmCadUser
 
@@ -120,13 +120,10 @@ Partial Public Class FrmCadUser
             End If
 
             With objCadUser
-                If Status = "N" Then
-                    ' Duplicate logins are checked only when adding; an edit can keep its own
-                    ' name.
-                    If .VerificaChave(TxtUsuario.Text) > 0 Then
-                        MsgBox("Nome de Usuário ja Cadastrado!", MsgBoxStyle.OkOnly)
-                        Exit Sub
-                    End If
+                ' An edit keeps its own name: only another user's record counts as a duplicate.
+                If .VerificaChave(TxtUsuario.Text, If(Status = "N", 0, IDUser)) > 0 Then
+                    MsgBox("Nome de Usuário ja Cadastrado!", MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End If
                 ' For the login "bw" the CPF format check is skipped; only the existing-CPF check
                 ' runs, and it runs on edits as well.

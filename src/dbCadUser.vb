@@ -182,10 +182,11 @@ Public Class dbCadUser
         End Try
     End Sub
 
-    Public Function VerificaChave(usuario As String)
+    Public Function VerificaChave(usuario As String, Optional id As Integer = 0)
         Dim cmd As New MySqlCommand("", conn_internet)
-        cmd.CommandText = "SELECT COUNT(*) FROM tb_usuario WHERE usuario = @usuario"
+        cmd.CommandText = "SELECT COUNT(*) FROM tb_usuario WHERE usuario = @usuario AND id <> @id"
         cmd.Parameters.Add("@usuario", MySqlDbType.VarChar).Value = usuario
+        cmd.Parameters.Add("@id", MySqlDbType.Int32).Value = id
         cmd.Connection = conn_internet
         If conn_internet.State = ConnectionState.Closed Then
             conn_internet.Open()
@@ -263,6 +264,7 @@ Public Class dbCadUser
             Status = ""
         Catch ex As Exception
             Status = ""
+            MsgBox("Erro na Gravação!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub

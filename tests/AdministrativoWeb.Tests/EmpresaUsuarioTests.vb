@@ -139,6 +139,11 @@ Public Class EmpresaUsuarioTests
                    tela.txtCpf.Text = "11144477735"
                    tela.BtSalvar.PerformClick()
                    Assert.Equal("Nome de Usuário ja Cadastrado!", Ui.Messages.Last())
+                   ' A login longer than its column is not stored, and the user is told.
+                   tela.TxtUsuario.Text = New String("m"c, 60)
+                   tela.BtSalvar.PerformClick()
+                   Assert.StartsWith("Erro na Gravação!", Ui.Messages.Last())
+                   Assert.Equal(2L, CLng(Scalar(Admin, "SELECT COUNT(*) FROM tb_usuario")))
                    tela.BtCancela.PerformClick()
 
                    tela.BtPrimeiro.PerformClick()
@@ -150,6 +155,14 @@ Public Class EmpresaUsuarioTests
                    tela.TxtResponsavel.Text = "Maria Souza"
                    tela.BtSalvar.PerformClick()
                    Assert.Equal("Maria Souza", Scalar(Admin, "SELECT responsavel FROM tb_usuario WHERE usuario = 'maria'"))
+                   ' An edit may not take another user's login.
+                   tela.BtAlterar.PerformClick()
+                   tela.TxtUsuario.Text = "admin"
+                   tela.BtSalvar.PerformClick()
+                   Assert.Equal("Nome de Usuário ja Cadastrado!", Ui.Messages.Last())
+                   Assert.Equal(1L, CLng(Scalar(Admin, "SELECT COUNT(*) FROM tb_usuario WHERE usuario = 'admin'")))
+                   tela.TxtUsuario.Text = "maria"
+                   tela.BtSalvar.PerformClick()
 
                    Ui.Answers.Enqueue(DialogResult.Yes)
                    tela.BtExcluir.PerformClick()
