@@ -86,6 +86,8 @@ Public Class FrmConsulta
             End If
 
         Catch ex As Exception
+            btConsultar.Enabled = True
+            Cursor = Cursors.Arrow
             MessageBox.Show("Erro na Consulta, Informar Norlevo Software", "BW Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 

@@ -63,6 +63,8 @@ Public Class FrmConsultaAnexo
 
             End If
         Catch ex As Exception
+            btConsultar.Enabled = True
+            Me.Cursor = Cursors.Arrow
             MessageBox.Show("Erro na Consulta, Informar Norlevo Software", "BW Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 

@@ -182,6 +182,8 @@ Public Class FrmConsultaArquivos
                 End If
             End If
         Catch ex As Exception
+            btConsultar.Enabled = True
+            Cursor = Cursors.Arrow
             MessageBox.Show("Erro na Consulta, Informar Norlevo Software", "BW Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try

@@ -84,6 +84,8 @@ Public Class FrmConsultaPessoal
 
             End If
         Catch ex As Exception
+            btConsultar.Enabled = True
+            Me.Cursor = Cursors.Arrow
             MessageBox.Show("Erro na Consulta, Informar Norlevo Software", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

@@ -56,6 +56,8 @@ Public Class FrmConsultaTI
             End If
 
         Catch ex As Exception
+            btConsultar.Enabled = True
+            Cursor = System.Windows.Forms.Cursors.Arrow
             MessageBox.Show("Erro na Consulta, Informar Norlevo Software", "BW Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 

@@ -186,6 +186,8 @@ Public Class FrmConsultarExecucaoOrcamentaria
                 End If
             End If
         Catch ex As Exception
+            btConsultar.Enabled = True
+            Me.Cursor = Cursors.Arrow
             MessageBox.Show("Erro na Consulta, Informar Norlevo Software", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

@@ -83,7 +83,7 @@ Public Class ConsultaTests
                    Dim menu = Entrar()
                    PastaFtp()
                    Dim folha = Publicado("GDP/2026/janeiro/folha.pdf")
-                   Exec(Site, "INSERT INTO tb_pessoal (tipo, exercicio, mes, descricao, link_arquivo) VALUES ('GDP', 2026, 1, 'Folha de janeiro', @p0), ('GDP', 2026, 2, 'Folha de fevereiro', @p1)",
+                   Exec(Site, "INSERT INTO tb_pessoal (tipo, exercicio, mes, descricao, link_arquivo) VALUES ('GDP', 2026, 1, 'Folha de janeiro', @p0), ('GDP', 2026, 2, 'Folha de fevereiro', @p1), ('GDP', 2026, 1, 'Folha sem arquivo', NULL)",
                         folha, Publicado("GDP/2026/fevereiro/folha.pdf"))
                    menu.ConsultaPessoalToolStripMenuItem.PerformClick()
                    Dim tela = Sessao.Forms.FrmConsultaPessoal
@@ -91,11 +91,16 @@ Public Class ConsultaTests
                    tela.txtExercicio.Text = "2026"
                    tela.cmbMensal.SelectedIndex = 0
                    tela.btConsultar.PerformClick()
-                   Assert.Equal(1, tela.DtGrid.Rows.Count)
+                   Assert.Equal(2, tela.DtGrid.Rows.Count)
                    Excluir(tela.DtGrid)
-                   Assert.Equal(0L, CLng(Scalar(Site, "SELECT COUNT(*) FROM tb_pessoal WHERE mes = 1")))
+                   Assert.Equal(1L, CLng(Scalar(Site, "SELECT COUNT(*) FROM tb_pessoal WHERE mes = 1")))
                    Assert.Equal(1L, CLng(Scalar(Site, "SELECT COUNT(*) FROM tb_pessoal WHERE mes = 2")))
                    Assert.False(File.Exists(NoServidor(folha)))
+                   ' A row with no link fails to delete: the error is shown and the search works again.
+                   Excluir(tela.DtGrid)
+                   Assert.StartsWith("Erro na Consulta", Ui.Messages.Last())
+                   Assert.True(tela.btConsultar.Enabled)
+                   Assert.Equal(Cursors.Arrow, tela.Cursor)
                End Sub)
     End Sub
 
@@ -125,15 +130,20 @@ Public Class ConsultaTests
                    Exec(Site, "INSERT INTO submenus (IDMenu, Texto, Filtro, Descricao) VALUES (13, 'Audiências Públicas', '1', 'Atas')")
                    Exec(Site, "INSERT INTO filtros (Filtro, Exercicio, Descricao) VALUES ('1', 1, 1)")
                    Dim ata = Publicado("Arquivos/1/2026/ata.pdf")
-                   Exec(Site, "INSERT INTO tb_arquivos (tipo, descricao, link_arquivo, exercicio, tipo_informacao, codigo_arquivo) VALUES ('1', 'Ata da audiência', @p0, 2026, 0, 0)", ata)
+                   Exec(Site, "INSERT INTO tb_arquivos (tipo, descricao, link_arquivo, exercicio, tipo_informacao, codigo_arquivo) VALUES ('1', 'Ata da audiência', @p0, 2026, 0, 0), ('1', NULL, @p1, 2025, 0, 0)", ata, Publicado("Arquivos/1/2025/ata.pdf"))
                    menu.ConsultaArquivosToolStripMenuItem.PerformClick()
                    Dim tela = Sessao.Forms.FrmConsultaArquivos
                    tela.nomeSubMenuComboBox.Text = "Audiências Públicas"
                    tela.btConsultar.PerformClick()
-                   Assert.Equal(1, tela.DtGrid.Rows.Count)
+                   Assert.Equal(2, tela.DtGrid.Rows.Count)
                    Excluir(tela.DtGrid)
-                   Assert.Equal(0L, CLng(Scalar(Site, "SELECT COUNT(*) FROM tb_arquivos")))
+                   Assert.Equal(1L, CLng(Scalar(Site, "SELECT COUNT(*) FROM tb_arquivos")))
                    Assert.False(File.Exists(NoServidor(ata)))
+                   ' A row with no description fails to delete: the error is shown and the search works again.
+                   Excluir(tela.DtGrid)
+                   Assert.StartsWith("Erro na Consulta", Ui.Messages.Last())
+                   Assert.True(tela.btConsultar.Enabled)
+                   Assert.Equal(Cursors.Arrow, tela.Cursor)
                End Sub)
     End Sub
 End Class
