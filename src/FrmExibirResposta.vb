@@ -98,7 +98,7 @@ Public Class FrmExibirResposta
             Dap.Fill(Dados)
             Dim linha As DataRow
             ' Rows(0) throws when no row has ID_SIC. The Catch then shows the generic message and
-            ' the fields keep their earlier text.
+            ' clears the fields.
             linha = Dados.Tables(0).Rows(0)
 
             txtID.Text = linha("id").ToString()
@@ -116,9 +116,10 @@ Public Class FrmExibirResposta
 
         Catch
             MessageBox.Show("Houve um erro inesperado!", "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            LIMPAR()
         End Try
 
-        ' Runs after the Try, so it also runs when loading fails. AlterarRespondido updates the
+        ' Runs after the Try, so after a failed load it holds no id. AlterarRespondido updates the
         ' row whose id is in ID_UPDATE_SIC.
         ID_UPDATE_SIC = txtID.Text
     End Sub

@@ -118,6 +118,8 @@ Public Class FrmMsgDetalhadaSIC
             telefoneButton.Visible = True
 
             respostaButton.Visible = False
+            respCartaButton.Visible = False
+            respTelefoneButton.Visible = False
             lblInfo.Visible = False
 
         End If
@@ -134,8 +136,7 @@ Public Class FrmMsgDetalhadaSIC
             pesqForm.SelectCommand.Parameters.Add("?id", MySqlDbType.Int64).Value = ID_SIC
             pesqForm.Fill(ds)
 
-            ' Rows(0) throws when the ID is missing. The boxes keep their previous contents, and a
-            ' message is shown instead.
+            ' Rows(0) throws when the ID is missing. A message is shown and the boxes are cleared.
             Dim dsRead As DataRow = ds.Tables(0).Rows(0)
             txtID.Text = dsRead("id").ToString
             txtIP.Text = dsRead("ip_host").ToString
@@ -151,10 +152,10 @@ Public Class FrmMsgDetalhadaSIC
             responderViaTextBox.Text = dsRead("tiporesposta").ToString
         Catch
             MessageBox.Show("Houve um erro inesperado!", "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
-
+            LIMPAR()
         End Try
 
-        ' This runs even after a failed load, so ID_UPDATE_SIC can be set to an empty string here.
+        ' This runs even after a failed load, which leaves ID_UPDATE_SIC empty.
         ID_UPDATE_SIC = txtID.Text
 
     End Sub
