@@ -281,7 +281,7 @@ Partial Class FrmConfiguracaoWeb
         '
         Me.TxtPorta.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtPorta.Location = New System.Drawing.Point(240, 25)
-        Me.TxtPorta.MaxLength = 4
+        Me.TxtPorta.MaxLength = 5
         Me.TxtPorta.Name = "TxtPorta"
         Me.TxtPorta.Size = New System.Drawing.Size(40, 23)
         Me.TxtPorta.TabIndex = 2

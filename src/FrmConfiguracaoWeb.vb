@@ -190,6 +190,7 @@ Public Class FrmConfiguracaoWeb
         txtUsuarioFTP.Text = UsuarioFTP
         txtSenhaFTP.Text = SenhaFTP
         TxtVersao.Text = Versao
+        TxtSite.Text = Link
     End Sub
 
 End Class

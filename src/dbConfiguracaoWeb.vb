@@ -25,6 +25,7 @@ Public Class dbConfiguracaoWeb
                 sql.Connection = conn_internet
                 If conn_internet.State = ConnectionState.Closed Then conn_internet.Open()
                 Carregar()
+                FrmConfiguracaoWeb.TxtNome.Text = sql.ExecuteScalar
                 conn_internet.Close()
             End If
         Catch ex As Exception
@@ -48,6 +49,7 @@ Public Class dbConfiguracaoWeb
                 sql.Connection = conn_internet
                 If conn_internet.State = ConnectionState.Closed Then conn_internet.Open()
                 Carregar()
+                FrmConfiguracaoWeb.TxtNome.Text = sql.ExecuteScalar
                 conn_internet.Close()
             End If
         Catch ex As Exception
@@ -68,10 +70,11 @@ Public Class dbConfiguracaoWeb
             Dim cont As Integer = sql.ExecuteScalar
             conn_internet.Close()
             If cont > 0 Then
-                sql.CommandText = ("Select nome from tb_configuracao_web where nome > @nome")
+                sql.CommandText = ("Select nome from tb_configuracao_web where nome > @nome order by nome")
                 sql.Connection = conn_internet
                 If conn_internet.State = ConnectionState.Closed Then conn_internet.Open()
                 Carregar()
+                FrmConfiguracaoWeb.TxtNome.Text = sql.ExecuteScalar
                 conn_internet.Close()
             End If
         Catch ex As Exception
@@ -92,6 +95,7 @@ Public Class dbConfiguracaoWeb
                 sql.Connection = conn_internet
                 If conn_internet.State = ConnectionState.Closed Then conn_internet.Open()
                 Carregar()
+                FrmConfiguracaoWeb.TxtNome.Text = sql.ExecuteScalar
                 conn_internet.Close()
             End If
         Catch ex As Exception
@@ -211,6 +215,7 @@ Public Class dbConfiguracaoWeb
             .txtUsuarioFTP.Text = usuarioFTP
             .txtSenhaFTP.Text = senhaFTP
             .TxtVersao.Text = versao
+            .TxtSite.Text = link
         End With
 
     End Sub

@@ -31,9 +31,11 @@ Public Class ConfiguracaoLoginTests
                    Assert.StartsWith("ERRO AO CONECTAR COM O BANCO DE DADOS", Ui.Messages.Last())
 
                    cfg.Txthost_name.Text = ""
+                   cfg.TxtSite.Text = ""
                    cfg.btnRecuperarInformacao.PerformClick()
                    Assert.Equal("127.0.0.1", cfg.Txthost_name.Text)
                    Assert.Equal("adm_web", cfg.TxtSenha.Text)
+                   Assert.Equal("municipio.example", cfg.TxtSite.Text)
                    cfg.Close()
 
                    ' The restart: the saved settings connect, so the login screen stays open.
@@ -41,6 +43,20 @@ Public Class ConfiguracaoLoginTests
                    Ui.WaitFor(Function() False, 1)
                    Assert.True(Forms.FrmLogin.Visible)
                    Assert.False(Application.OpenForms.OfType(Of FrmConfiguracaoWeb)().Any())
+
+                   ' Opened again: the saved site is shown; the buttons step through the stored names in order.
+                   Exec(Admin, "INSERT INTO tb_configuracao_web (nome) VALUES ('gama'), ('alfa'), ('beta')")
+                   cfg = Forms.FrmConfiguracaoWeb
+                   cfg.Show()
+                   Assert.Equal("municipio.example", cfg.TxtSite.Text)
+                   cfg.BtPrimeiro.PerformClick()
+                   Assert.Equal("alfa", cfg.TxtNome.Text)
+                   cfg.BtProximo.PerformClick()
+                   Assert.Equal("beta", cfg.TxtNome.Text)
+                   cfg.BtUltimo.PerformClick()
+                   Assert.Equal("gama", cfg.TxtNome.Text)
+                   cfg.BtAnterior.PerformClick()
+                   Assert.Equal("beta", cfg.TxtNome.Text)
                End Sub)
     End Sub
 
