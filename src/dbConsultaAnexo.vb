@@ -59,7 +59,7 @@ Public Class dbConsultaAnexo
 
             'INSERIR REGISTRO
             For Each dtRow As DataRow In dataSet.Tables(0).Rows
-                Dim cmd As New MySqlCommand("INSERT INTO TEMP_UPLOAD ( DESCRICAO, TIPO, EXERCICIO, DATA, NUMERO LINK_ARQUIVO, USUARIO ) VALUES ( ? DESCRICAO, ? TIPO, ? EXERCICIO, ? DATA, ? NUMERO, ? LINK_ARQUIVO, ? USUARIO )", cadsis.conn_internet)
+                Dim cmd As New MySqlCommand("INSERT INTO TEMP_UPLOAD ( DESCRICAO, TIPO, EXERCICIO, DATA, NUMERO, LINK_ARQUIVO, USUARIO ) VALUES ( ?DESCRICAO, ?TIPO, ?EXERCICIO, ?DATA, ?NUMERO, ?LINK_ARQUIVO, ?USUARIO )", cadsis.conn_internet)
                 cmd.Parameters.Add("?descricao", MySqlDbType.VarChar).Value = dtRow.Item("descricao")
                 cmd.Parameters.Add("?tipo", MySqlDbType.VarChar).Value = dtRow.Item("tipo")
                 cmd.Parameters.Add("?exercicio", MySqlDbType.VarChar).Value = dtRow.Item("exercicio")

@@ -354,9 +354,10 @@ Public Class dbConsultaArquivos
                 cmd.Parameters.Add("?exercicio1", MySqlDbType.Int32).Value = DBNull.Value
             End If
 
-            ' Comparing the string with 0 converts it to a number, so "0" skips the month filter.
-            ' A non-numeric month raises here and ends in the error message.
-            If _mes <> "" And _mes <> Nothing And _mes <> 0 Then
+            ' Comparing the string with 0 converts it to a number, so "0" skips the month filter;
+            ' an empty month is not converted. A non-numeric month raises here and ends in the
+            ' error message.
+            If _mes <> "" AndAlso _mes <> Nothing AndAlso _mes <> 0 Then
                 sql += "AND mes = ?mes "
                 cmd.Parameters.Add("?mes", MySqlDbType.Int32).Value = _mes
             Else
@@ -417,7 +418,7 @@ Public Class dbConsultaArquivos
     End Sub
 
     ''' <summary>
-    ''' Returns 0 when building or running the query fails. Any other result comes from Fill.
+    ''' Returns the number of matching rows, or 0 when building or running the query fails.
     ''' </summary>
     Public Function VerificarExistencia(ByVal _table As String, ByVal _tipo As String, ByVal _descricao As String, ByVal _exercicio As String, ByVal _mes As String, ByVal _numero As String,
                                         ByVal _data As String, ByVal _link As String, _exercicio_inicial As String, _exercicio_final As String) As Integer
@@ -439,7 +440,7 @@ Public Class dbConsultaArquivos
                 qrt += "AND exercicio1 = ?exercicio1 "
             End If
 
-            If _mes <> "" And _mes <> Nothing And _mes <> 0 Then
+            If _mes <> "" AndAlso _mes <> Nothing AndAlso _mes <> 0 Then
                 qrt += "AND mes = ?mes "
             End If
 
@@ -519,7 +520,8 @@ Public Class dbConsultaArquivos
 
                 ds.EnforceConstraints = False
 
-                r = adp.Fill(ds)
+                adp.Fill(ds)
+                r = ds.Tables(0).Rows(0)(0)
 
             Catch ex As Exception
                 MsgBox("ERRO: " & ex.Message, , "ERROR")
