@@ -58,7 +58,9 @@ Module systabelas
                     Verifica(i) = Mid(Verifica(i), 2)
                 End If
             End If
-            Versao = Versao + Verifica(i)
+            ' Each part takes five digits, enough for any part of a file version, so the joined
+            ' number keeps the order of the versions: 1.10.0.0 comes after 1.9.0.0.
+            Versao = Versao + Verifica(i).PadLeft(5, "0"c)
         Next
         Return Versao
     End Function
@@ -70,10 +72,10 @@ Module systabelas
             Dim Dir_Arquivos As String
             Dir_Arquivos = Windows.Forms.Application.StartupPath & "\AdministrativoWeb.exe"
             Dim Versao_Arquivo As String = Versao_Atual(Dir_Arquivos)
-            ' The joined digits are converted to Integer. A result above 2147483647 overflows, and
-            ' the empty Catch below then skips the update.
-            Dim Versao_Banco As Integer = Trata_Versao(VerificaVersao) ' PEGA DIRETAMENTE DO BANCO A ÚLTIMA VERSÃO REGISTRADA
-            Dim Versao_Nova As Integer = Trata_Versao(Versao_Arquivo)
+            ' The joined digits are converted to Decimal. A version recorded before parts took five
+            ' digits each counts as older, so the update runs once more.
+            Dim Versao_Banco As Decimal = Trata_Versao(VerificaVersao) ' PEGA DIRETAMENTE DO BANCO A ÚLTIMA VERSÃO REGISTRADA
+            Dim Versao_Nova As Decimal = Trata_Versao(Versao_Arquivo)
             Dim nome_maquina As String = Environment.MachineName
             Dim inicio_download As String
             If Versao_Nova > Versao_Banco Then
@@ -82,8 +84,8 @@ Module systabelas
                 inicio_download = DateTime.Now
                 VerificaBanco()
                 Dim duracao As String = DateDiff(DateInterval.Second, Convert.ToDateTime(inicio_download), DateTime.Now)
-                ' The joined integer form, for example 1234, is stored rather than the dotted
-                ' version. Trata_Versao leaves it unchanged when it is read back.
+                ' The joined number form, for example 1000020000300004 for 1.2.3.4, is stored rather
+                ' than the dotted version. Trata_Versao leaves it unchanged when it is read back.
                 AtualizaVersao(Versao_Nova, duracao)
             Else
             End If

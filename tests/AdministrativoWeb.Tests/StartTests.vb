@@ -10,6 +10,12 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Trata_Versao_KeepsTheOrderOfVersionsWhosePartsDifferInLength()
+        Assert.True(CDec(systabelas.Trata_Versao("2.0.0.0")) > CDec(systabelas.Trata_Versao("1.10.0.0")))
+        Assert.True(CDec(systabelas.Trata_Versao("1.0.1.0")) > CDec(systabelas.Trata_Versao("1.0.0.10")))
+    End Sub
+
+    <Fact>
     Public Sub Start_MainFormIsFrmLogin_WhichOpensWebSettingsWhenNoneAreSaved()
         Ui.Run(Sub()
                    Ui.Reset()
