@@ -289,6 +289,15 @@ Public Class FrmUploadTipoInformacao
                 txtDataFinal.Text = txtDataInicial.Text
             End If
 
+            ' A period by date takes whole dd/mm/yyyy dates, which are rebuilt below by position.
+            If rbData.Checked AndAlso Not (Date.TryParseExact(txtDataInicial.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing) AndAlso
+                                           Date.TryParseExact(txtDataFinal.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing)) Then
+                MessageBox.Show("Data Inválida!", "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                txtDataInicial.Focus()
+                objTypeInformation.Wait(False)
+                Exit Sub
+            End If
+
             If txtDataInicial.Text <> "Inicial" And txtDataFinal.Text <> "Final" Then 'Tudo Preenchido
                 ' Both dates are rebuilt as yyyyMMdd strings so a plain string comparison orders
                 ' them by date. For example, 05/03/2024 becomes 20240305 and 28/02/2024 becomes
@@ -440,6 +449,7 @@ Public Class FrmUploadTipoInformacao
 
         Catch ex As Exception
             objTypeInformation.Wait(False)
+            MessageBox.Show("Erro ao Enviar!" & vbNewLine & ex.Message, "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

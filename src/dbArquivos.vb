@@ -251,7 +251,7 @@ Public Class dbArquivos
             ' The upload is sent in chunks so the progress bar and DoEvents can run between
             ' writes. When i equals the length, tam is 0 and that write sends nothing.
             For i = 0 To tamArquivo Step qtdeBytes
-                FrmArquivos.ProgressBar1.Value = (i * FrmArquivos.ProgressBar1.Maximum) / Buff.Length
+                FrmArquivos.ProgressBar1.Value = (CDbl(i) * FrmArquivos.ProgressBar1.Maximum) / Buff.Length
                 Dim tam As Integer
                 tam = Buff.Length - i
                 If tam > qtdeBytes Then

@@ -210,7 +210,7 @@ Public Class dbUpload
             Application.DoEvents()
             N2 = buffer.Length
             For i = 0 To N2 Step N
-                FrmUpload.ProgressBar1.Value = i * FrmUpload.ProgressBar1.Maximum / buffer.Length
+                FrmUpload.ProgressBar1.Value = CDbl(i) * FrmUpload.ProgressBar1.Maximum / buffer.Length
                 A = buffer.Length - i
                 If A > N Then
                     A = N

@@ -175,7 +175,8 @@ Public Class dbUploadTipoInformacao
 
             ' Walks the target path one folder per pass, starting at the company folder. Each
             ' pass lists the current folder and creates the next segment if it is missing. It
-            ' stops when the built path equals diretorio exactly. For novoCodigo "15",
+            ' stops when the built path equals diretorio exactly, or at the information-type
+            ' folder when no period option is checked. For novoCodigo "15",
             ' tipo_informacao "1" and years 2019 to 2020, the passes add "TI", then
             ' "Contratos", then "2019 - 2020".
             Do
@@ -227,6 +228,10 @@ Public Class dbUploadTipoInformacao
                                 diretorio2 = diretorio3
                             ElseIf FrmUploadTipoInformacao.rbData.Checked Then
                                 diretorio2 = _total
+                            Else
+                                ' With neither option checked there is no period folder: the
+                                ' walk ends at the information-type folder.
+                                Exit Do
                             End If
 
                         End If
@@ -544,7 +549,7 @@ Public Class dbUploadTipoInformacao
             ' Every other pass writes at most one chunk.
             For i As Integer = 0 To sendLength Step length
 
-                FrmUploadTipoInformacao.ProgressBar1.Value = CInt((i * FrmUploadTipoInformacao.ProgressBar1.Maximum) / FileArRay.Length)
+                FrmUploadTipoInformacao.ProgressBar1.Value = CInt((CDbl(i) * FrmUploadTipoInformacao.ProgressBar1.Maximum) / FileArRay.Length)
 
                 Dim len As Integer = FileArRay.Length - i
 

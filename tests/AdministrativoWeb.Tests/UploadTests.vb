@@ -154,6 +154,28 @@ Public Class UploadTests
                    tela.txtDetalhe.Text = "Pregão 2"
                    Enviar(tela.btnEnviar)
                    Assert.Equal("N/A", Scalar(Site, "SELECT link_arquivo FROM tb_upload_informacao WHERE tipo_informacao = 3"))
+
+                   ' Cleared, so neither period option is checked: the file goes to its type's folder.
+                   ' It is large enough that the progress reckoning passes the Integer range.
+                   tela.btnLimpar.PerformClick()
+                   tela.txtTipoInformacao.Text = "2"
+                   tela.cmbTipoDivulgacao.SelectedIndex = 0
+                   tela.txtExercicioInicial.Text = "2026"
+                   tela.txtExercicioFinal.Text = "2026"
+                   tela.txtDescricao.Text = "Licitação 4"
+                   tela.txtDetalhe.Text = "Obras"
+                   Escolher(tela.btProcurar, Sessao.Arquivo("licitacao-4.pdf", New String("x"c, 22000000)))
+                   link = Enviar(tela.btnEnviar)
+                   Assert.Equal("http://www.municipio.example/transparencia/001/TI/Licitacoes/licitacao-4.pdf", link)
+                   Assert.Equal(22000000L, New FileInfo(NoServidor(link)).Length)
+
+                   ' A period by date takes whole dates.
+                   tela.rbData.Checked = True
+                   tela.txtDataInicial.Text = "05/03"
+                   tela.txtDataFinal.Text = "10/03/2026"
+                   Assert.Null(Enviar(tela.btnEnviar))
+                   Assert.Equal("Data Inválida!", Ui.Messages.Last())
+                   Assert.Equal(3L, CLng(Scalar(Site, "SELECT COUNT(*) FROM tb_upload_informacao")))
                End Sub)
     End Sub
 
