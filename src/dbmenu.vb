@@ -82,9 +82,8 @@ Public Class dbMenu
 
     Sub VerificaPendentes()
         Try
-            ' Only status 'P' is counted, so the pending grid can list more rows than this counter
-            ' shows.
-            Dim da As New MySqlDataAdapter("SELECT COUNT(*) FROM tb_informacoes WHERE coalesce(respondido,'') = 'P'", conn)
+            ' Counts the rows the pending grid lists: every status but A and E, NULL included.
+            Dim da As New MySqlDataAdapter("SELECT COUNT(*) FROM tb_informacoes WHERE coalesce(respondido,'') NOT IN ('A', 'E')", conn)
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If

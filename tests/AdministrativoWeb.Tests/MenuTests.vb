@@ -70,7 +70,7 @@ Public Class MenuTests
                    Pedido("Davi", "A", "carta")
                    menu.PendentesToolStripButton.PerformClick()
                    Assert.Equal(2, menu.DtGrid.Rows.Count)
-                   Assert.Equal("(1) Pendentes", menu.PendentesToolStripButton.Text)
+                   Assert.Equal("(2) Pendentes", menu.PendentesToolStripButton.Text)
                    Assert.Equal("(1) Em Análise", menu.emAnaliseToolStripButton.Text)
                    Assert.Equal("(1) Atendidos", menu.RespondidosToolStripButton.Text)
 
