@@ -7,9 +7,8 @@ Public Class FrmCarta
     Private Sub GravarPictureBox_Click(sender As Object, e As EventArgs) Handles GravarPictureBox.Click
 
         If MessageBox.Show("Confirma o envio e a alteração do status do protocolo?", "MILELOR Administrativo Web", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
-            ' Any error while saving the reply is swallowed, so the status change below still
-            ' runs.
-            GravarResposta(mensagemRichTextBox.Text)
+            ' A reply that could not be saved is reported and leaves the status as it was.
+            If Not GravarResposta(mensagemRichTextBox.Text) Then Exit Sub
             ChangeStatusProtocol_EMAnalise()
             ' Counters and grids are refreshed only after both updates, so they show the new
             ' status.
@@ -35,7 +34,11 @@ Public Class FrmCarta
             If conn.State = ConnectionState.Closed Then conn.Open()
             comando.ExecuteNonQuery()
             conn.Close()
+            Return True
         Catch
+            conn.Close()
+            MessageBox.Show("Houve um erro inesperado!", "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End Try
 
 

@@ -51,7 +51,7 @@ Public Class FrmGerenciarResposta
     End Sub
 
     ''' <summary>
-    ''' Writes to the row of ID_UPDATE_SIC, not ID_SIC. Any failure is swallowed without a message.
+    ''' Writes to the row of ID_UPDATE_SIC, not ID_SIC. A failure is shown and gives False.
     ''' </summary>
     Public Function GravarResposta(resposta As String)
         Dim cmdInsert As MySqlCommand
@@ -65,7 +65,11 @@ Public Class FrmGerenciarResposta
             If conn.State = ConnectionState.Closed Then conn.Open()
             cmdInsert.ExecuteNonQuery()
             conn.Close()
+            Return True
         Catch
+            conn.Close()
+            MessageBox.Show("Houve um erro inesperado!", "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End Try
     End Function
 
@@ -123,7 +127,7 @@ Public Class FrmGerenciarResposta
             ' successful send.
             sc.Send(msg)
 
-            GravarResposta(richtxtMensagem.Text)
+            If Not GravarResposta(richtxtMensagem.Text) Then Exit Sub
             AlterarStatusEmAnalise()
 
             MessageBox.Show("Mensagem enviada com sucesso!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -230,29 +234,30 @@ Public Class FrmGerenciarResposta
     Protected Sub SendMaileSic()
         'Preenche o Objeto Msg com o assunto e Corpo do email
         Dim Msg As New Net.Mail.MailMessage
-        Msg.Subject = txtAssunto.Text
-        ' MailAddressCollection.Add accepts a comma-separated list of addresses.
-        Msg.To.Add(txtemail_destinatario.Text)
-        Msg.From = New MailAddress(MAIL_SIC)
-        Msg.Body = richtxtMensagem.Text
-
-        Dim objSMTP As Net.Mail.SmtpClient
-
-        'Anexar documentação
-        For i As Integer = 0 To lstAnexos.Items.Count - 1
-            Msg.Attachments.Add(New System.Net.Mail.Attachment(CStr(lstAnexos.Items(i))))
-        Next
-
-        objSMTP = New Net.Mail.SmtpClient(_SMTP)
-        objSMTP.EnableSsl = _SSL
-        objSMTP.Credentials = New System.Net.NetworkCredential(MAIL_SIC, PASS_SIC)
-        ' CInt throws if the stored port is empty or not numeric.
-        objSMTP.Port = CInt(_PORT)
-
+        ' A bad recipient, port or attachment fails inside the Try, with the retry prompt.
         Try
+            Msg.Subject = txtAssunto.Text
+            ' MailAddressCollection.Add accepts a comma-separated list of addresses.
+            Msg.To.Add(txtemail_destinatario.Text)
+            Msg.From = New MailAddress(MAIL_SIC)
+            Msg.Body = richtxtMensagem.Text
+
+            Dim objSMTP As Net.Mail.SmtpClient
+
+            'Anexar documentação
+            For i As Integer = 0 To lstAnexos.Items.Count - 1
+                Msg.Attachments.Add(New System.Net.Mail.Attachment(CStr(lstAnexos.Items(i))))
+            Next
+
+            objSMTP = New Net.Mail.SmtpClient(_SMTP)
+            objSMTP.EnableSsl = _SSL
+            objSMTP.Credentials = New System.Net.NetworkCredential(MAIL_SIC, PASS_SIC)
+            ' CInt throws if the stored port is empty or not numeric.
+            objSMTP.Port = CInt(_PORT)
+
             objSMTP.Send(Msg)
 
-            GravarResposta(richtxtMensagem.Text)
+            If Not GravarResposta(richtxtMensagem.Text) Then Exit Sub
             AlterarStatusEmAnalise()
             txtemail_destinatario.Clear()
             txtAssunto.Clear()
@@ -270,6 +275,9 @@ Public Class FrmGerenciarResposta
             Else
                 Exit Sub
             End If
+        Finally
+            ' Releases the attachment files.
+            Msg.Dispose()
         End Try
 
     End Sub

@@ -29,7 +29,7 @@ Public Class FrmRespostaMsgSIC
     End Sub
     ''' <summary>
     ''' Saves the reply text for request cadsis.ID_UPDATE_SIC. It opens the shared connection only
-    ''' when closed and closes it afterwards. Errors are ignored.
+    ''' when closed and closes it afterwards. A failure is shown and gives False.
     ''' </summary>
     Public Function GravarResposta(ByVal resposta As String)
         'SOLUÇÃO PARA O ERRO DE "RESPOSTA INVÁLIDA"
@@ -45,8 +45,11 @@ Public Class FrmRespostaMsgSIC
             End If
             com.ExecuteNonQuery()
             cadsis.conn.Close()
+            Return True
         Catch ex As Exception
-
+            cadsis.conn.Close()
+            MessageBox.Show("Houve um erro inesperado!", "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End Try
     End Function
     ''' <summary>
@@ -120,9 +123,8 @@ Public Class FrmRespostaMsgSIC
             ' enviando a mensagem '
             disparador.Send(email)
             ' These database writes run only after Send succeeds. If they fail, the e-mail has
-            ' still gone out. GravarResposta hides its errors, so the status update runs either
-            ' way.
-            GravarResposta(richtxtMensagem.Text)
+            ' still gone out. A reply that could not be saved leaves the status as it was.
+            If Not GravarResposta(richtxtMensagem.Text) Then Return
             AlterarStatusEmAnalise()
             MessageBox.Show("Mensagem enviada com sucesso!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Information)
             txtemail_destinatario.Clear()
@@ -237,26 +239,27 @@ Public Class FrmRespostaMsgSIC
         ' Sends a plain-text body with attachments and no CC or BCC, using the account loaded at
         ' form start.
         Dim mails As New Net.Mail.MailMessage
-        mails.Subject = txtAssunto.Text
-        ' To.Add with a string accepts a comma-separated list of addresses.
-        mails.To.Add(txtemail_destinatario.Text)
-        mails.From = New System.Net.Mail.MailAddress(cadsis.MAIL_SIC)
-        mails.Body = richtxtMensagem.Text
-
-        For c As Integer = 0 To lstAnexos.Items.Count - 1
-            mails.Attachments.Add(New System.Net.Mail.Attachment(CStr(lstAnexos.Items(c))))
-        Next c
-        Dim sendmail As New SmtpClient(cadsis._SMTP)
-        sendmail.EnableSsl = cadsis._SSL
-        sendmail.Credentials = New Net.NetworkCredential(cadsis.MAIL_SIC, cadsis.PASS_SIC)
-
-        sendmail.Port = CInt(cadsis._PORT)
-
         ' Choosing Retry calls SendMaileSic again, which rebuilds the message from the current
-        ' form contents. Each further failure nests one more call.
+        ' form contents. Each further failure nests one more call. A bad recipient, port or
+        ' attachment fails inside the Try as well.
         Try
+            mails.Subject = txtAssunto.Text
+            ' To.Add with a string accepts a comma-separated list of addresses.
+            mails.To.Add(txtemail_destinatario.Text)
+            mails.From = New System.Net.Mail.MailAddress(cadsis.MAIL_SIC)
+            mails.Body = richtxtMensagem.Text
+
+            For c As Integer = 0 To lstAnexos.Items.Count - 1
+                mails.Attachments.Add(New System.Net.Mail.Attachment(CStr(lstAnexos.Items(c))))
+            Next c
+            Dim sendmail As New SmtpClient(cadsis._SMTP)
+            sendmail.EnableSsl = cadsis._SSL
+            sendmail.Credentials = New Net.NetworkCredential(cadsis.MAIL_SIC, cadsis.PASS_SIC)
+
+            sendmail.Port = CInt(cadsis._PORT)
+
             sendmail.Send(mails)
-            GravarResposta(richtxtMensagem.Text)
+            If Not GravarResposta(richtxtMensagem.Text) Then Return
             AlterarStatusEmAnalise()
 
             ' Fields are cleared before closing so a later reopen of the same instance starts
@@ -277,6 +280,9 @@ Public Class FrmRespostaMsgSIC
                 ' não quis tentar enviar novamente '
                 Return
             End If
+        Finally
+            ' Releases the attachment files.
+            mails.Dispose()
         End Try
     End Sub
     Private Sub enviarPictureBox_Click(sender As Object, e As EventArgs) Handles enviarPictureBox.Click

@@ -12,8 +12,9 @@ Public Class FrmTelefone
         If (result = System.Windows.Forms.DialogResult.Yes) Then
 
             ' The reply is saved before the status changes, so the menu lists refreshed below
-            ' already see the new status.
-            GravarResposta(mensagemRichTextBox.Text)
+            ' already see the new status. A reply that could not be saved is reported and leaves
+            ' the status as it was.
+            If Not GravarResposta(mensagemRichTextBox.Text) Then Exit Sub
             ChangeStatusProtocol_EMAnalise()
 
 
@@ -32,7 +33,8 @@ Public Class FrmTelefone
 
 
     ''' <summary>
-    ''' Overwrites resposta for the request in ID_UPDATE_SIC with the given text.
+    ''' Overwrites resposta for the request in ID_UPDATE_SIC with the given text; a failure is
+    ''' shown and gives False.
     ''' </summary>
     Function GravarResposta(ByVal resposta As String)
 
@@ -59,9 +61,12 @@ Public Class FrmTelefone
             SqlCmd2.ExecuteNonQuery()
 
             conn.Close()
-
+            Return True
 
         Catch
+            conn.Close()
+            MessageBox.Show("Houve um erro inesperado!", "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End Try
     End Function
 

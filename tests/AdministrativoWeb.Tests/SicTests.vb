@@ -106,6 +106,14 @@ Public Class SicTests
                        Dim botao = If(canal = "carta", pedido.cartaButton, pedido.telefoneButton)
                        Assert.True(botao.Enabled)
                        Assert.False(pedido.responderToolStripButton.Enabled)
+                       ' An answer the site's database refuses (a column too narrow for it) is
+                       ' reported, and the request stays pending.
+                       Exec(Site, "ALTER TABLE tb_informacoes MODIFY resposta VARCHAR(10)")
+                       Responder("Uma resposta longa demais")
+                       botao.PerformClick()
+                       Assert.Equal("Houve um erro inesperado!", Ui.Messages.Last())
+                       Assert.Equal("P", Situacao())
+                       Exec(Site, "ALTER TABLE tb_informacoes MODIFY resposta LONGTEXT")
                        Responder("Respondido por " & canal)
                        botao.PerformClick()
                        Assert.Equal("Respondido por " & canal, Scalar(Site, "SELECT resposta FROM tb_informacoes"))
@@ -128,9 +136,26 @@ Public Class SicTests
                    pedido.responderToolStripButton.PerformClick()
                    Dim reenvio = Sessao.Forms.FrmGerenciarResposta
                    Assert.Equal("Resposta enviada antes.", reenvio.richtxtMensagem.Text)
+                   ' With no recipient the error is shown, with the retry prompt.
+                   reenvio.txtemail_destinatario.Text = ""
+                   Ui.Answers.Enqueue(DialogResult.OK)
+                   Ui.Answers.Enqueue(DialogResult.Cancel)
                    reenvio.enviarToolStripButton.PerformClick()
-                   Assert.Single(Mensagens())
-                   Assert.Contains("To: ana@example.org", Mensagens()(0))
+                   Assert.StartsWith("ERRO AO ENVIAR O E-MAIL:", Ui.Messages.Last())
+                   Assert.Empty(Mensagens())
+                   ' Sent, but the answer cannot be stored (a column too narrow for it): reported, not claimed.
+                   reenvio.txtemail_destinatario.Text = "ana@example.org"
+                   Exec(Site, "ALTER TABLE tb_informacoes MODIFY resposta VARCHAR(30)")
+                   reenvio.richtxtMensagem.Text = "Uma resposta mais longa que a coluna."
+                   reenvio.enviarToolStripButton.PerformClick()
+                   Assert.Equal("Houve um erro inesperado!", Ui.Messages.Last())
+                   Assert.True(reenvio.Visible)
+                   Assert.Equal("Resposta enviada antes.", Scalar(Site, "SELECT resposta FROM tb_informacoes"))
+                   Exec(Site, "ALTER TABLE tb_informacoes MODIFY resposta LONGTEXT")
+                   reenvio.richtxtMensagem.Text = "Resposta enviada antes."
+                   reenvio.enviarToolStripButton.PerformClick()
+                   Assert.Equal(2, Mensagens().Count)
+                   Assert.All(Mensagens(), Sub(m) Assert.Contains("To: ana@example.org", m))
                    Ui.Answers.Enqueue(DialogResult.Yes)
                    pedido.finalizarProtocoloButton.PerformClick()
                    Assert.Equal("A", Situacao())

@@ -94,13 +94,12 @@ Public Module Ui
     End Sub
 
     Friend Sub AnswerDialogs(sender As Object, e As EventArgs)
-        ' A dialog shown again (a default instance's ShowDialog) is answered again.
-        handled.RemoveWhere(Function(f) Not f.Visible)
-        done.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible Then Continue For
             ' A click or close can come before the window takes input; it is repeated until it closes.
             Dim first As Boolean = handled.Add(f)
+            ' A dialog shown again (a default instance's ShowDialog), even before the next tick, is answered again.
+            If first Then AddHandler f.VisibleChanged, Sub() If Not f.Visible Then handled.Remove(f) : done.Remove(f)
             If f.GetType().Name = "MessageBoxForm" Then
                 If first Then
                     Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
