@@ -378,9 +378,10 @@ Public Class FrmArquivos
             enviandoLabel.Visible = False
             Me.Cursor = Cursors.Default
 
-            ' Any error during sending ends quietly here. The wait state is cleared so the form is
-            ' usable again.
+            ' Any error during sending ends here and is shown. The wait state is cleared so the
+            ' form is usable again.
             _arquivo.Espera(False)
+            MessageBox.Show("Erro ao Enviar!" & vbNewLine & ex.Message, "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Finally
             ' Finally also runs after each Exit Sub above. Every early return therefore still

@@ -139,6 +139,13 @@ Public Class FrmFileUpload
                 objFileUpload.Espera(False)
                 Exit Sub
             End If
+            If Not Date.TryParseExact(txtData.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing) Then
+                MessageBox.Show("Data Inválida!", _
+                         "Zeta Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                txtData.Focus()
+                objFileUpload.Espera(False)
+                Exit Sub
+            End If
             ' The date is read by position as dd/mm/yyyy and reordered for MySQL. For example,
             ' "05/03/2021" becomes "2021-03-05".
             Dim xdia As String = Mid(txtData.Text, 1, 2)
@@ -230,6 +237,8 @@ Public Class FrmFileUpload
             Me.enviandoLabel.Visible = False
             Me.Cursor = Cursors.Default
             objFileUpload.Espera(False)
+            MessageBox.Show("Erro ao Enviar!" & vbNewLine & ex.Message, _
+                     "Zeta Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Finally
             ' Every Exit Sub above also passes through this Finally, so the form is re-enabled and
             ' the label hidden after each validation failure. Early exits only need to call

@@ -175,11 +175,12 @@ Public Class FrmPessoal
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             ' Restores the form state set at the start, and leaves the wait state, when any step
-            ' throws.
+            ' throws; the error is shown.
             Me.Enabled = True
             enviandoLabel.Visible = False
             Me.Cursor = Cursors.Default
             objPessoal.Espera(False)
+            MessageBox.Show("Erro ao Enviar!" & vbNewLine & ex.Message, "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub

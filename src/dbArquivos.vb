@@ -361,7 +361,7 @@ Public Class dbArquivos
             Dim cmd As New MySqlCommand("", conn)
             cmd.CommandText = "UPDATE tb_atos_oficiais SET tipo=@tipo, exercicio=@exercicio, data=@data, numero=@numero, descricao=@descricao, link_arquivo=@link_arquivo WHERE id=@id"
             With cmd.Parameters
-                .Add("@id", MySqlDbType.Int16).Value = id
+                .Add("@id", MySqlDbType.Int32).Value = id
                 .Add("@tipo", MySqlDbType.VarChar).Value = tipo_arquivo
                 ' Both empty and Nothing are stored as NULL.
                 If exercicio = "" Or exercicio = Nothing Then

@@ -169,7 +169,7 @@ Public Class dbFileUpload
             cmm.CommandText = vSql
 
             With cmm.Parameters
-                .Add("@id", MySqlDbType.Int16).Value = id
+                .Add("@id", MySqlDbType.Int32).Value = id
                 .Add("@tipo", MySqlDbType.VarChar).Value = tipo_arquivo
 
                 If exercicio = "" Or exercicio = Nothing Then
@@ -368,7 +368,9 @@ lista:
             Using response2
                 response2 = request2.GetResponse()
                 Dim vlistdirectory = New StreamReader(response2.GetResponseStream(), System.Text.Encoding.ASCII).ReadToEnd()
-                If vlistdirectory.Contains(pasta) Then
+                ' The listing holds one name a line. A folder exists only when a whole line is its
+                ' name.
+                If Array.IndexOf(vlistdirectory.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), pasta) >= 0 Then
                 Else
                     request2 = FtpWebRequest.Create(vano & "/" & pasta)
                     request2.Credentials = credentials2

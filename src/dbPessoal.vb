@@ -92,7 +92,7 @@ Public Class dbPessoal
                 Dim cred As New System.Net.NetworkCredential(user, senha)
                 _request.Credentials = cred
                 Dim _response As System.Net.FtpWebResponse = Nothing
-                _request.Method = "LIST"
+                _request.Method = "NLST"
                 _request.KeepAlive = True
                 Application.DoEvents()
                 Using (_response)
@@ -101,9 +101,9 @@ Public Class dbPessoal
                     Dim contents As String = _sr.ReadToEnd
                     caminho = caminho & "/" & nova_pasta
 
-                    ' The listing is matched as plain text, so any entry containing the name
-                    ' counts as existing and MKD is skipped.
-                    If Not contents.Contains(nova_pasta) Then
+                    ' The listing holds one name a line. A folder exists only when a whole line
+                    ' is its name.
+                    If Array.IndexOf(contents.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), nova_pasta) < 0 Then
                         _request = System.Net.WebRequest.Create(caminho)
                         _request.Credentials = cred
                         _request.Method = "MKD"

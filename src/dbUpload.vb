@@ -144,7 +144,7 @@ Public Class dbUpload
             End If
             cm.CommandText = "update " & tabela & " set tipo = @tipo, exercicio = @exercicio, " & mes & " = @exercicio1, descricao = @descricao, link_arquivo = @link_arquivo where id = @id"
             With cm.Parameters
-                .Add("@id", MySqlDbType.Int16).Value = id
+                .Add("@id", MySqlDbType.Int32).Value = id
                 .Add("@tipo", MySqlDbType.VarChar).Value = tipo_arquivo
                 .Add("@exercicio", MySqlDbType.Int16).Value = exercicio
                 If exercicio1 = "" Or exercicio1 = "0" Then
@@ -276,7 +276,7 @@ CREATEFOLDER:
             Dim login As NetworkCredential = New NetworkCredential(usuario, senha)
             req.Credentials = login
             Dim response As FtpWebResponse = Nothing
-            req.Method = WebRequestMethods.Ftp.ListDirectoryDetails
+            req.Method = WebRequestMethods.Ftp.ListDirectory
             req.KeepAlive = True
 
             Using response
@@ -285,7 +285,9 @@ CREATEFOLDER:
                 Dim directories As String = responseStream.ReadToEnd()
 
                 caminho = caminho & "/" & nova_pasta
-                If directories.Contains(nova_pasta) = False Then
+                ' The listing holds one name a line. A folder exists only when a whole line is
+                ' its name.
+                If Array.IndexOf(directories.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), nova_pasta) < 0 Then
                     req = DirectCast(WebRequest.Create(caminho), FtpWebRequest)
                     req.Credentials = login
                     req.Method = WebRequestMethods.Ftp.MakeDirectory

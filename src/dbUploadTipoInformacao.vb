@@ -188,7 +188,7 @@ Public Class dbUploadTipoInformacao
                 ftpRequest.Credentials = credentials1
 
                 Dim FtpFileResp As Net.FtpWebResponse = Nothing
-                ftpRequest.Method = Net.WebRequestMethods.Ftp.ListDirectoryDetails
+                ftpRequest.Method = Net.WebRequestMethods.Ftp.ListDirectory
                 ftpRequest.KeepAlive = True
 
                 Application.DoEvents()
@@ -200,9 +200,9 @@ Public Class dbUploadTipoInformacao
                     Dim Right As String = sr.ReadToEnd
                     Application.DoEvents()
 
-                    ' The check is a substring match on the raw listing text, so any entry
-                    ' whose line contains the segment name counts as already present.
-                    If Not (Right.Contains(diretorio2)) Then
+                    ' The listing holds one name a line. A segment exists only when a whole
+                    ' line is its name.
+                    If Array.IndexOf(Right.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), diretorio2) < 0 Then
 
                         ftpRequest = Net.FtpWebRequest.Create(diretorio1 & "/" & diretorio2)
                         ftpRequest.Credentials = credentials1
@@ -437,7 +437,7 @@ Public Class dbUploadTipoInformacao
             local.CommandText = "update " & tabela & " set tipo = @tipo, exercicio = @exercicio, " & mesexercicio & " = @exercicio1, descricao = @descricao, link_arquivo = @link_arquivo where id = @id"
 
             With local.Parameters
-                .Add("@id", MySql.Data.MySqlClient.MySqlDbType.Int16).Value = id
+                .Add("@id", MySql.Data.MySqlClient.MySqlDbType.Int32).Value = id
                 .Add("@tipo", MySql.Data.MySqlClient.MySqlDbType.VarChar).Value = tipo_arquivo
                 .Add("@exercicio", MySql.Data.MySqlClient.MySqlDbType.Int16).Value = exercicio
                 ' "0" and "" both mean no second period and are stored as NULL.

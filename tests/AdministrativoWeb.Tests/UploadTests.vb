@@ -89,6 +89,17 @@ Public Class UploadTests
                    Assert.Equal("Campo Descrição é Obrigatório!", Ui.Messages.Last())
                    Assert.True(tela.Enabled)
                    tela.txtDescricao.Text = "Lei 10"
+                   ' A date that does not exist is refused before anything is sent.
+                   tela.txtData.Text = "05/13/2026"
+                   Assert.Null(Enviar(tela.btnEnviar))
+                   Assert.Equal("Data Inválida!", Ui.Messages.Last())
+                   Assert.False(File.Exists(NoServidor("http://www.municipio.example/transparencia/001/LEI/2026/lei-10.pdf")))
+                   ' A year pasted with a letter stops the send, and the error is shown.
+                   tela.txtData.Text = "05/03/2026"
+                   tela.txtExercicio.Text = "20x6"
+                   Assert.Null(Enviar(tela.btnEnviar))
+                   Assert.StartsWith("Erro ao Enviar!", Ui.Messages.Last())
+                   tela.txtExercicio.Text = "2026"
                    Dim link = Enviar(tela.btnEnviar)
                    Assert.Equal("http://www.municipio.example/transparencia/001/LEI/2026/lei-10.pdf", link)
                    Assert.True(File.Exists(NoServidor(link)))
@@ -105,22 +116,28 @@ Public Class UploadTests
     Public Sub Upload_Personnel_GoesToItsMonthFolder_AnExpiredReleaseDateIsRefused()
         Ui.Run(Sub()
                    Dim menu = Entrar()
-                   PastaFtp()
+                   ' The type's folder already holds last year's, last changed in the year sent.
+                   Dim anterior = Directory.CreateDirectory(Path.Combine(PastaFtp(), "GDP", "2019")).FullName
+                   Directory.SetLastWriteTime(anterior, New Date(2020, 3, 1))
                    menu.GDPToolStripMenuItem.PerformClick()
                    Dim tela = Sessao.Forms.FrmPessoal
                    Escolher(tela.btProcurar, Sessao.Arquivo("folha.pdf"))
                    tela.txtDescricao.Text = "Folha de janeiro"
-                   tela.txtExercicio.Text = "2026"
+                   tela.txtExercicio.Text = "20x0"
                    tela.cmbMensal.SelectedIndex = 0
+                   ' A year pasted with a letter stops the send, and the error is shown.
+                   Assert.Null(Enviar(tela.btnEnviar))
+                   Assert.StartsWith("Erro ao Enviar!", Ui.Messages.Last())
+                   tela.txtExercicio.Text = "2020"
                    cadsis.WkLiberado = Date.Today.AddDays(-1)
                    Assert.Null(Enviar(tela.btnEnviar))
                    Assert.StartsWith("Data de Liberação Expirada!", Ui.Messages.Last())
                    Assert.True(tela.Enabled)
                    cadsis.WkLiberado = Date.Today
                    Dim link = Enviar(tela.btnEnviar)
-                   Assert.Equal("http://www.municipio.example/transparencia/001/GDP/2026/janeiro/folha.pdf", link)
+                   Assert.Equal("http://www.municipio.example/transparencia/001/GDP/2020/janeiro/folha.pdf", link)
                    Assert.True(File.Exists(NoServidor(link)))
-                   Assert.Equal(link, Scalar(Site, "SELECT link_arquivo FROM tb_pessoal WHERE tipo = 'GDP' AND exercicio = 2026 AND mes = 1"))
+                   Assert.Equal(link, Scalar(Site, "SELECT link_arquivo FROM tb_pessoal WHERE tipo = 'GDP' AND exercicio = 2020 AND mes = 1"))
                End Sub)
     End Sub
 
