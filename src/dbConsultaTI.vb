@@ -118,6 +118,7 @@ Public Class dbConsultaTI
             diaIB = ""
             mesIB = ""
             anoIB = ""
+            MessageBox.Show("Erro ao carregar os registros!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -119,6 +119,10 @@ Public Class ConsultaTests
                    Excluir(tela.DtGrid)
                    Assert.Equal(0L, CLng(Scalar(Site, "SELECT COUNT(*) FROM tb_upload_informacao WHERE tipo_informacao = 1")))
                    Assert.False(File.Exists(NoServidor(contrato)))
+                   ' A search the database cannot answer says so.
+                   Exec(Site, "DROP TABLE tb_upload_informacao")
+                   tela.btConsultar.PerformClick()
+                   Assert.Equal("Erro ao carregar os registros!", Ui.Messages.Last())
                End Sub)
     End Sub
 
