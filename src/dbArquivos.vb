@@ -459,12 +459,10 @@ Public Class dbArquivos
                 Dim request As System.Net.FtpWebRequest = DirectCast(System.Net.WebRequest.Create(folderTIPO), System.Net.FtpWebRequest)
                 Dim credential As New Net.NetworkCredential(nome, senha)
                 request.Credentials = credential
-                Dim response As System.Net.FtpWebResponse = Nothing
                 request.Method = System.Net.WebRequestMethods.Ftp.ListDirectory
                 request.KeepAlive = True
                 Application.DoEvents()
-                Using response
-                    response = DirectCast(request.GetResponse(), System.Net.FtpWebResponse)
+                Using response As System.Net.FtpWebResponse = DirectCast(request.GetResponse(), System.Net.FtpWebResponse)
                     Dim reader As New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
                     Dim directories As String = reader.ReadToEnd()
                     Application.DoEvents()
@@ -474,7 +472,7 @@ Public Class dbArquivos
                         request = DirectCast(System.Net.WebRequest.Create(folderTIPO & "/" & strTipoAdd), System.Net.FtpWebRequest)
                         request.Credentials = credential
                         request.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory
-                        response = DirectCast(request.GetResponse(), System.Net.FtpWebResponse)
+                        request.GetResponse().Close()
                     End If
                     folderTIPO = folderTIPO & "/" & strTipoAdd
                     ' Each segment's argument is cleared once it is used, so the next pass picks

@@ -356,13 +356,11 @@ Public Class dbConsulta
             Dim Request As FtpWebRequest = DirectCast(WebRequest.Create(Pasta), FtpWebRequest)
             Dim Credential As New System.Net.NetworkCredential(ftpUsuario, ftpSenha)
             Request.Credentials = Credential
-            Dim Response1 As FtpWebResponse = Nothing
             ' The parent is listed first so the rename is requested only when the folder name
             ' appears there.
             Request.Method = WebRequestMethods.Ftp.ListDirectoryDetails
             Request.KeepAlive = True
-            Using Response1
-                Response1 = DirectCast(Request.GetResponse, FtpWebResponse)
+            Using Response1 As FtpWebResponse = DirectCast(Request.GetResponse, FtpWebResponse)
                 Dim reader As New StreamReader(Response1.GetResponseStream, System.Text.Encoding.ASCII)
                 ' This is a plain substring search over the whole listing text. Any line
                 ' containing Folder lets the rename go ahead, not only an entry with exactly that
@@ -372,7 +370,7 @@ Public Class dbConsulta
                     Request.Credentials = Credential
                     Request.Method = WebRequestMethods.Ftp.Rename
                     Request.RenameTo = novo_exercicio
-                    Response1 = DirectCast(Request.GetResponse, FtpWebResponse)
+                    Request.GetResponse().Close()
                 End If
                 Console.ReadLine()
             End Using
@@ -401,11 +399,9 @@ Public Class dbConsulta
             Dim Request As FtpWebRequest = DirectCast(WebRequest.Create(Pasta), FtpWebRequest)
             Dim Credential As New System.Net.NetworkCredential(ftpUsuario, ftpSenha)
             Request.Credentials = Credential
-            Dim Response1 As FtpWebResponse = Nothing
             Request.Method = WebRequestMethods.Ftp.ListDirectoryDetails
             Request.KeepAlive = True
-            Using Response1
-                Response1 = DirectCast(Request.GetResponse, FtpWebResponse)
+            Using Response1 As FtpWebResponse = DirectCast(Request.GetResponse, FtpWebResponse)
                 Dim reader As New StreamReader(Response1.GetResponseStream, System.Text.Encoding.ASCII)
                 ' Same substring test as in RenomeiaFolder: any text in the listing that contains
                 ' Folder counts as a match.
@@ -413,7 +409,7 @@ Public Class dbConsulta
                     Request = DirectCast(WebRequest.Create(Pasta & "/" & Folder), FtpWebRequest)
                     Request.Credentials = Credential
                     Request.Method = WebRequestMethods.Ftp.RemoveDirectory
-                    Response1 = DirectCast(Request.GetResponse, FtpWebResponse)
+                    Request.GetResponse().Close()
                 End If
                 Console.ReadLine()
             End Using

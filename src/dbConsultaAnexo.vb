@@ -308,11 +308,9 @@ Public Class dbConsultaAnexo
             Dim Request As System.Net.FtpWebRequest = Net.WebRequest.Create(link)
             Dim Credentials As New Net.NetworkCredential(usuarioFTP, senhaFTP)
             Request.Credentials = Credentials
-            Dim Response As Net.FtpWebResponse = Nothing
             Request.Method = Net.WebRequestMethods.Ftp.ListDirectory
             Request.KeepAlive = True
-            Using Response
-                Response = Request.GetResponse()
+            Using Response As Net.FtpWebResponse = Request.GetResponse()
                 ' The check is a substring match over the whole listing text, so any entry whose
                 ' name contains folder counts as present.
                 If New IO.StreamReader(Response.GetResponseStream(),
@@ -321,7 +319,7 @@ Public Class dbConsultaAnexo
                     Request.Credentials = Credentials
                     Request.Method = WebRequestMethods.Ftp.Rename
                     Request.RenameTo = novo_exercicio
-                    Response = Request.GetResponse()
+                    Request.GetResponse().Close()
                 End If
                 Console.ReadLine()
             End Using
@@ -350,17 +348,15 @@ Public Class dbConsultaAnexo
             Dim Request As System.Net.FtpWebRequest = Net.WebRequest.Create(link)
             Dim Credentials As New Net.NetworkCredential(usuarioFTP, senhaFTP)
             Request.Credentials = Credentials
-            Dim Response As Net.FtpWebResponse = Nothing
             Request.Method = Net.WebRequestMethods.Ftp.ListDirectory
             Request.KeepAlive = True
-            Using Response
-                Response = Request.GetResponse()
+            Using Response As Net.FtpWebResponse = Request.GetResponse()
                 If New IO.StreamReader(Response.GetResponseStream(),
                 System.Text.Encoding.ASCII).ReadToEnd().Contains(folder) Then
                     Request = Net.WebRequest.Create(link & "/" & folder)
                     Request.Credentials = Credentials
                     Request.Method = WebRequestMethods.Ftp.RemoveDirectory
-                    Response = Request.GetResponse()
+                    Request.GetResponse().Close()
                 End If
                 Console.ReadLine()
             End Using

@@ -263,13 +263,11 @@ Public Class dbConsultaArquivos
             ftp.Credentials = credentials
 
 
-            Dim response As FtpWebResponse = Nothing
             ftp.Method = WebRequestMethods.Ftp.ListDirectoryDetails
             ' Keeping the control connection open lets the RemoveDirectory request below reuse it
             ' after the listing.
             ftp.KeepAlive = True
-            Using response
-                response = ftp.GetResponse()
+            Using response As FtpWebResponse = ftp.GetResponse()
 
                 ' The listing is decoded as ASCII, so any non-ASCII character in a name becomes
                 ' "?" and cannot match a folder name that contains accents.
@@ -284,7 +282,7 @@ Public Class dbConsultaArquivos
                     ftp.Credentials = credentials
                     ftp.Method = WebRequestMethods.Ftp.RemoveDirectory
 
-                    response = ftp.GetResponse()
+                    ftp.GetResponse().Close()
 
                 End If
                 Console.ReadLine()

@@ -216,8 +216,6 @@ Public Class dbConsultaPessoal
             'irá mostrar as credenciais da rede
 
             serverReq.Credentials = serverNetCred
-            Dim serverResp As FtpWebResponse = Nothing
-            'Variável de mostrar o servidor, provavelmente
 
             serverReq.Method = WebRequestMethods.Ftp.ListDirectoryDetails
             ' Keeps the control connection open so that the second request to the same server can
@@ -225,8 +223,7 @@ Public Class dbConsultaPessoal
             serverReq.KeepAlive = True
             'Listar ações ao servidor
 
-            Using serverResp 'Provavelmente mostra recursos
-                serverResp = CType(serverReq.GetResponse, FtpWebResponse)
+            Using serverResp As FtpWebResponse = CType(serverReq.GetResponse, FtpWebResponse) 'Provavelmente mostra recursos
                 Dim url As String = New StreamReader(serverResp.GetResponseStream(), System.Text.Encoding.ASCII).ReadToEnd
                 ' This is a substring test on the raw listing text. Any entry that contains
                 ' folderVar counts, so "2020" also matches "20201".
@@ -237,7 +234,7 @@ Public Class dbConsultaPessoal
                     ' Typical FTP servers refuse RMD on a folder that still holds files. That
                     ' refusal is swallowed as well.
                     serverReq.Method = WebRequestMethods.Ftp.RemoveDirectory
-                    serverResp = CType(serverReq.GetResponse, FtpWebResponse)
+                    serverReq.GetResponse().Close()
                 End If
                 System.Console.ReadLine()
             End Using

@@ -314,15 +314,12 @@ Public Class dbConsultaTI
             'irá mostrar as credenciais da rede
 
             serverReq.Credentials = serverNetCred
-            Dim serverResp As FtpWebResponse = Nothing
-            'Variável de mostrar o servidor, provavelmente
 
             serverReq.Method = WebRequestMethods.Ftp.ListDirectoryDetails
             serverReq.KeepAlive = True
             'Listar ações ao servidor
 
-            Using serverResp 'Provavelmente mostra recursos
-                serverResp = CType(serverReq.GetResponse, FtpWebResponse)
+            Using serverResp As FtpWebResponse = CType(serverReq.GetResponse, FtpWebResponse) 'Provavelmente mostra recursos
                 Dim url As String = New StreamReader(serverResp.GetResponseStream(), System.Text.Encoding.ASCII).ReadToEnd
                 If url.Contains(folderVar) Then
                     serverReq = CType(WebRequest.Create(servidorVar2 & "/" & folderVar), FtpWebRequest)
@@ -331,7 +328,7 @@ Public Class dbConsultaTI
                     serverReq.Method = WebRequestMethods.Ftp.Rename
                     ' novo_exercicio is sent to the server exactly as given.
                     serverReq.RenameTo = novo_exercicio
-                    serverResp = CType(serverReq.GetResponse, FtpWebResponse)
+                    serverReq.GetResponse().Close()
                 End If
                 System.Console.ReadLine()
             End Using
@@ -369,22 +366,19 @@ Public Class dbConsultaTI
             'irá mostrar as credenciais da rede
 
             serverReq.Credentials = serverNetCred
-            Dim serverResp As FtpWebResponse = Nothing
-            'Variável de mostrar o servidor, provavelmente
 
             serverReq.Method = WebRequestMethods.Ftp.ListDirectoryDetails
             serverReq.KeepAlive = True
             'Listar ações ao servidor
 
-            Using serverResp 'Provavelmente mostra recursos
-                serverResp = CType(serverReq.GetResponse, FtpWebResponse)
+            Using serverResp As FtpWebResponse = CType(serverReq.GetResponse, FtpWebResponse) 'Provavelmente mostra recursos
                 Dim url As String = New StreamReader(serverResp.GetResponseStream(), System.Text.Encoding.ASCII).ReadToEnd
                 If url.Contains(folderVar) Then
                     serverReq = CType(WebRequest.Create(servidorVar2 & "/" & folderVar), FtpWebRequest)
                     'Requisition se torna outro requisition comparando o servidor com a pasta da variável folderVar (divisão depois do / antes do .opa)
                     serverReq.Credentials = serverNetCred
                     serverReq.Method = WebRequestMethods.Ftp.RemoveDirectory
-                    serverResp = CType(serverReq.GetResponse, FtpWebResponse)
+                    serverReq.GetResponse().Close()
                 End If
                 System.Console.ReadLine()
             End Using

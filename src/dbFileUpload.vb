@@ -362,11 +362,9 @@ lista:
             Dim request2 As FtpWebRequest = FtpWebRequest.Create(vano)
             Dim credentials2 As NetworkCredential = New NetworkCredential(usuario, senha)
             request2.Credentials = credentials2
-            Dim response2 As FtpWebResponse = Nothing
             request2.Method = WebRequestMethods.Ftp.ListDirectory
             request2.KeepAlive = True
-            Using response2
-                response2 = request2.GetResponse()
+            Using response2 As FtpWebResponse = request2.GetResponse()
                 Dim vlistdirectory = New StreamReader(response2.GetResponseStream(), System.Text.Encoding.ASCII).ReadToEnd()
                 ' The listing holds one name a line. A folder exists only when a whole line is its
                 ' name.
@@ -375,7 +373,7 @@ lista:
                     request2 = FtpWebRequest.Create(vano & "/" & pasta)
                     request2.Credentials = credentials2
                     request2.Method = WebRequestMethods.Ftp.MakeDirectory
-                    response2 = request2.GetResponse()
+                    request2.GetResponse().Close()
                 End If
 
                 vano = vano & "/" & pasta

@@ -91,12 +91,10 @@ Public Class dbPessoal
                 Dim _request As System.Net.FtpWebRequest = System.Net.WebRequest.Create(caminho)
                 Dim cred As New System.Net.NetworkCredential(user, senha)
                 _request.Credentials = cred
-                Dim _response As System.Net.FtpWebResponse = Nothing
                 _request.Method = "NLST"
                 _request.KeepAlive = True
                 Application.DoEvents()
-                Using (_response)
-                    _response = _request.GetResponse()
+                Using _response As System.Net.FtpWebResponse = _request.GetResponse()
                     Dim _sr As System.IO.StreamReader = New System.IO.StreamReader(_response.GetResponseStream(), System.Text.Encoding.ASCII)
                     Dim contents As String = _sr.ReadToEnd
                     caminho = caminho & "/" & nova_pasta
@@ -107,7 +105,7 @@ Public Class dbPessoal
                         _request = System.Net.WebRequest.Create(caminho)
                         _request.Credentials = cred
                         _request.Method = "MKD"
-                        _response = _request.GetResponse()
+                        _request.GetResponse().Close()
                     End If
                     ' The first pass creates the type folder, and this switches the next pass to
                     ' the year.

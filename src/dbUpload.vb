@@ -275,12 +275,10 @@ CREATEFOLDER:
             Dim req As FtpWebRequest = DirectCast(WebRequest.Create(caminho), FtpWebRequest)
             Dim login As NetworkCredential = New NetworkCredential(usuario, senha)
             req.Credentials = login
-            Dim response As FtpWebResponse = Nothing
             req.Method = WebRequestMethods.Ftp.ListDirectory
             req.KeepAlive = True
 
-            Using response
-                response = DirectCast(req.GetResponse(), FtpWebResponse)
+            Using response As FtpWebResponse = DirectCast(req.GetResponse(), FtpWebResponse)
                 Dim responseStream As StreamReader = New StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
                 Dim directories As String = responseStream.ReadToEnd()
 
@@ -291,7 +289,7 @@ CREATEFOLDER:
                     req = DirectCast(WebRequest.Create(caminho), FtpWebRequest)
                     req.Credentials = login
                     req.Method = WebRequestMethods.Ftp.MakeDirectory
-                    response = DirectCast(req.GetResponse(), FtpWebResponse)
+                    req.GetResponse().Close()
                 End If
 
                 If _sinal_ano = False Then

@@ -187,14 +187,12 @@ Public Class dbUploadTipoInformacao
                 Dim credentials1 As New Net.NetworkCredential(ftpserver, senhaftp)
                 ftpRequest.Credentials = credentials1
 
-                Dim FtpFileResp As Net.FtpWebResponse = Nothing
                 ftpRequest.Method = Net.WebRequestMethods.Ftp.ListDirectory
                 ftpRequest.KeepAlive = True
 
                 Application.DoEvents()
 
-                Using FtpFileResp
-                    FtpFileResp = CType(ftpRequest.GetResponse, Net.FtpWebResponse)
+                Using FtpFileResp As Net.FtpWebResponse = CType(ftpRequest.GetResponse, Net.FtpWebResponse)
 
                     Dim sr As New IO.StreamReader(FtpFileResp.GetResponseStream, System.Text.Encoding.ASCII)
                     Dim Right As String = sr.ReadToEnd
@@ -207,7 +205,7 @@ Public Class dbUploadTipoInformacao
                         ftpRequest = Net.FtpWebRequest.Create(diretorio1 & "/" & diretorio2)
                         ftpRequest.Credentials = credentials1
                         ftpRequest.Method = Net.WebRequestMethods.Ftp.MakeDirectory
-                        FtpFileResp = CType(ftpRequest.GetResponse, Net.FtpWebResponse)
+                        ftpRequest.GetResponse().Close()
 
                     End If
 

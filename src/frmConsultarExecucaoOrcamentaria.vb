@@ -548,13 +548,11 @@ Public Class FrmConsultarExecucaoOrcamentaria
             Dim request As FtpWebRequest = DirectCast(WebRequest.Create(dir), FtpWebRequest)
             Dim networkCredential As NetworkCredential = New NetworkCredential(usuario, senha)
             request.Credentials = networkCredential
-            Dim response As FtpWebResponse = Nothing
             request.Method = WebRequestMethods.Ftp.ListDirectoryDetails
             request.KeepAlive = True
 
-            Using (response)
+            Using response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
 
-                response = DirectCast(request.GetResponse(), FtpWebResponse)
 
                 Dim streamReader As New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
 
@@ -570,7 +568,7 @@ Public Class FrmConsultarExecucaoOrcamentaria
                     request.Method = WebRequestMethods.Ftp.Rename
                     ' The new name is relative to dir, so only the folder name changes.
                     request.RenameTo = novo_exercicio
-                    response = DirectCast(request.GetResponse(), FtpWebResponse)
+                    request.GetResponse().Close()
 
                 End If
                 Console.ReadLine()
@@ -606,13 +604,11 @@ Public Class FrmConsultarExecucaoOrcamentaria
             Dim request As FtpWebRequest = DirectCast(WebRequest.Create(dir), FtpWebRequest)
             Dim networkCredential As NetworkCredential = New NetworkCredential(usuario, senha)
             request.Credentials = networkCredential
-            Dim response As FtpWebResponse = Nothing
             request.Method = WebRequestMethods.Ftp.ListDirectoryDetails
             request.KeepAlive = True
 
-            Using (response)
+            Using response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
 
-                response = DirectCast(request.GetResponse(), FtpWebResponse)
 
                 Dim streamReader As New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
 
@@ -625,7 +621,7 @@ Public Class FrmConsultarExecucaoOrcamentaria
 
                     request.Method = WebRequestMethods.Ftp.RemoveDirectory
 
-                    response = DirectCast(request.GetResponse(), FtpWebResponse)
+                    request.GetResponse().Close()
 
                 End If
                 Console.ReadLine()
