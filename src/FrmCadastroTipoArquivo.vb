@@ -100,9 +100,10 @@ Public Class FrmCadastroTipoArquivo
                         Dim numero As Boolean = Me.numeroCheckBox.Checked
                         Dim descricao As Boolean = Me.descricaoCheckBox.Checked
 
-                        ' GravarFiltros runs even when Gravar returned False. The success branch
-                        ' below needs both flags to be True.
-                        flagFiltro = _tipoArquivo.GravarFiltros(novoCodigo, exercicio, exercicioInicial, exercicioFinal, data, dataInicial, dataFinal, mes, numero, descricao)
+                        ' GravarFiltros runs only when Gravar saved the sub-menu, so no filter is
+                        ' stored under a code without one. The success branch below needs both
+                        ' flags to be True.
+                        If flagTipo Then flagFiltro = _tipoArquivo.GravarFiltros(novoCodigo, exercicio, exercicioInicial, exercicioFinal, data, dataInicial, dataFinal, mes, numero, descricao)
 
                     Else
                         codigoCriptografado = ""

@@ -47,6 +47,7 @@ Public Class dbRemoverLink
             Return _ds
 
         Catch ex As Exception
+            conn.Close()
             MsgBox("ERRO: " & ex.Message)
 
             Return "Erro ao carregar!"
@@ -106,6 +107,7 @@ Public Class dbRemoverLink
             conn.Close()
             MessageBox.Show("URL removida com sucesso!", "URL", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
+            conn.Close()
             MsgBox("ERRO: " & ex.Message)
         End Try
     End Sub
