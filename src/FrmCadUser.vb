@@ -76,8 +76,8 @@ Partial Public Class FrmCadUser
     End Sub
 
     Private Sub BtNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtNovo.Click
-        ' Save reads Status: "N" adds the duplicate-login and CPF checks, "A" edits the record for
-        ' IDUser.
+        ' Save reads Status: "N" adds the CPF check and counts every login as a duplicate, "A"
+        ' edits the record for IDUser.
         Status = "N"
         objCadUser.LIMPAR()
         BotaoNovoAlterar(ToolBotoes, Frame)
