@@ -139,7 +139,7 @@ Public Class FrmFileUpload
                 objFileUpload.Espera(False)
                 Exit Sub
             End If
-            If Not Date.TryParseExact(txtData.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing) Then
+            If Not DataValida(txtData.Text) Then
                 MessageBox.Show("Data Inválida!", _
                          "Zeta Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 txtData.Focus()

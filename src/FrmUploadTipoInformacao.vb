@@ -290,8 +290,7 @@ Public Class FrmUploadTipoInformacao
             End If
 
             ' A period by date takes whole dd/mm/yyyy dates, which are rebuilt below by position.
-            If rbData.Checked AndAlso Not (Date.TryParseExact(txtDataInicial.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing) AndAlso
-                                           Date.TryParseExact(txtDataFinal.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing)) Then
+            If rbData.Checked AndAlso Not (DataValida(txtDataInicial.Text) AndAlso DataValida(txtDataFinal.Text)) Then
                 MessageBox.Show("Data Inválida!", "Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtDataInicial.Focus()
                 objTypeInformation.Wait(False)

@@ -924,6 +924,20 @@ Module cadsis
 
     End Function
 
+    ''' <summary>
+    ''' An FTP name listing holds one name a line: a folder exists only when a whole line is its name.
+    ''' </summary>
+    Public Function ExisteNaListagem(ByVal listagem As String, ByVal nome As String) As Boolean
+        Return Array.IndexOf(listagem.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), nome) >= 0
+    End Function
+
+    ''' <summary>
+    ''' True for a whole date typed as dd/mm/yyyy, the form the screens rebuild by position.
+    ''' </summary>
+    Public Function DataValida(ByVal texto As String) As Boolean
+        Return Date.TryParseExact(texto, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing)
+    End Function
+
     Public Function IsInt(ByVal texto As String) As Boolean
         Try
             Convert.ToInt32(texto)

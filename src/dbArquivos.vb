@@ -466,9 +466,7 @@ Public Class dbArquivos
                     Dim reader As New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
                     Dim directories As String = reader.ReadToEnd()
                     Application.DoEvents()
-                    ' The listing holds one name a line. A folder exists only when a whole line is
-                    ' its name.
-                    If Array.IndexOf(directories.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), strTipoAdd) < 0 Then
+                    If Not ExisteNaListagem(directories, strTipoAdd) Then
                         request = DirectCast(System.Net.WebRequest.Create(folderTIPO & "/" & strTipoAdd), System.Net.FtpWebRequest)
                         request.Credentials = credential
                         request.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory

@@ -366,9 +366,7 @@ lista:
             request2.KeepAlive = True
             Using response2 As FtpWebResponse = request2.GetResponse()
                 Dim vlistdirectory = New StreamReader(response2.GetResponseStream(), System.Text.Encoding.ASCII).ReadToEnd()
-                ' The listing holds one name a line. A folder exists only when a whole line is its
-                ' name.
-                If Array.IndexOf(vlistdirectory.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), pasta) >= 0 Then
+                If ExisteNaListagem(vlistdirectory, pasta) Then
                 Else
                     request2 = FtpWebRequest.Create(vano & "/" & pasta)
                     request2.Credentials = credentials2

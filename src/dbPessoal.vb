@@ -99,9 +99,7 @@ Public Class dbPessoal
                     Dim contents As String = _sr.ReadToEnd
                     caminho = caminho & "/" & nova_pasta
 
-                    ' The listing holds one name a line. A folder exists only when a whole line
-                    ' is its name.
-                    If Array.IndexOf(contents.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), nova_pasta) < 0 Then
+                    If Not ExisteNaListagem(contents, nova_pasta) Then
                         _request = System.Net.WebRequest.Create(caminho)
                         _request.Credentials = cred
                         _request.Method = "MKD"

@@ -283,9 +283,7 @@ CREATEFOLDER:
                 Dim directories As String = responseStream.ReadToEnd()
 
                 caminho = caminho & "/" & nova_pasta
-                ' The listing holds one name a line. A folder exists only when a whole line is
-                ' its name.
-                If Array.IndexOf(directories.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), nova_pasta) < 0 Then
+                If Not ExisteNaListagem(directories, nova_pasta) Then
                     req = DirectCast(WebRequest.Create(caminho), FtpWebRequest)
                     req.Credentials = login
                     req.Method = WebRequestMethods.Ftp.MakeDirectory

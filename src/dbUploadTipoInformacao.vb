@@ -198,9 +198,7 @@ Public Class dbUploadTipoInformacao
                     Dim Right As String = sr.ReadToEnd
                     Application.DoEvents()
 
-                    ' The listing holds one name a line. A segment exists only when a whole
-                    ' line is its name.
-                    If Array.IndexOf(Right.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), diretorio2) < 0 Then
+                    If Not ExisteNaListagem(Right, diretorio2) Then
 
                         ftpRequest = Net.FtpWebRequest.Create(diretorio1 & "/" & diretorio2)
                         ftpRequest.Credentials = credentials1
