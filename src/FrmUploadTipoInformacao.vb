@@ -390,7 +390,6 @@ Public Class FrmUploadTipoInformacao
                 End If
             End If
 
-70:
             ' With no file chosen, only the record is written, and "N/A" stands in the Arquivo
             ' column.
             If txtCaminho.Text <> "" Then

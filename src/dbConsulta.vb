@@ -352,7 +352,6 @@ Public Class dbConsulta
             Dim ftpSenha As String = ""
             ftpUsuario = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             ftpSenha = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
-1:
             Dim Request As FtpWebRequest = DirectCast(WebRequest.Create(Pasta), FtpWebRequest)
             Dim Credential As New System.Net.NetworkCredential(ftpUsuario, ftpSenha)
             Request.Credentials = Credential
@@ -395,7 +394,6 @@ Public Class dbConsulta
             Dim ftpSenha As String = ""
             ftpUsuario = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             ftpSenha = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
-1:
             Dim Request As FtpWebRequest = DirectCast(WebRequest.Create(Pasta), FtpWebRequest)
             Dim Credential As New System.Net.NetworkCredential(ftpUsuario, ftpSenha)
             Request.Credentials = Credential

@@ -255,7 +255,6 @@ Public Class dbConsultaArquivos
             Dim ftpPass As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
             'here
-1:
             Dim ftp As FtpWebRequest = CType(WebRequest.Create(path_folder_containt), FtpWebRequest)
 
 

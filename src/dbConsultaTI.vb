@@ -306,7 +306,6 @@ Public Class dbConsultaTI
             usrFTP = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             pwdFTP = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
-1:
             Dim serverReq As FtpWebRequest = CType(WebRequest.Create(servidorVar2), FtpWebRequest)
             'instanciar requisition com FTP baseado no nosso servidor de soace sobreescrito
 
@@ -358,7 +357,6 @@ Public Class dbConsultaTI
             usrFTP = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             pwdFTP = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
-1:
             Dim serverReq As FtpWebRequest = CType(WebRequest.Create(servidorVar2), FtpWebRequest)
             'instanciar requisition com FTP baseado no nosso servidor de soace sobreescrito
 

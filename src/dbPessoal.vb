@@ -83,7 +83,6 @@ Public Class dbPessoal
             Dim user As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             Dim senha As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             While (True)
-1:
                 Wait(2)
                 Application.DoEvents()
                 ' Each pass opens a new request on the current level. The wait and DoEvents keep

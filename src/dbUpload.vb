@@ -271,7 +271,7 @@ Public Class dbUpload
             Dim usuario As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             Dim senha As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 CREATEFOLDER:
-1:          Wait(2)
+            Wait(2)
             Dim req As FtpWebRequest = DirectCast(WebRequest.Create(caminho), FtpWebRequest)
             Dim login As NetworkCredential = New NetworkCredential(usuario, senha)
             req.Credentials = login

@@ -181,7 +181,7 @@ Public Class dbUploadTipoInformacao
             ' "Contratos", then "2019 - 2020".
             Do
 
-1:                  Application.DoEvents()
+                Application.DoEvents()
 
                 Dim ftpRequest As Net.FtpWebRequest = DirectCast(Net.FtpWebRequest.Create(diretorio1), Net.FtpWebRequest)
                 Dim credentials1 As New Net.NetworkCredential(ftpserver, senhaftp)
