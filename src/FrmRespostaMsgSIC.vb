@@ -151,8 +151,7 @@ Public Class FrmRespostaMsgSIC
             ' The adapter is used only for its SelectCommand, to run the UPDATE.
             Dim CMD As New MySqlDataAdapter("UPDATE tb_informacoes SET respondido = 'S', data_resposta = CURRENT_TIMESTAMP() WHERE id = ?id", cadsis.conn)
             CMD.SelectCommand.Parameters.Add("?id", MySqlDbType.Int64).Value = cadsis.ID_UPDATE_SIC
-            ' A State of 0 is ConnectionState.Closed.
-            If cadsis.conn.State = 0 Then cadsis.conn.Open()
+            If cadsis.conn.State = ConnectionState.Closed Then cadsis.conn.Open()
             CMD.SelectCommand.ExecuteNonQuery()
             cadsis.conn.Close()
         Catch
@@ -167,7 +166,7 @@ Public Class FrmRespostaMsgSIC
         Try
             Dim CMD As New MySqlDataAdapter("UPDATE tb_informacoes SET respondido = 'E', data_resposta = CURRENT_TIMESTAMP() WHERE id = ?id", cadsis.conn)
             CMD.SelectCommand.Parameters.Add("?id", MySqlDbType.Int64).Value = cadsis.ID_UPDATE_SIC
-            If cadsis.conn.State = 0 Then cadsis.conn.Open()
+            If cadsis.conn.State = ConnectionState.Closed Then cadsis.conn.Open()
             CMD.SelectCommand.ExecuteNonQuery()
             cadsis.conn.Close()
         Catch

@@ -67,9 +67,8 @@ Public Class dbConsultaAnexo
                 cmd.Parameters.Add("?numero", MySqlDbType.VarChar).Value = dtRow.Item("numero")
                 cmd.Parameters.Add("?link_arquivo", MySqlDbType.VarChar).Value = dtRow.Item("link_arquivo")
                 cmd.Parameters.Add("?usuario", MySqlDbType.Int32).Value = WkCodUsuario
-                ' State 0 is Closed. The connection is opened only when closed and is closed again
-                ' after each insert.
-                If conn_internet.State = 0 Then conn_internet.Open()
+                ' The connection is opened only when closed and is closed again after each insert.
+                If conn_internet.State = ConnectionState.Closed Then conn_internet.Open()
                 cmd.ExecuteNonQuery()
                 conn_internet.Close()
                 cmd.Parameters.Clear()
@@ -86,7 +85,7 @@ Public Class dbConsultaAnexo
         Try
             Dim cmd As New MySqlCommand("Delete from temp_upload where usuario = ?usuario", cadsis.conn_internet)
             cmd.Parameters.Add("?usuario", MySqlDbType.Int32).Value = WkCodUsuario
-            If conn_internet.State = 0 Then conn_internet.Open()
+            If conn_internet.State = ConnectionState.Closed Then conn_internet.Open()
             cmd.ExecuteNonQuery()
             conn_internet.Close()
         Catch ex As Exception
@@ -205,7 +204,7 @@ Public Class dbConsultaAnexo
             Dim idUpload As Integer
             Dim cmd As New MySqlCommand("SELECT id FROM tb_upload WHERE link_arquivo = @link_arquivo", cadsis.conn_internet)
             cmd.Parameters.Add("@link_arquivo", MySqlDbType.VarChar).Value = link_arquivo
-            If cadsis.conn_internet.State = 0 Then cadsis.conn_internet.Open()
+            If cadsis.conn_internet.State = ConnectionState.Closed Then cadsis.conn_internet.Open()
             idUpload = CInt(cmd.ExecuteScalar())
             conn_internet.Close()
             Return idUpload
@@ -375,7 +374,7 @@ Public Class dbConsultaAnexo
             Cmd.CommandText = "DELETE FROM tb_planejamento_orc WHERE id = @id"
             Cmd.Parameters.Add("@id", MySqlDbType.Int32).Value = id
             Cmd.Connection = cadsis.conn
-            If conn.State = 0 Then conn.Open()
+            If conn.State = ConnectionState.Closed Then conn.Open()
             Cmd.ExecuteNonQuery()
             conn.Close()
         Catch ex As Exception
@@ -395,7 +394,7 @@ Public Class dbConsultaAnexo
             Cmd.CommandText = "DELETE FROM tb_atos_oficiais WHERE link_arquivo = @link_arquivo"
             Cmd.Parameters.Add("@link_arquivo", MySqlDbType.VarChar).Value = link_arquivo
             Cmd.Connection = cadsis.conn
-            If conn.State = 0 Then conn.Open()
+            If conn.State = ConnectionState.Closed Then conn.Open()
             Cmd.ExecuteNonQuery()
             conn.Close()
             MessageBox.Show("Arquivo Deletado com Sucesso!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -415,7 +414,7 @@ Public Class dbConsultaAnexo
             Cmd.CommandText = "Select tipo FROM tb_upload WHERE id = @id"
             Cmd.Parameters.Add("@id", MySqlDbType.Int32).Value = id
             Cmd.Connection = cadsis.conn_internet
-            If cadsis.conn_internet.State = 0 Then cadsis.conn_internet.Open()
+            If cadsis.conn_internet.State = ConnectionState.Closed Then cadsis.conn_internet.Open()
             Dim tipo_arquivo As String = Cmd.ExecuteScalar
             conn_internet.Close()
             Return tipo_arquivo
@@ -434,7 +433,7 @@ Public Class dbConsultaAnexo
             Cmd.CommandText = "Select exercicio FROM tb_upload WHERE id = @id"
             Cmd.Parameters.Add("@id", MySqlDbType.Int32).Value = id
             Cmd.Connection = cadsis.conn_internet
-            If cadsis.conn_internet.State = 0 Then cadsis.conn_internet.Open()
+            If cadsis.conn_internet.State = ConnectionState.Closed Then cadsis.conn_internet.Open()
             Dim exercicio As Integer = CInt(Cmd.ExecuteScalar)
             conn_internet.Close()
             Return exercicio

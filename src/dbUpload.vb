@@ -58,7 +58,7 @@ Public Class dbUpload
                     .Add("@link_arquivo", MySqlDbType.VarChar).Value = link_arquivo
                 End With
             End If
-            If conn.State = 0 Then
+            If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
             cm.ExecuteNonQuery()
@@ -80,7 +80,7 @@ Public Class dbUpload
             With cm.Parameters
                 .Add("@link_arquivo", MySqlDbType.VarChar).Value = link
             End With
-            If conn.State = 0 Then
+            If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
             resposta = cm.ExecuteScalar
@@ -104,7 +104,7 @@ Public Class dbUpload
             cm.Parameters.Add("@id", MySqlDbType.VarChar).Value = id
             cm.Connection = conn
             Dim resposta As String
-            If conn.State = 0 Then
+            If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
             resposta = cm.ExecuteScalar
@@ -155,7 +155,7 @@ Public Class dbUpload
                 .Add("@descricao", MySqlDbType.VarChar).Value = descricao
                 .Add("@link_arquivo", MySqlDbType.VarChar).Value = link_arquivo
             End With
-            If conn.State = 0 Then
+            If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
             cm.ExecuteNonQuery()
@@ -234,7 +234,7 @@ Public Class dbUpload
             cm.CommandText = "SELECT novo_codigo FROM tb_empresa WHERE codigo=@codigo"
             cm.Parameters.Add("@codigo", MySqlDbType.Int32).Value = codigo
             cm.Connection = conn_internet
-            If conn_internet.State = 0 Then
+            If conn_internet.State = ConnectionState.Closed Then
                 conn_internet.Open()
             End If
             Dim resposta As String = cm.ExecuteScalar
