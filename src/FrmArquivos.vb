@@ -53,28 +53,28 @@ Public Class FrmArquivos
                 ' Codes "1" to "8" enable a fixed set of fields that Validação_Verificação checks
                 ' case by case. Any other code hands the submenu value to IdentificarFiltro
                 ' instead.
-                If _codigo_menu = "1" Then
+                If _codigo_menu = IndexMenu.PlanejamentoOrcamentario Then
                     Me.DesabilitarFiltros()
                     Me.FiltroPlanejamentoOrcamentario()
-                ElseIf _codigo_menu = "2" Then
+                ElseIf _codigo_menu = IndexMenu.ExecucaoOrcamentaria Then
                     Me.DesabilitarFiltros()
                     Me.FiltroExecucaoOrcamentaria()
-                ElseIf _codigo_menu = "3" Then
+                ElseIf _codigo_menu = IndexMenu.PrestacaoDeContas Then
                     Me.DesabilitarFiltros()
                     Me.FiltroPrestacaoContas()
-                ElseIf _codigo_menu = "4" Then
+                ElseIf _codigo_menu = IndexMenu.ResponsabilidadeFiscal Then
                     Me.DesabilitarFiltros()
                     Me.FiltroResponsabilidadeFiscal()
-                ElseIf _codigo_menu = "5" Then
+                ElseIf _codigo_menu = IndexMenu.ParecerPrevioTribunalContas Then
                     Me.DesabilitarFiltros()
                     Me.FiltroParecerPrevioTribunalContas()
-                ElseIf _codigo_menu = "6" Then
+                ElseIf _codigo_menu = IndexMenu.AtosOficiais Then
                     Me.DesabilitarFiltros()
                     Me.FiltroAtosOficias()
-                ElseIf _codigo_menu = "7" Then
+                ElseIf _codigo_menu = IndexMenu.GestaoPessoal Then
                     Me.DesabilitarFiltros()
                     Me.FiltroGestaoPessoal()
-                ElseIf _codigo_menu = "8" Then
+                ElseIf _codigo_menu = IndexMenu.LicitacaoContratos Then
                     Me.DesabilitarFiltros()
                     Me.FiltroLicitacoesContratos()
                 Else
@@ -219,7 +219,7 @@ Public Class FrmArquivos
                         ' the file is uploaded again but no new record is written.
                         If v_verifica_arquivoMySql = 0 Then
 
-                            If _codigo_menu = 1 Then '--PLANEJAMENTO ORÇAMENTÁRIO
+                            If _codigo_menu = IndexMenu.PlanejamentoOrcamentario Then '--PLANEJAMENTO ORÇAMENTÁRIO
                                 ' cadsis._table is shared, so every branch sets it before the
                                 ' category write and switches it to tb_arquivos before the general
                                 ' one.
@@ -240,7 +240,7 @@ Public Class FrmArquivos
 
                                 ProgressBar1.Value = 0
 
-                            ElseIf _codigo_menu = 2 Then '--EXECUÇÃO ORÇAMENTÁRIA
+                            ElseIf _codigo_menu = IndexMenu.ExecucaoOrcamentaria Then '--EXECUÇÃO ORÇAMENTÁRIA
                                 cadsis._table = "tb_execucao_orc"
                                 Dim execucaoOrcamentaria As New dbUpload
 
@@ -255,7 +255,7 @@ Public Class FrmArquivos
 
                                 ProgressBar1.Value = 0
 
-                            ElseIf _codigo_menu = 3 Then '--PRESTAÇÃO DE CONTAS
+                            ElseIf _codigo_menu = IndexMenu.PrestacaoDeContas Then '--PRESTAÇÃO DE CONTAS
                                 cadsis._table = "tb_execucao_orc"
                                 Dim prestacaoContas As New dbUpload
 
@@ -270,7 +270,7 @@ Public Class FrmArquivos
 
                                 ProgressBar1.Value = 0
 
-                            ElseIf _codigo_menu = 4 Then '--RESPONSABILIDADE FISCAL
+                            ElseIf _codigo_menu = IndexMenu.ResponsabilidadeFiscal Then '--RESPONSABILIDADE FISCAL
                                 cadsis._table = "tb_execucao_orc"
                                 Dim responsabilidadeFiscal As New dbUpload
 
@@ -285,7 +285,7 @@ Public Class FrmArquivos
 
                                 ProgressBar1.Value = 0
 
-                            ElseIf _codigo_menu = 5 Then '--PARECER PRÉVIO DO TRIBUNAL DE CONTAS
+                            ElseIf _codigo_menu = IndexMenu.ParecerPrevioTribunalContas Then '--PARECER PRÉVIO DO TRIBUNAL DE CONTAS
                                 cadsis._table = "tb_execucao_orc"
                                 Dim parecerPrevioTribunalContas As New dbUpload
 
@@ -300,7 +300,7 @@ Public Class FrmArquivos
 
                                 ProgressBar1.Value = 0
 
-                            ElseIf _codigo_menu = 6 Then '--ATOS OFICIAIS
+                            ElseIf _codigo_menu = IndexMenu.AtosOficiais Then '--ATOS OFICIAIS
                                 cadsis._table = "tb_atos_oficiais"
                                 Dim atosOficiais As New dbFileUpload
 
@@ -315,7 +315,7 @@ Public Class FrmArquivos
 
                                 ProgressBar1.Value = 0
 
-                            ElseIf _codigo_menu = 7 Then '--GESTÃO DE PESSOAL
+                            ElseIf _codigo_menu = IndexMenu.GestaoPessoal Then '--GESTÃO DE PESSOAL
                                 cadsis._table = "tb_pessoal"
                                 Dim gestaoPessoal As New dbPessoal
 
@@ -330,7 +330,7 @@ Public Class FrmArquivos
 
                                 ProgressBar1.Value = 0
 
-                            ElseIf _codigo_menu = 8 Then '--LICITAÇÕES E CONTRATOS
+                            ElseIf _codigo_menu = IndexMenu.LicitacaoContratos Then '--LICITAÇÕES E CONTRATOS
                                 cadsis._table = "tb_atos_oficiais"
                                 Dim licitacoesContratos As New dbFileUpload
 
@@ -526,7 +526,7 @@ Public Class FrmArquivos
         '8-Licitação
         Select Case _codigo_menu
 
-            Case 1 'Planejamento Orçamentário
+            Case IndexMenu.PlanejamentoOrcamentario 'Planejamento Orçamentário
 
                 ' Both year fields must be empty to fail. Filling only Exercício Inicial or only
                 ' Exercício Final passes.
@@ -536,7 +536,7 @@ Public Class FrmArquivos
                     Return False
                 End If
 
-            Case 2 'Execução
+            Case IndexMenu.ExecucaoOrcamentaria 'Execução
 
                 If exercicioTextBox.Text = "" Then
                     MessageBox.Show("Campo Exercício é Obrigatório!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -550,7 +550,7 @@ Public Class FrmArquivos
                     Return False
                 End If
 
-            Case 3 'Prestação de Contas
+            Case IndexMenu.PrestacaoDeContas 'Prestação de Contas
 
                 If exercicioTextBox.Text = "" Then
                     MessageBox.Show("Campo Exercício é Obrigatório!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -564,7 +564,7 @@ Public Class FrmArquivos
                     Return False
                 End If
 
-            Case 4 'Relatório de Gestão Fiscal
+            Case IndexMenu.ResponsabilidadeFiscal 'Relatório de Gestão Fiscal
 
                 If exercicioTextBox.Text = "" Then
                     MessageBox.Show("Campo Exercício é Obrigatório!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -578,7 +578,7 @@ Public Class FrmArquivos
                     Return False
                 End If
 
-            Case 5 'Parecer Prévio do TCE
+            Case IndexMenu.ParecerPrevioTribunalContas 'Parecer Prévio do TCE
 
                 If exercicioTextBox.Text = "" Then
                     MessageBox.Show("Campo Exercício é Obrigatório!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -592,7 +592,7 @@ Public Class FrmArquivos
                     Return False
                 End If
 
-            Case 6 'ATOS Oficiais, Contratos e Convênios
+            Case IndexMenu.AtosOficiais 'ATOS Oficiais, Contratos e Convênios
                 If exercicioTextBox.Text = "" Then
                     MessageBox.Show("Campo Exercício é Obrigatório!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     exercicioTextBox.Focus()
@@ -622,7 +622,7 @@ Public Class FrmArquivos
                     Return False
                 End If
 
-            Case 7
+            Case IndexMenu.GestaoPessoal
                 'Gestão de Pessoal
                 If exercicioTextBox.Text = "" Then
                     MessageBox.Show("Campo Exercício é Obrigatório!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -637,7 +637,7 @@ Public Class FrmArquivos
                 End If
 
 
-            Case 8 'Licitações e Contratos
+            Case IndexMenu.LicitacaoContratos 'Licitações e Contratos
                 If exercicioTextBox.Text = "" Then
                     MessageBox.Show("Campo Exercício é Obrigatório!", "MILELOR Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     exercicioTextBox.Focus()

@@ -194,23 +194,23 @@ Public Class FrmConsultaArquivos
     ''' tb_atos_oficiais. Outside 1 to 8 the result is Nothing, and non-numeric text throws when
     ''' compared with a number.
     ''' </summary>
-    Function RetornaTipo(ByVal _description As String) As String
+    Function RetornaTipo(ByVal _idMenu As String) As String
 
-        If _description = 1 Then
+        If _idMenu = IndexMenu.PlanejamentoOrcamentario Then
             RetornaTipo = "tb_planejamento_orc"
-        ElseIf _description = 2 Then
+        ElseIf _idMenu = IndexMenu.ExecucaoOrcamentaria Then
             RetornaTipo = "tb_execucao_orc"
-        ElseIf _description = 3 Then
+        ElseIf _idMenu = IndexMenu.PrestacaoDeContas Then
             RetornaTipo = "tb_execucao_orc"
-        ElseIf _description = 4 Then
+        ElseIf _idMenu = IndexMenu.ResponsabilidadeFiscal Then
             RetornaTipo = "tb_execucao_orc"
-        ElseIf _description = 5 Then
+        ElseIf _idMenu = IndexMenu.ParecerPrevioTribunalContas Then
             RetornaTipo = "tb_execucao_orc"
-        ElseIf _description = 6 Then
+        ElseIf _idMenu = IndexMenu.AtosOficiais Then
             RetornaTipo = "tb_atos_oficiais"
-        ElseIf _description = 7 Then
+        ElseIf _idMenu = IndexMenu.GestaoPessoal Then
             RetornaTipo = "tb_pessoal"
-        ElseIf _description = 8 Then
+        ElseIf _idMenu = IndexMenu.LicitacaoContratos Then
             RetornaTipo = "tb_atos_oficiais"
         End If
     End Function

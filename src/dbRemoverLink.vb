@@ -67,34 +67,34 @@ Public Class dbRemoverLink
                 ' Each id is pinned to its menu name and controller, and the row changes only when
                 ' ID and Name both match. Ids without a case add no Name or Controller.
                 Select Case _id
-                    Case 1
+                    Case IndexMenu.PlanejamentoOrcamentario
                         .Add("?Name", MySqlDbType.VarChar).Value = "Planejamento Orçamentário"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "B1"
-                    Case 2
+                    Case IndexMenu.ExecucaoOrcamentaria
                         .Add("?Name", MySqlDbType.VarChar).Value = "Execução Orçamentária"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "E1"
-                    Case 3
+                    Case IndexMenu.PrestacaoDeContas
                         .Add("@Name", MySqlDbType.VarChar).Value = "Prestação de Contas"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "F1"
-                    Case 4
+                    Case IndexMenu.ResponsabilidadeFiscal
                         .Add("@Name", MySqlDbType.VarChar).Value = "Responsabilidade Fiscal"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "D1"
-                    Case 5
+                    Case IndexMenu.ParecerPrevioTribunalContas
                         .Add("@Name", MySqlDbType.VarChar).Value = "Parecer Prévio do Tribunal de Contas"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "C1"
-                    Case 6
+                    Case IndexMenu.AtosOficiais
                         .Add("@Name", MySqlDbType.VarChar).Value = "Atos Oficiais"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "A1"
-                    Case 7
+                    Case IndexMenu.GestaoPessoal
                         .Add("@Name", MySqlDbType.VarChar).Value = "Gestão Pessoal"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "G1"
-                    Case 8
+                    Case IndexMenu.LicitacaoContratos
                         .Add("@Name", MySqlDbType.VarChar).Value = "Licitações e Contratos"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "I1"
-                    Case 9
+                    Case IndexMenu.eSic
                         .Add("@Name", MySqlDbType.VarChar).Value = "Acesso à Informação"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "Sic"
-                    Case 13
+                    Case IndexMenu.Diversos
                         .Add("@Name", MySqlDbType.VarChar).Value = "Diversos"
                         .Add("?Controller", MySqlDbType.VarChar).Value = "J1"
                 End Select
