@@ -401,9 +401,8 @@ Public Class FrmArquivos
         ' A zero from SoNumeros marks the key as rejected, and the character is not inserted.
         If digito = 0 Then e.Handled = True
 
-        ' Character 8 is Backspace. A slash is added after the day (2 chars) and the month (5
-        ' chars), but not when deleting.
-        If (Len(dataTextBox.Text) = 2 Or Len(dataTextBox.Text) = 5) And digito <> 8 And digito <> 0 Then
+        ' A slash is added after the day (2 chars) and the month (5 chars), but not when deleting.
+        If (Len(dataTextBox.Text) = 2 Or Len(dataTextBox.Text) = 5) And digito <> Keys.Back And digito <> 0 Then
             dataTextBox.Text = dataTextBox.Text & "/"
             ' Placing the caret past the end moves it to the end, so the typed digit lands after
             ' the new slash.
@@ -419,7 +418,7 @@ Public Class FrmArquivos
 
         ' Same dd/mm/yyyy masking as dataTextBox. The MySQL conversion depends on the slash
         ' positions.
-        If (Len(dataInicialTextBox.Text) = 2 Or Len(dataInicialTextBox.Text) = 5) And digito <> 8 And digito <> 0 Then
+        If (Len(dataInicialTextBox.Text) = 2 Or Len(dataInicialTextBox.Text) = 5) And digito <> Keys.Back And digito <> 0 Then
             dataInicialTextBox.Text = dataInicialTextBox.Text & "/"
             dataInicialTextBox.SelectionStart = Len(dataInicialTextBox.Text) + 1
         End If
@@ -433,7 +432,7 @@ Public Class FrmArquivos
 
         ' Same dd/mm/yyyy masking as dataTextBox. The MySQL conversion depends on the slash
         ' positions.
-        If (Len(dataFinalTextBox.Text) = 2 Or Len(dataFinalTextBox.Text) = 5) And digito <> 8 And digito <> 0 Then
+        If (Len(dataFinalTextBox.Text) = 2 Or Len(dataFinalTextBox.Text) = 5) And digito <> Keys.Back And digito <> 0 Then
             dataFinalTextBox.Text = dataFinalTextBox.Text & "/"
             dataFinalTextBox.SelectionStart = Len(dataFinalTextBox.Text) + 1
         End If

@@ -100,8 +100,8 @@ Public Class FrmConsultaAnexo
             e.Handled = True
         End If
         ' Adds the date slashes as the user types: "12" becomes "12/" and "12/05" becomes
-        ' "12/05/". Backspace (8) is left out so the user can delete.
-        If (Len(txtData.Text) = 2 Or Len(txtData.Text) = 5) And keyAscii <> 8 And keyAscii <> 0 Then
+        ' "12/05/". Backspace is left out so the user can delete.
+        If (Len(txtData.Text) = 2 Or Len(txtData.Text) = 5) And keyAscii <> Keys.Back And keyAscii <> 0 Then
             txtData.Text = txtData.Text & "/"
             txtData.SelectionStart = Len(txtData.Text) + 1
         End If

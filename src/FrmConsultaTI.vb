@@ -72,8 +72,8 @@ Public Class FrmConsultaTI
         End If
 
         ' Appending "/" after 2 and 5 characters builds dd/mm/yyyy, which fits MaxLength 10;
-        ' Backspace (8) is left alone so it can erase.
-        If (Len(txtData.Text) = 2 Or Len(txtData.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
+        ' Backspace is left alone so it can erase.
+        If (Len(txtData.Text) = 2 Or Len(txtData.Text) = 5) And KeyAscii <> Keys.Back And KeyAscii <> 0 Then
             txtData.Text = txtData.Text & "/"
             txtData.SelectionStart = Len(txtData.Text) + 1
         End If

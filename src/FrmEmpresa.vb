@@ -305,8 +305,8 @@ Public Class FrmEmpresa
             e.Handled = True
         End If
         ' At length 2 or 5 a slash is added before the typed character lands, so typing 1234 gives
-        ' 12/34. Backspace, code 8, and a rejected key add no slash.
-        If (Len(dataCancelamentoTextBox.Text) = 2 Or Len(dataCancelamentoTextBox.Text) = 5) And Not keyascii = 8 And keyascii <> 0 Then
+        ' 12/34. Backspace and a rejected key add no slash.
+        If (Len(dataCancelamentoTextBox.Text) = 2 Or Len(dataCancelamentoTextBox.Text) = 5) And Not keyascii = Keys.Back And keyascii <> 0 Then
             dataCancelamentoTextBox.Text = dataCancelamentoTextBox.Text & "/"
             ' A caret position past the end puts it at the end, after the slash.
             dataCancelamentoTextBox.SelectionStart = Len(dataCancelamentoTextBox.Text) + 1

@@ -42,8 +42,8 @@ Public Class FrmFileUpload
             e.Handled = True
         End If
         ' A slash is appended after the 2nd and 5th characters so the text follows dd/mm/yyyy.
-        ' Typing after "12" gives "12/". Key 8 is Backspace and never adds a slash.
-        If (Len(txtData.Text) = 2 Or Len(txtData.Text) = 5) And Not key = 8 And key <> 0 Then
+        ' Typing after "12" gives "12/". Backspace never adds a slash.
+        If (Len(txtData.Text) = 2 Or Len(txtData.Text) = 5) And Not key = Keys.Back And key <> 0 Then
             txtData.Text = txtData.Text & "/"
             ' The caret moves to the end so the next digit lands after the inserted slash.
             txtData.SelectionStart = Len(txtData.Text) + 1

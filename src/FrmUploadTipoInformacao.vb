@@ -89,9 +89,9 @@ Public Class FrmUploadTipoInformacao
         ' after the slash logic below.
         If chave = 0 Then e.Handled = True
         ' The "/" is added after the 2nd and 5th characters, so digits typed one by one build
-        ' dd/MM/yyyy within the 10-character MaxLength. Backspace (8) is excluded so that deleting
+        ' dd/MM/yyyy within the 10-character MaxLength. Backspace is excluded so that deleting
         ' does not add the slash back.
-        If (Len(txtDataInicial.Text) = 2 Or Len(txtDataInicial.Text) = 5) And chave <> 8 And chave <> 0 Then
+        If (Len(txtDataInicial.Text) = 2 Or Len(txtDataInicial.Text) = 5) And chave <> Keys.Back And chave <> 0 Then
             txtDataInicial.Text = txtDataInicial.Text & "/"
             ' Assigning Text moves the caret to the start, so it is pushed back to the end. That
             ' way the typed digit lands after the slash.
@@ -119,7 +119,7 @@ Public Class FrmUploadTipoInformacao
         chave = SoNumeros(chave)
 
         If chave = 0 Then e.Handled = True
-        If (Len(txtDataFinal.Text) = 2 Or Len(txtDataFinal.Text) = 5) And chave <> 8 And chave <> 0 Then
+        If (Len(txtDataFinal.Text) = 2 Or Len(txtDataFinal.Text) = 5) And chave <> Keys.Back And chave <> 0 Then
             txtDataFinal.Text = txtDataFinal.Text & "/"
             txtDataFinal.SelectionStart = Len(txtDataFinal.Text) + 1
         End If

@@ -101,7 +101,7 @@ Module cadsis
         Else
             SoLETRAS = KeyAscii
         End If
-        If KeyAscii = 8 Then
+        If KeyAscii = Keys.Back Then
             SoLETRAS = KeyAscii
             Exit Function
         End If
@@ -109,7 +109,7 @@ Module cadsis
             SoLETRAS = KeyAscii
             Exit Function
         End If
-        If KeyAscii = 32 Then
+        If KeyAscii = Keys.Space Then
             SoLETRAS = KeyAscii
             Exit Function
         End If
@@ -122,13 +122,13 @@ Module cadsis
             SoNumeros = Keyascii
         End If
         Select Case Keyascii
-            Case 8 'BACKSPACE
+            Case Keys.Back
                 SoNumeros = Keyascii
                 Exit Function
-            Case 13 'ENTER
+            Case Keys.Enter
                 SoNumeros = Keyascii
                 Exit Function
-            Case 32 'ESPAÇO
+            Case Keys.Space
                 SoNumeros = Keyascii
                 Exit Function
         End Select
@@ -141,13 +141,13 @@ Module cadsis
             SoOperadores = Keyascii
         End If
         Select Case Keyascii
-            Case 8 'BACKSPACE
+            Case Keys.Back
                 SoOperadores = Keyascii
                 Exit Function
-            Case 13 'ENTER
+            Case Keys.Enter
                 SoOperadores = Keyascii
                 Exit Function
-            Case 32 'ESPAÇO
+            Case Keys.Space
                 SoOperadores = Keyascii
                 Exit Function
         End Select
