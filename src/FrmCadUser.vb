@@ -141,11 +141,11 @@ Partial Public Class FrmCadUser
                     ' The four slices rejoin as the first 11 characters of the text, so a
                     ' 14-character entry loses its last 3 before ValidaCPF.
                     Dim formatado As String
-                    Dim btndd As String = Mid(txtCpf.Text, 1, 3)
-                    Dim btnb1 As String = Mid(txtCpf.Text, 4, 3)
-                    Dim btnb2 As String = Mid(txtCpf.Text, 7, 3)
-                    Dim btndb As String = Mid(txtCpf.Text, 10, 2)
-                    formatado = btndd & btnb1 & btnb2 & btndb
+                    Dim bloco1 As String = Mid(txtCpf.Text, 1, 3)
+                    Dim bloco2 As String = Mid(txtCpf.Text, 4, 3)
+                    Dim bloco3 As String = Mid(txtCpf.Text, 7, 3)
+                    Dim digitos As String = Mid(txtCpf.Text, 10, 2)
+                    formatado = bloco1 & bloco2 & bloco3 & digitos
                     ' An all-zero CPF is refused even though its check digits would pass.
                     If txtCpf.Text <> "00000000000" And txtCpf.Text <> "" Then
                         If ValidaCPF(formatado) = False Then

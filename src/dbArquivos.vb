@@ -233,9 +233,9 @@ Public Class dbArquivos
             ' 1024 = 25,600 bytes per write. Files with 6 digits use 10,240 and smaller files use
             ' 1,024.
             If Buff.Length > 1000000 Then
-                Dim IntArqFTP As String = Buff.Length
+                Dim tamanhoTexto As String = Buff.Length
                 tamArquivo = Buff.Length
-                qtdeBytes = CDbl(Mid(IntArqFTP, 1, Len(tamArquivo.ToString) - 5)) * 1024
+                qtdeBytes = CDbl(Mid(tamanhoTexto, 1, Len(tamArquivo.ToString) - 5)) * 1024
             Else
                 tamArquivo = Buff.Length
                 If Len(tamArquivo.ToString) > 5 Then

@@ -420,38 +420,38 @@ Public Class dbConsultaArquivos
     Public Function VerificarExistencia(ByVal _table As String, ByVal _tipo As String, ByVal _descricao As String, ByVal _exercicio As String, ByVal _mes As String, ByVal _numero As String,
                                         ByVal _data As String, ByVal _link As String, _exercicio_inicial As String, _exercicio_final As String) As Integer
         Try
-            Dim qrt = ""
+            Dim sql = ""
 
-            qrt = "SELECT COUNT(*)
+            sql = "SELECT COUNT(*)
                          FROM " & _table & " WHERE tipo = ?tipo AND descricao = ?descricao AND link_arquivo = ?link_arquivo "
 
             If _exercicio <> "" And _exercicio <> Nothing Then
-                qrt += "AND exercicio = ?exercicio "
+                sql += "AND exercicio = ?exercicio "
             End If
 
             If _exercicio_inicial <> "" And _exercicio_inicial <> Nothing Then
-                qrt += "AND exercicio = ?exercicio "
+                sql += "AND exercicio = ?exercicio "
             End If
 
             If _exercicio_final <> "" And _exercicio_final <> Nothing Then
-                qrt += "AND exercicio1 = ?exercicio1 "
+                sql += "AND exercicio1 = ?exercicio1 "
             End If
 
             If _mes <> "" AndAlso _mes <> Nothing AndAlso _mes <> 0 Then
-                qrt += "AND mes = ?mes "
+                sql += "AND mes = ?mes "
             End If
 
             If _data <> "" And _data <> Nothing Then
-                qrt += "AND data = ?data "
+                sql += "AND data = ?data "
             End If
 
             If _numero <> "" And _numero <> Nothing Then
-                qrt += "AND numero = ?numero "
+                sql += "AND numero = ?numero "
             End If
 
             Dim r As Integer = 0
             Dim ds As New DataSet
-            Dim cmd As New MySqlCommand(qrt, conn)
+            Dim cmd As New MySqlCommand(sql, conn)
 
             Try
                 If conn.State = ConnectionState.Closed Then

@@ -25,7 +25,7 @@ Public Class dbConsultaTI
     ''' </summary>
     Sub AlimentaGrid(ByVal grid As DataGridView, ByVal tipo_informacao As String, ByVal exercicio As String, ByVal data As String)
 
-        Dim variaveldeteste As String = ""
+        Dim condicoes As String = ""
         Dim ds As DataSet
 
         Dim diaIB As String
@@ -45,13 +45,13 @@ Public Class dbConsultaTI
                 If .cmbTipo.SelectedIndex <> -1 Then
                     ' COALESCE(@p, col) makes a NULL parameter compare the column with itself.
                     ' That keeps every row except those whose column is NULL.
-                    variaveldeteste = variaveldeteste & " AND (UI.tipo_informacao = COALESCE(@tipo_informacao, UI.tipo_informacao))"
+                    condicoes = condicoes & " AND (UI.tipo_informacao = COALESCE(@tipo_informacao, UI.tipo_informacao))"
                 End If
 
                 If .txtExercicio.Text <> "" Then
                     ' A year matches when it equals exercicio_inicial or falls within the stored
                     ' range. For example, a 2019–2021 row matches 2020.
-                    variaveldeteste = variaveldeteste & " AND ((exercicio_inicial = COALESCE(@exercicio, exercicio_inicial)) OR (exercicio_inicial <= COALESCE(@exercicio, exercicio_inicial) AND exercicio_final >= COALESCE(@exercicio, exercicio_final)))"
+                    condicoes = condicoes & " AND ((exercicio_inicial = COALESCE(@exercicio, exercicio_inicial)) OR (exercicio_inicial <= COALESCE(@exercicio, exercicio_inicial) AND exercicio_final >= COALESCE(@exercicio, exercicio_final)))"
                 End If
 
                 If .txtData.Text <> "" Then
@@ -63,14 +63,14 @@ Public Class dbConsultaTI
                         anoIB = Mid(data, 7, 4)
 
                         data = anoIB & "-" & mesIB & "-" & diaIB
-                        variaveldeteste = variaveldeteste & " AND ((data_inicial = COALESCE(@data, data_inicial)) OR (data_inicial <= COALESCE(@data, data_inicial) AND data_final >= COALESCE(@data, data_final)))"
+                        condicoes = condicoes & " AND ((data_inicial = COALESCE(@data, data_inicial)) OR (data_inicial <= COALESCE(@data, data_inicial) AND data_final >= COALESCE(@data, data_final)))"
                     End If
                 End If
 
             End With
 
             ' "UI.id IS NOT NULL" is always true, so each optional clause can begin with AND.
-            Dim myData As New MySqlDataAdapter("SELECT CONCAT( UI.exercicio_inicial, ' - ', UI.exercicio_final ) AS exercicio, CONCAT( UI.data_inicial, ' - ', UI.data_final ) AS data, UI.tipo_informacao, UI.tipo_divulgacao, UI.descricao, UI.detalhe_adicional, UI.link_arquivo FROM tb_upload_informacao UI LEFT JOIN tb_tipo_informacao TI ON TI.id = UI.tipo_informacao WHERE UI.id IS NOT NULL" & variaveldeteste, conn)
+            Dim myData As New MySqlDataAdapter("SELECT CONCAT( UI.exercicio_inicial, ' - ', UI.exercicio_final ) AS exercicio, CONCAT( UI.data_inicial, ' - ', UI.data_final ) AS data, UI.tipo_informacao, UI.tipo_divulgacao, UI.descricao, UI.detalhe_adicional, UI.link_arquivo FROM tb_upload_informacao UI LEFT JOIN tb_tipo_informacao TI ON TI.id = UI.tipo_informacao WHERE UI.id IS NOT NULL" & condicoes, conn)
 
             If tipo_informacao = "" Or tipo_informacao = Nothing Then
                 myData.SelectCommand.Parameters.Add("@tipo", MySqlDbType.Int32).Value = DBNull.Value
@@ -108,13 +108,13 @@ Public Class dbConsultaTI
                 ZebrarGrid(grid)
             Next
 
-            variaveldeteste = ""
+            condicoes = ""
             diaIB = ""
             mesIB = ""
             anoIB = ""
 
         Catch
-            variaveldeteste = ""
+            condicoes = ""
             diaIB = ""
             mesIB = ""
             anoIB = ""

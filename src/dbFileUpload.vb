@@ -248,19 +248,19 @@ Public Class dbFileUpload
             ' The bytes sent always come from the path in txtCaminho. NomeArquivo only names the
             ' remote file.
             Dim inputStream As IO.FileStream = File.OpenRead(FrmFileUpload.txtCaminho.Text)
-            Dim _DS As Byte() = File.ReadAllBytes(FrmFileUpload.txtCaminho.Text)
-            inputStream.Read(_DS, 0, _DS.Length)
+            Dim buffer As Byte() = File.ReadAllBytes(FrmFileUpload.txtCaminho.Text)
+            inputStream.Read(buffer, 0, buffer.Length)
             inputStream.Close()
 
-            Dim _STFC = request.GetRequestStream
+            Dim requestStream = request.GetRequestStream
             Dim blockSize As Long
 
-            If _DS.Length > 1000000 Then
+            If buffer.Length > 1000000 Then
                 ' Block size grows with file size. Above 1,000,000 bytes it is the length with its
                 ' last five digits dropped, times 1024: for 2,500,000 bytes that is 25 × 1024 =
                 ' 25,600 bytes per write.
-                blockSize = (CDbl(Mid(CStr(_DS.Length), 1, Len(_DS.Length.ToString) - 5)) * 1024)
-            ElseIf Len(_DS.Length.ToString) > 5 Then
+                blockSize = (CDbl(Mid(CStr(buffer.Length), 1, Len(buffer.Length.ToString) - 5)) * 1024)
+            ElseIf Len(buffer.Length.ToString) > 5 Then
                 blockSize = 10240
             Else
                 blockSize = 1024
@@ -268,17 +268,17 @@ Public Class dbFileUpload
 
             ' The loop runs up to and including the file length, so when the length is a multiple
             ' of the block size the last pass writes zero bytes.
-            For byteOffset As Long = 0 To _DS.Length Step blockSize
+            For byteOffset As Long = 0 To buffer.Length Step blockSize
                 ' For an empty file this is 0/0. CInt of the resulting NaN throws, so the function
                 ' returns 0.
-                FrmFileUpload.ProgressBar1.Value = CInt((byteOffset * FrmFileUpload.ProgressBar1.Maximum) / _DS.Length)
-                Dim bytesRemaining As Long = _DS.Length - byteOffset
+                FrmFileUpload.ProgressBar1.Value = CInt((byteOffset * FrmFileUpload.ProgressBar1.Maximum) / buffer.Length)
+                Dim bytesRemaining As Long = buffer.Length - byteOffset
                 If bytesRemaining > blockSize Then bytesRemaining = blockSize
-                _STFC.Write(_DS, CInt(byteOffset), CInt(bytesRemaining))
+                requestStream.Write(buffer, CInt(byteOffset), CInt(bytesRemaining))
                 FrmFileUpload.ProgressBar1.Value = FrmFileUpload.ProgressBar1.Maximum 'aqui só para dar acabamento
             Next
 
-            _STFC.Close()
+            requestStream.Close()
 
             Return 1
 

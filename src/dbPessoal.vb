@@ -270,10 +270,10 @@ Public Class dbPessoal
             ' Over 1,000,000 bytes, the chunk is the size's leading digits times 1024. For
             ' example, 2,345,678 bytes keeps "23", giving 23,552-byte chunks.
             If arquivo_byte.Length > 1000000 Then
-                Dim caract As String = arquivo_byte.Length
+                Dim tamanhoTexto As String = arquivo_byte.Length
                 Dim inicio As Integer = 1
                 Dim fim As Integer = arquivo_byte.Length
-                bytes_enviar = Mid(caract, inicio, Len(fim.ToString) - 5) * 1024
+                bytes_enviar = Mid(tamanhoTexto, inicio, Len(fim.ToString) - 5) * 1024
             Else
                 Dim v_total_string As Integer = arquivo_byte.Length
                 ' From 100,000 bytes up to 1,000,000 the chunk is 10 KB. Smaller files go 1 KB at

@@ -41,10 +41,10 @@ Public Class dbRemoverLink
                 conn.Open()
             End If
 
-            Dim _ds As Object = _cmd.ExecuteScalar
+            Dim _link As Object = _cmd.ExecuteScalar
             conn.Close()
 
-            Return _ds
+            Return _link
 
         Catch ex As Exception
             conn.Close()

@@ -192,30 +192,30 @@ Public Class dbUpload
             fs.Close()
             Application.DoEvents()
             Dim requestStream As Stream = request.GetRequestStream()
-            Dim N As Integer
-            Dim N2 As Integer
-            Dim A As Integer
+            Dim qtdeBytes As Integer
+            Dim tamArquivo As Integer
+            Dim tam As Integer
             If buffer.Length > 1000000 Then
-                Dim TText As String = buffer.Length
-                N2 = buffer.Length
-                N = CType(Mid(TText, 1, Len(N2.ToString) - 5) * 1024, Integer)
+                Dim tamanhoTexto As String = buffer.Length
+                tamArquivo = buffer.Length
+                qtdeBytes = Mid(tamanhoTexto, 1, Len(tamArquivo.ToString) - 5) * 1024
             Else
-                N2 = buffer.Length
-                If Len(N2.ToString) > 5 Then
-                    N = 1024 * 10
+                tamArquivo = buffer.Length
+                If Len(tamArquivo.ToString) > 5 Then
+                    qtdeBytes = 1024 * 10
                 Else
-                    N = 1024
+                    qtdeBytes = 1024
                 End If
             End If
             Application.DoEvents()
-            N2 = buffer.Length
-            For i = 0 To N2 Step N
+            tamArquivo = buffer.Length
+            For i = 0 To tamArquivo Step qtdeBytes
                 FrmUpload.ProgressBar1.Value = CDbl(i) * FrmUpload.ProgressBar1.Maximum / buffer.Length
-                A = buffer.Length - i
-                If A > N Then
-                    A = N
+                tam = buffer.Length - i
+                If tam > qtdeBytes Then
+                    tam = qtdeBytes
                 End If
-                requestStream.Write(buffer, i, A)
+                requestStream.Write(buffer, i, tam)
                 FrmUpload.ProgressBar1.Value = FrmUpload.ProgressBar1.Maximum
                 Application.DoEvents()
             Next

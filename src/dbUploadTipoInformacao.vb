@@ -170,7 +170,7 @@ Public Class dbUploadTipoInformacao
 
             ' The FTP user and password come from the per-user settings store, with a fixed
             ' default when no value has been saved.
-            Dim ftpserver = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
+            Dim usuarioftp = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             Dim senhaftp = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
             ' Walks the target path one folder per pass, starting at the company folder. Each
@@ -184,7 +184,7 @@ Public Class dbUploadTipoInformacao
                 Application.DoEvents()
 
                 Dim ftpRequest As Net.FtpWebRequest = DirectCast(Net.FtpWebRequest.Create(diretorio1), Net.FtpWebRequest)
-                Dim credentials1 As New Net.NetworkCredential(ftpserver, senhaftp)
+                Dim credentials1 As New Net.NetworkCredential(usuarioftp, senhaftp)
                 ftpRequest.Credentials = credentials1
 
                 ftpRequest.Method = Net.WebRequestMethods.Ftp.ListDirectory
@@ -477,7 +477,7 @@ Public Class dbUploadTipoInformacao
 
         Try
 
-            Dim ftpserver = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
+            Dim usuarioftp = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             Dim senhaftp = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
             _CAMINHO = _CAMINHO & "/" & NomeArquivo
@@ -485,7 +485,7 @@ Public Class dbUploadTipoInformacao
 
             Application.DoEvents()
 
-            FTP.Credentials = New System.Net.NetworkCredential(ftpserver, senhaftp)
+            FTP.Credentials = New System.Net.NetworkCredential(usuarioftp, senhaftp)
 
             Application.DoEvents()
 
@@ -506,8 +506,8 @@ Public Class dbUploadTipoInformacao
             Dim FileSt As System.IO.FileStream = System.IO.File.OpenRead(FrmUploadTipoInformacao.txtCaminho.Text)
             ' The whole local file is held in memory. The source is always txtCaminho;
             ' NomeArquivo only names the remote file.
-            Dim FileArRay() As Byte = System.IO.File.ReadAllBytes(FrmUploadTipoInformacao.txtCaminho.Text)
-            FileSt.Read(FileArRay, 0, FileArRay.Length)
+            Dim FileArray() As Byte = System.IO.File.ReadAllBytes(FrmUploadTipoInformacao.txtCaminho.Text)
+            FileSt.Read(FileArray, 0, FileArray.Length)
             FileSt.Close()
 
             Application.DoEvents()
@@ -522,14 +522,14 @@ Public Class dbUploadTipoInformacao
             ' are dropped and the rest is multiplied by 1024. For 2,345,678 bytes this gives
             ' 23 × 1024 = 23,552. From 100,000 to 1,000,000 bytes it is 10,240, and below that
             ' 1,024.
-            If FileArRay.Length > 1000000 Then
+            If FileArray.Length > 1000000 Then
 
-                Dim stringdolenght As String = FileArRay.Length
-                length = CDbl(Mid(stringdolenght, 1, Len(FileArRay.Length.ToString()) - 5)) * 1024
+                Dim tamanhoTexto As String = FileArray.Length
+                length = CDbl(Mid(tamanhoTexto, 1, Len(FileArray.Length.ToString()) - 5)) * 1024
 
             Else
 
-                sendLength = FileArRay.Length
+                sendLength = FileArray.Length
                 If Len(sendLength.ToString()) > 5 Then
                     length = 10240
                 Else
@@ -539,21 +539,21 @@ Public Class dbUploadTipoInformacao
 
             Application.DoEvents()
 
-            sendLength = FileArRay.Length
+            sendLength = FileArray.Length
 
             ' The final i can equal the file length, and then len is 0 and nothing is written.
             ' Every other pass writes at most one chunk.
             For i As Integer = 0 To sendLength Step length
 
-                FrmUploadTipoInformacao.ProgressBar1.Value = CInt((CDbl(i) * FrmUploadTipoInformacao.ProgressBar1.Maximum) / FileArRay.Length)
+                FrmUploadTipoInformacao.ProgressBar1.Value = CInt((CDbl(i) * FrmUploadTipoInformacao.ProgressBar1.Maximum) / FileArray.Length)
 
-                Dim len As Integer = FileArRay.Length - i
+                Dim len As Integer = FileArray.Length - i
 
                 If len > length Then
                     len = length
                 End If
 
-                send.Write(FileArRay, i, len)
+                send.Write(FileArray, i, len)
                 FrmUploadTipoInformacao.ProgressBar1.Value = FrmUploadTipoInformacao.ProgressBar1.Maximum
 
                 Application.DoEvents()

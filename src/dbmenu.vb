@@ -89,13 +89,13 @@ Public Class dbMenu
             End If
             ' COUNT(*) comes back as a number and is held as text, so "3" is compared numerically
             ' with 0 below.
-            Dim ds As String = da.SelectCommand.ExecuteScalar
+            Dim total As String = da.SelectCommand.ExecuteScalar
             ' The shared connection is closed even if it was already open before this call.
             conn.Close()
-            If ds > 0 Then
+            If total > 0 Then
                 FrmMenu.PendentesToolStripButton.Image = My.Resources.flagred
                 ' For example, a count of 3 shows "(3) Pendentes" with the red flag.
-                FrmMenu.PendentesToolStripButton.Text = "(" + ds + ") Pendentes"
+                FrmMenu.PendentesToolStripButton.Text = "(" + total + ") Pendentes"
             Else
                 FrmMenu.PendentesToolStripButton.Image = My.Resources.flagblue
                 ' With no pending rows the flag turns blue and the label text is cleared.
@@ -112,11 +112,11 @@ Public Class dbMenu
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
-            Dim ds As String = da.SelectCommand.ExecuteScalar
+            Dim total As String = da.SelectCommand.ExecuteScalar
             conn.Close()
             ' With a count of zero the button shows its plain text again.
-            If ds > 0 Then
-                FrmMenu.emAnaliseToolStripButton.Text = "(" + ds + ") Em Análise"
+            If total > 0 Then
+                FrmMenu.emAnaliseToolStripButton.Text = "(" + total + ") Em Análise"
             Else
                 FrmMenu.emAnaliseToolStripButton.Text = "Em Análise"
             End If
@@ -131,11 +131,11 @@ Public Class dbMenu
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
-            Dim ds As String = da.SelectCommand.ExecuteScalar
+            Dim total As String = da.SelectCommand.ExecuteScalar
             conn.Close()
             ' As with the analysis counter, a zero count puts back the plain text.
-            If ds > 0 Then
-                FrmMenu.RespondidosToolStripButton.Text = "(" + ds + ") Atendidos"
+            If total > 0 Then
+                FrmMenu.RespondidosToolStripButton.Text = "(" + total + ") Atendidos"
             Else
                 FrmMenu.RespondidosToolStripButton.Text = "Atendidos"
             End If
