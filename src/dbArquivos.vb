@@ -192,7 +192,7 @@ Public Class dbArquivos
             ftpRequest.Credentials = New System.Net.NetworkCredential(nome, senha)
             ftpRequest.Method = System.Net.WebRequestMethods.Ftp.DeleteFile
             Dim ftpResponse As System.Net.FtpWebResponse = CType(ftpRequest.GetResponse(), System.Net.FtpWebResponse)
-            CType(ftpRequest.GetResponse(), System.Net.FtpWebResponse).Close()
+            ftpResponse.Close()
 
         Catch ex As Exception
 

@@ -330,7 +330,6 @@ Public Class dbConsulta
             reqFTP.Method = System.Net.WebRequestMethods.Ftp.DeleteFile
 
             Dim response1 As System.Net.FtpWebResponse = reqFTP.GetResponse
-            response1 = CType(reqFTP.GetResponse(), System.Net.FtpWebResponse)
             response1.Close()
         Catch ex As Exception
         End Try

@@ -279,7 +279,7 @@ Public Class dbConsultaAnexo
             request.Credentials = New NetworkCredential(usuarioFTP, senhaFTP)
             request.Method = WebRequestMethods.Ftp.DeleteFile
             Dim response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
-            DirectCast(request.GetResponse(), FtpWebResponse).Close()
+            response.Close()
         Catch ex As Exception
 
         End Try
@@ -303,7 +303,6 @@ Public Class dbConsultaAnexo
             Dim usuarioFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             Dim senhaFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
-            Dim i As Integer = 1
             Dim Request As System.Net.FtpWebRequest = Net.WebRequest.Create(link)
             Dim Credentials As New Net.NetworkCredential(usuarioFTP, senhaFTP)
             Request.Credentials = Credentials
@@ -343,7 +342,6 @@ Public Class dbConsultaAnexo
             Dim usuarioFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "usuarioFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
             Dim senhaFTP As String = Decrypt(GetSetting("BWAdm_Web", "Padrao", "senhaFTP", "+4TSR278eV8="), Crypt("Â×¹µ±²"), True)
 
-            Dim i As Integer = 1
             Dim Request As System.Net.FtpWebRequest = Net.WebRequest.Create(link)
             Dim Credentials As New Net.NetworkCredential(usuarioFTP, senhaFTP)
             Request.Credentials = Credentials

@@ -223,8 +223,6 @@ Public Class dbConsultaArquivos
             ftpReq.Method = WebRequestMethods.Ftp.DeleteFile
 
             Dim ftpRes As FtpWebResponse = ftpReq.GetResponse
-
-            ftpRes = ftpReq.GetResponse
             ftpRes.Close()
         Catch ex As Exception
         End Try

@@ -182,7 +182,6 @@ Public Class dbConsultaPessoal
             ftpReq.Method = WebRequestMethods.Ftp.DeleteFile
 
             Dim ftpResp As FtpWebResponse = ftpReq.GetResponse()
-            ftpResp = ftpReq.GetResponse
             ftpResp.Close()
         Catch ex As Exception
         End Try

@@ -279,7 +279,6 @@ Public Class dbConsultaTI
             ftpReq.Method = WebRequestMethods.Ftp.DeleteFile
 
             Dim ftpResp As FtpWebResponse = ftpReq.GetResponse()
-            ftpResp = ftpReq.GetResponse
             ftpResp.Close()
         Catch ex As Exception
         End Try

@@ -247,9 +247,6 @@ Public Class dbLogin
     End Function
 
     Function ConexaoMySql()
-        Dim strConn As String
-        strConn = conn_internet.ConnectionString.ToString()
-
         Try
             If conn_internet.State = ConnectionState.Closed Then
                 conn_internet.Open()

@@ -513,8 +513,6 @@ Public Class FrmConsultarExecucaoOrcamentaria
             request.Method = WebRequestMethods.Ftp.DeleteFile
 
             Dim response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
-
-            response = DirectCast(request.GetResponse(), FtpWebResponse)
             response.Close()
 
         Catch ex As Exception

@@ -4,8 +4,7 @@ Imports System.Data.SqlClient
 
 Module systabelas
     Function Versao_Atual(ByVal caminho As String)
-        Dim fv As String = FileVersionInfo.GetVersionInfo(caminho).FileVersion
-        Return fv
+        Return FileVersionInfo.GetVersionInfo(caminho).FileVersion
     End Function
 
     Function VerificaVersao() As String
