@@ -547,7 +547,7 @@ Public Class dbEmpresa
         ' returned is shown.
         Dim dataRow As DataRow = dataSet.Tables(0).Rows(0)
 
-        With FrmEmpresa  '2.0 - We are using a block "With" to avoid "FrmEmpresa." repetition
+        With FrmEmpresa
             .TxtCodigo.Text = dataRow.Item("codigo").ToString
             .txtNovoCodigo.Text = dataRow.Item("novo_codigo").ToString
             .TxtNome.Text = dataRow.Item("nome").ToString
