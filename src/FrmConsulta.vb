@@ -187,7 +187,7 @@ Public Class FrmConsulta
             Rel.Show()
 
         Catch ex As Exception
-            MessageBox.Show("Erro ao Gerar Relatório!" & Chr(13) & Chr(10) & "Entre em contato com a Norlevo Software.", "BW Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Erro ao Gerar Relatório!" & vbCrLf & "Entre em contato com a Norlevo Software.", "BW Administrativo Web", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -196,7 +196,7 @@ Public Class FrmConsulta
     End Sub
 
     Private Sub txtExercicio_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtExercicio.KeyPress
-        If SoNumeros(CShort(Asc(e.KeyChar))) = 0 Then
+        If SoNumeros(Asc(e.KeyChar)) = 0 Then
             'Quando for diferente de numeros, seta e.handled para true, 
 
             e.Handled = True

@@ -44,7 +44,7 @@ Public Class FrmConsultaPessoal
     End Sub
 
     Private Sub txtExercicio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtExercicio.KeyPress
-        If SoNumeros(CShort(Asc(e.KeyChar))) = 0 Then
+        If SoNumeros(Asc(e.KeyChar)) = 0 Then
             e.Handled = True
             Exit Sub
         End If

@@ -65,7 +65,7 @@ Public Class FrmConsultaTI
 
     Private Sub txtData_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtData.KeyPress
 
-        Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
+        Dim KeyAscii As Short = Asc(e.KeyChar)
         KeyAscii = cadsis.SoNumeros(KeyAscii)
         If KeyAscii = 0 Then
             e.Handled = True
@@ -82,7 +82,7 @@ Public Class FrmConsultaTI
 
     Private Sub txtExercicio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtExercicio.KeyPress
 
-        Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
+        Dim KeyAscii As Short = Asc(e.KeyChar)
         KeyAscii = cadsis.SoNumeros(KeyAscii)
         If KeyAscii = 0 Then
             e.Handled = True

@@ -16,7 +16,7 @@ Public Class FrmFileUpload
     End Sub
 
     Private Sub txtExercicio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtExercicio.KeyPress
-        If SoNumeros(Asc(e.KeyChar)) = False Then
+        If SoNumeros(Asc(e.KeyChar)) = 0 Then
             e.Handled = True
         End If
     End Sub
@@ -51,7 +51,7 @@ Public Class FrmFileUpload
     End Sub
 
     Private Sub txtNumero_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNumero.KeyPress
-        If SoNumeros(Asc(e.KeyChar)) = False Then
+        If SoNumeros(Asc(e.KeyChar)) = 0 Then
             e.Handled = True
         End If
     End Sub

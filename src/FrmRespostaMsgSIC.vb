@@ -95,8 +95,8 @@ Public Class FrmRespostaMsgSIC
                 email.BodyEncoding = System.Text.Encoding.GetEncoding("ISO-8859-1")
 
                 ' formatando o stilo do body '
-                email.Body = "<div style=" & Chr(34) & "width: 100%; height: 100%; margin: 0; padding: 20px; background-color: #E5E5E5;" & Chr(34) & ">"
-                email.Body &= "<div style=" & Chr(34) & "padding: 10px; border: 5px solid #C5C5C5; font: normal 12px/16px Arial, Helvetica, sans-serif; color: #000; background-color: #FFF;" & Chr(34) & ">"
+                email.Body = "<div style=""width: 100%; height: 100%; margin: 0; padding: 20px; background-color: #E5E5E5;"">"
+                email.Body &= "<div style=""padding: 10px; border: 5px solid #C5C5C5; font: normal 12px/16px Arial, Helvetica, sans-serif; color: #000; background-color: #FFF;"">"
                 email.Body &= "<p><strong>NOME:</strong> " & nome & "</p>"
                 email.Body &= "<p><strong>E-MAIL:</strong> " & cadsis.MAIL_SIC & "</p>"
                 email.Body &= "<p><strong>ASSUNTO:</strong> " & txtAssunto.Text & "</p>"
