@@ -173,9 +173,9 @@ Public Class dbArquivos
             cmd.CommandText = "SELECT id FROM tb_arquivos WHERE link_arquivo = @link_arquivo"
             cmd.Parameters.Add("@link_arquivo", MySqlDbType.VarChar).Value = link
             If conn.State = ConnectionState.Closed Then : conn.Open() : End If
-            Dim strResult As Integer = cmd.ExecuteScalar
+            Dim id As Integer = cmd.ExecuteScalar
             conn.Close()
-            Return strResult
+            Return id
         Catch ex As Exception
             Return 0
         End Try

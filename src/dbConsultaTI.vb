@@ -166,17 +166,17 @@ Public Class dbConsultaTI
         DataCell = New DataGridViewTextBoxCell
 
         ' The text has the form "yyyy-mm-dd - yyyy-mm-dd". For "2021-03-05 - 2021-04-10", the
-        ' slices give "05/03/2021 - 10/04/2021". The offsets decide what each variable holds, not
-        ' its name, and they assume both dates are exactly 10 characters.
+        ' slices give "05/03/2021 - 10/04/2021". The offsets assume both dates are exactly 10
+        ' characters.
         If data <> "" Then
             diaIB = Mid(data, 9, 2)
-            mesIB = Mid(data, 22, 2)
-            anoIB = Mid(data, 6, 2)
-            diaFB = Mid(data, 19, 2)
-            mesFB = Mid(data, 1, 4)
+            diaFB = Mid(data, 22, 2)
+            mesIB = Mid(data, 6, 2)
+            mesFB = Mid(data, 19, 2)
+            anoIB = Mid(data, 1, 4)
             anoFB = Mid(data, 14, 4)
 
-            data = diaIB & "/" & anoIB & "/" & mesFB & " - " & mesIB & "/" & diaFB & "/" & anoFB
+            data = diaIB & "/" & mesIB & "/" & anoIB & " - " & diaFB & "/" & mesFB & "/" & anoFB
 
             DataCell.Value = data
         Else

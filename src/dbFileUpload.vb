@@ -84,7 +84,7 @@ Public Class dbFileUpload
     Public Function VerificaArquivoMySql(ByVal link As String)
 
         Try
-            Dim vtotRegistros As Integer
+            Dim vId As Integer
 
             Dim cmm As MySqlCommand = New MySqlCommand("", conn)
             cmm.CommandText = "SELECT id FROM tb_atos_oficiais WHERE link_arquivo = @link_arquivo"
@@ -93,9 +93,9 @@ Public Class dbFileUpload
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
-            vtotRegistros = cmm.ExecuteScalar()
+            vId = cmm.ExecuteScalar()
             conn.Close()
-            Return vtotRegistros
+            Return vId
 
         Catch ex As Exception
             Return 0

@@ -150,15 +150,15 @@ Public Class dbUploadTipoInformacao
                         ' Takes characters 1-2, 4-5 and 7-10 of the date text and joins them
                         ' with dots, so "25/03/2021" becomes "25.03.2021". Slashes kept in the
                         ' name would add extra levels to the FTP path.
-                        Dim Ano1 As String = Mid(.txtDataInicial.Text, 1, 2)
+                        Dim Dia1 As String = Mid(.txtDataInicial.Text, 1, 2)
                         Dim Mes1 As String = Mid(.txtDataInicial.Text, 4, 2)
-                        Dim Dia1 As String = Mid(.txtDataInicial.Text, 7, 4)
-                        Dim _total1 = Ano1 & "." & Mes1 & "." & Dia1
+                        Dim Ano1 As String = Mid(.txtDataInicial.Text, 7, 4)
+                        Dim _total1 = Dia1 & "." & Mes1 & "." & Ano1
 
-                        Dim Ano2 As String = Mid(.txtDataFinal.Text, 1, 2)
+                        Dim Dia2 As String = Mid(.txtDataFinal.Text, 1, 2)
                         Dim Mes2 As String = Mid(.txtDataFinal.Text, 4, 2)
-                        Dim Dia2 As String = Mid(.txtDataFinal.Text, 7, 4)
-                        Dim _total2 = Ano2 & "." & Mes2 & "." & Dia2
+                        Dim Ano2 As String = Mid(.txtDataFinal.Text, 7, 4)
+                        Dim _total2 = Dia2 & "." & Mes2 & "." & Ano2
 
                         _total = _total1 & " - " & _total2
                         diretorio = "ftp://ftp.municipio.example/municipio.example/transparencia/" & novoCodigo & "/" & tipo & "/" & diretorio4 & "/" & _total
@@ -195,10 +195,10 @@ Public Class dbUploadTipoInformacao
                 Using FtpFileResp As Net.FtpWebResponse = CType(ftpRequest.GetResponse, Net.FtpWebResponse)
 
                     Dim sr As New IO.StreamReader(FtpFileResp.GetResponseStream, System.Text.Encoding.ASCII)
-                    Dim Right As String = sr.ReadToEnd
+                    Dim listagem As String = sr.ReadToEnd
                     Application.DoEvents()
 
-                    If Not ExisteNaListagem(Right, diretorio2) Then
+                    If Not ExisteNaListagem(listagem, diretorio2) Then
 
                         ftpRequest = Net.FtpWebRequest.Create(diretorio1 & "/" & diretorio2)
                         ftpRequest.Credentials = credentials1
